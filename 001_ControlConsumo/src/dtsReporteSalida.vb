@@ -1,0 +1,2 @@
+Partial Class dtsReporteSalida
+End Class

@@ -1,0 +1,184 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmHuellaDigitalGym
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.timer1 = New System.Windows.Forms.Timer(Me.components)
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.lblConectado = New System.Windows.Forms.Label()
+        Me.dgvListado = New System.Windows.Forms.DataGridView()
+        Me.lblDeudores = New System.Windows.Forms.Label()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.pbMain = New System.Windows.Forms.PictureBox()
+        Me.buttest = New System.Windows.Forms.Button()
+        CType(Me.dgvListado, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'timer1
+        '
+        Me.timer1.Interval = 4000
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 30.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(249, 220)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(33, 46)
+        Me.Label1.TabIndex = 148
+        Me.Label1.Text = "-"
+        '
+        'Label2
+        '
+        Me.Label2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.White
+        Me.Label2.Location = New System.Drawing.Point(419, 5)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(232, 18)
+        Me.Label2.TabIndex = 149
+        Me.Label2.Text = "Sistema desarrollado por Nortesoft"
+        '
+        'lblConectado
+        '
+        Me.lblConectado.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblConectado.AutoSize = True
+        Me.lblConectado.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblConectado.ForeColor = System.Drawing.Color.White
+        Me.lblConectado.Location = New System.Drawing.Point(2, 5)
+        Me.lblConectado.Name = "lblConectado"
+        Me.lblConectado.Size = New System.Drawing.Size(105, 18)
+        Me.lblConectado.TabIndex = 150
+        Me.lblConectado.Text = "Desconectado"
+        '
+        'dgvListado
+        '
+        Me.dgvListado.AllowUserToAddRows = False
+        Me.dgvListado.AllowUserToDeleteRows = False
+        Me.dgvListado.AllowUserToResizeColumns = False
+        Me.dgvListado.AllowUserToResizeRows = False
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dgvListado.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvListado.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvListado.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
+        Me.dgvListado.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(36, Byte), Integer), CType(CType(30, Byte), Integer), CType(CType(32, Byte), Integer))
+        Me.dgvListado.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvListado.Location = New System.Drawing.Point(678, 0)
+        Me.dgvListado.MultiSelect = False
+        Me.dgvListado.Name = "dgvListado"
+        Me.dgvListado.RowHeadersVisible = False
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dgvListado.RowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvListado.RowTemplate.Height = 50
+        Me.dgvListado.ScrollBars = System.Windows.Forms.ScrollBars.None
+        Me.dgvListado.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgvListado.Size = New System.Drawing.Size(209, 607)
+        Me.dgvListado.TabIndex = 151
+        '
+        'lblDeudores
+        '
+        Me.lblDeudores.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lblDeudores.BackColor = System.Drawing.Color.Transparent
+        Me.lblDeudores.Font = New System.Drawing.Font("Microsoft Sans Serif", 17.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeudores.ForeColor = System.Drawing.Color.Red
+        Me.lblDeudores.Location = New System.Drawing.Point(6, 390)
+        Me.lblDeudores.Name = "lblDeudores"
+        Me.lblDeudores.Size = New System.Drawing.Size(666, 217)
+        Me.lblDeudores.TabIndex = 152
+        Me.lblDeudores.Text = "-"
+        Me.lblDeudores.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PictureBox1.BackgroundImage = My.Resources.Resources.Logo_Transparente
+        Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.PictureBox1.Location = New System.Drawing.Point(0, 0)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(887, 213)
+        Me.PictureBox1.TabIndex = 147
+        Me.PictureBox1.TabStop = False
+        '
+        'pbMain
+        '
+        Me.pbMain.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.pbMain.Location = New System.Drawing.Point(0, 214)
+        Me.pbMain.Name = "pbMain"
+        Me.pbMain.Size = New System.Drawing.Size(244, 180)
+        Me.pbMain.TabIndex = 146
+        Me.pbMain.TabStop = False
+        '
+        'buttest
+        '
+        Me.buttest.Location = New System.Drawing.Point(169, 415)
+        Me.buttest.Name = "buttest"
+        Me.buttest.Size = New System.Drawing.Size(46, 23)
+        Me.buttest.TabIndex = 153
+        Me.buttest.Text = "Test"
+        Me.buttest.UseVisualStyleBackColor = True
+        Me.buttest.Visible = False
+        '
+        'frmHuellaDigitalGym
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(891, 612)
+        Me.Controls.Add(Me.buttest)
+        Me.Controls.Add(Me.pbMain)
+        Me.Controls.Add(Me.lblConectado)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.dgvListado)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.PictureBox1)
+        Me.Controls.Add(Me.lblDeudores)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frmHuellaDigitalGym"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "GymTech"
+        CType(Me.dgvListado, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pbMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents pbMain As PictureBox
+    Friend WithEvents timer1 As Timer
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents lblConectado As Label
+    Friend WithEvents dgvListado As DataGridView
+    Friend WithEvents lblDeudores As Label
+    Friend WithEvents buttest As Button
+End Class

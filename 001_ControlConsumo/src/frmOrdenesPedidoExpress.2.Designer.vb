@@ -1,0 +1,53 @@
+Partial Class frmOrdenesPedidoExpress
+    Inherits Syncfusion.Windows.Forms.MetroForm
+
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents PtoSerial As System.IO.Ports.SerialPort
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents timSemaforoVentas As System.Windows.Forms.Timer
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents lbProductos As System.Windows.Forms.ListBox
+    Friend WithEvents dgvTiposProductos As System.Windows.Forms.DataGridView
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents chbImprimir As System.Windows.Forms.CheckBox
+    Friend WithEvents dgvMesas As System.Windows.Forms.DataGridView
+    Friend WithEvents CuadroDeTexto1 As ControlConsumo.CuadroDeTexto
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtObs As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents txtCantidad As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtProducto As System.Windows.Forms.TextBox
+    Friend WithEvents lblMesero As System.Windows.Forms.Label
+    Friend WithEvents txtMesero As System.Windows.Forms.TextBox
+    Friend WithEvents lblMesa As System.Windows.Forms.Label
+    Friend WithEvents txtMesa As System.Windows.Forms.TextBox
+    Friend WithEvents cboCliente As ControlConsumo.ComboSYBEMEX
+    Friend WithEvents chbEnMesa As System.Windows.Forms.CheckBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents dgvPedido As System.Windows.Forms.DataGridView
+    Friend WithEvents lblCambio As System.Windows.Forms.Label
+    Friend WithEvents dgvDetalle As System.Windows.Forms.DataGridView
+    Friend WithEvents chb10Porcent As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCambio As System.Windows.Forms.TextBox
+    Friend WithEvents lblPagandoCon As System.Windows.Forms.Label
+    Friend WithEvents dgvTotal As System.Windows.Forms.DataGridView
+    Friend WithEvents lblMontoPedido As System.Windows.Forms.Label
+    Friend WithEvents txtMontoPedido As System.Windows.Forms.TextBox
+    Friend WithEvents txtPagandoCon As ControlConsumo.CuadroDeTexto
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtDireccion As ControlConsumo.CuadroDeTexto
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtMin As ControlConsumo.CuadroDeTexto
+    Friend WithEvents txtHrs As ControlConsumo.CuadroDeTexto
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label11 As Label
+End Class

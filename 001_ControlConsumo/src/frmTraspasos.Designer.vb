@@ -1,0 +1,80 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmTraspasos
+    Inherits ControlConsumo.FrmAheredar2
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.dgvGrilla = New System.Windows.Forms.DataGridView()
+        Me.Button1 = New System.Windows.Forms.Button()
+        Me.chbTodos = New System.Windows.Forms.CheckBox()
+        CType(Me.dgvGrilla, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'dgvGrilla
+        '
+        Me.dgvGrilla.AllowUserToAddRows = False
+        Me.dgvGrilla.AllowUserToDeleteRows = False
+        Me.dgvGrilla.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvGrilla.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.dgvGrilla.Location = New System.Drawing.Point(0, 39)
+        Me.dgvGrilla.Name = "dgvGrilla"
+        Me.dgvGrilla.ReadOnly = True
+        Me.dgvGrilla.Size = New System.Drawing.Size(684, 453)
+        Me.dgvGrilla.TabIndex = 12
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(420, 4)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(75, 23)
+        Me.Button1.TabIndex = 13
+        Me.Button1.Text = "Almacenes"
+        Me.Button1.UseVisualStyleBackColor = True
+        '
+        'chbTodos
+        '
+        Me.chbTodos.AutoSize = True
+        Me.chbTodos.Location = New System.Drawing.Point(257, 10)
+        Me.chbTodos.Name = "chbTodos"
+        Me.chbTodos.Size = New System.Drawing.Size(56, 17)
+        Me.chbTodos.TabIndex = 14
+        Me.chbTodos.Text = "Todos"
+        Me.chbTodos.UseVisualStyleBackColor = True
+        '
+        'frmTraspasos
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.ClientSize = New System.Drawing.Size(684, 492)
+        Me.Controls.Add(Me.chbTodos)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.dgvGrilla)
+        Me.KeyPreview = True
+        Me.Name = "frmTraspasos"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Controls.SetChildIndex(Me.dgvGrilla, 0)
+        Me.Controls.SetChildIndex(Me.Button1, 0)
+        Me.Controls.SetChildIndex(Me.chbTodos, 0)
+        CType(Me.dgvGrilla, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents dgvGrilla As System.Windows.Forms.DataGridView
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents chbTodos As System.Windows.Forms.CheckBox
+End Class
