@@ -1,0 +1,1 @@
+' Stand-ins for outside libraries that no registry serves (see README).
