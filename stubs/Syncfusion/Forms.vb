@@ -73,6 +73,7 @@ Namespace Syncfusion.Windows.Forms
         Bar
         Stacked
         DotLine
+        Chart2D
     End Enum
 
     Public Enum BannerTextMode
@@ -141,6 +142,7 @@ Namespace Syncfusion.Windows.Forms
     Public Class Office2007Form
         Inherits Form
         Public Property ColorScheme As Office2007Theme
+        Public Property CaptionForeColor As Color
         Public Property UseOffice2007SchemeBackColor As Boolean
     End Class
 

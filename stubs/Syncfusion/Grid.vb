@@ -26,7 +26,12 @@ Namespace Syncfusion.Windows.Forms.Grid
         Flat = 8
         Office2007Table = 9
         Office2007DarkBorder = 10
+        [Single] = 11
     End Enum
+
+    Public NotInheritable Class GridCellTypeName
+        Public Const [Static] As String = "Static"
+    End Class
 
     Public Enum GridBorderWeight
         ExtraThin
@@ -201,6 +206,10 @@ Namespace Syncfusion.Windows.Forms.Grid
         End Function
     End Class
 
+    Public Class GridControlBase
+        Inherits DataGridView
+    End Class
+
     Public Class GridCurrentCell
         Public Property RowIndex As Integer
         Public Property ColIndex As Integer
@@ -218,6 +227,8 @@ Namespace Syncfusion.Windows.Forms.Grid
 
         Protected ReadOnly grilla As DataGridView
         Private fila As Integer
+        Protected Pagina As Integer
+        Protected Paginas As Integer
 
         Public Property ScaleColumnsToFitPage As Boolean
         Public Property HeaderHeight As Integer
@@ -234,6 +245,7 @@ Namespace Syncfusion.Windows.Forms.Grid
         Protected Overrides Sub OnBeginPrint(e As PrintEventArgs)
             MyBase.OnBeginPrint(e)
             fila = 0
+            Pagina = 0
         End Sub
 
         Protected Overridable Sub DibujarCabecera(g As Graphics, area As Rectangle)
@@ -243,12 +255,14 @@ Namespace Syncfusion.Windows.Forms.Grid
             MyBase.OnPrintPage(e)
             Dim m = e.MarginBounds
             Dim g = e.Graphics
-            DibujarCabecera(g, New Rectangle(m.Left, m.Top, m.Width, HeaderHeight))
             Dim columnas = grilla.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
             Dim total = Math.Max(1, columnas.Sum(Function(c) c.Width))
             Dim escala As Single = If(ScaleColumnsToFitPage OrElse total > m.Width, m.Width / CSng(total), 1.0F)
             Using f As New Font(grilla.Font.FontFamily, grilla.Font.Size * Math.Min(1.0F, Math.Max(escala, 0.5F)))
                 Dim alto = CInt(f.GetHeight(g)) + 4
+                Pagina += 1
+                Paginas = Math.Max(Pagina, Pagina - 1 + CInt(Math.Ceiling((grilla.Rows.Count - fila) / Math.Max(1.0, (m.Height - HeaderHeight) \ alto - 1))))
+                DibujarCabecera(g, New Rectangle(m.Left, m.Top, m.Width, HeaderHeight))
                 Dim y = m.Top + HeaderHeight
                 Dim x = CSng(m.Left)
                 For Each c In columnas

@@ -39,6 +39,8 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         HideColumn
         MoveColumn
         Unbound
+        UnboundColumn
+        GroupArea
     End Enum
 
     Public Class GridTableCellStyleInfo
@@ -205,8 +207,17 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         End Sub
     End Class
 
+    ''' <summary>The shown row of a record.</summary>
     Public Class GridRecordRow
         Inherits Element
+
+        Public Sub New(record As Record)
+            Kind = DisplayElementKind.Record
+            ParentTable = record.ParentTable
+            ParentRecord = record
+            ParentGroup = record.ParentGroup
+            GroupLevel = record.GroupLevel
+        End Sub
     End Class
 
     Public Class GridTableOptionsStyleInfo
@@ -267,25 +278,24 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private ReadOnly plegados As New HashSet(Of String)
         Friend Property OrdenColumna As String
         Friend Property OrdenDescendente As Boolean
-        Friend Property CurrentElement As Element
 
         Public Sub New(grid As GridGroupingControl)
             Me.grid = grid
         End Sub
 
-        Public Overrides ReadOnly Property TableDescriptor As TableDescriptor
+        Public Shadows ReadOnly Property TableDescriptor As GridTableDescriptor
             Get
                 Return grid.TableDescriptor
             End Get
         End Property
 
+        Protected Overrides Function Descriptor() As TableDescriptor
+            Return grid.TableDescriptor
+        End Function
+
         Public ReadOnly Property Records As New RecordsInTableCollection(todos)
         Public ReadOnly Property FilteredRecords As New FilteredRecordsInTableCollection(filtrados)
         Public ReadOnly Property DisplayElements As IList(Of Element) = elementos.AsReadOnly()
-
-        Public Function GetInnerMostCurrentElement() As Element
-            Return CurrentElement
-        End Function
 
         Public Function GetTableCellStyle(rowIndex As Integer, colIndex As Integer) As GridTableCellStyleInfo
             Return grid.EstiloCelda(rowIndex, colIndex)
@@ -358,7 +368,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 For Each r In records
                     r.ParentGroup = padre
                     r.GroupLevel = nivel
-                    elementos.Add(r)
+                    elementos.Add(New GridRecordRow(r))
                 Next
                 Return
             End If
@@ -389,7 +399,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
 
     ''' <summary>The DataGridView that shows the table.</summary>
     Public Class GridTableControl
-        Inherits DataGridView
+        Inherits GridControlBase
 
         Public Shadows ReadOnly Property CurrentCell As New GridCurrentCell
     End Class
@@ -499,6 +509,9 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Property AllowProportionalColumnSizing As Boolean
         Public Property OptimizeFilterPerformance As Boolean
         Public Property ShowNavigationBar As Boolean
+        ''' <summary>Set by the filter helpers: a header click then offers the column's values to filter by.</summary>
+        Friend Property Filtrable As Boolean
+        Friend Event Dibujado As EventHandler
 
         Public ReadOnly Property TableControl As GridTableControl
             Get
@@ -572,7 +585,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 Select Case el.Kind
                     Case DisplayElementKind.Record
                         For c = 0 To grilla.ColumnCount - 1
-                            fila.Cells(c).Value = CType(el, Record).GetValue(grilla.Columns(c).Name)
+                            fila.Cells(c).Value = el.ParentRecord.GetValue(grilla.Columns(c).Name)
                         Next
                     Case DisplayElementKind.Caption
                         LlenarCaption(fila, CType(el, GridGroup))
@@ -583,6 +596,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                         fila.Cells(0).Value = If(fila.Cells(0).Value, CType(se.SummaryRow, GridSummaryRowDescriptor).Title)
                 End Select
             Next
+            RaiseEvent Dibujado(Me, EventArgs.Empty)
         End Sub
 
         Private Sub LlenarCaption(fila As DataGridViewRow, g As GridGroup)
@@ -671,7 +685,8 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private Function Argumentos(rowIndex As Integer, colIndex As Integer, Optional boton As MouseButtons = MouseButtons.Left) As GridTableControlCellClickEventArgs
             grilla.CurrentCell.RowIndex = rowIndex
             grilla.CurrentCell.ColIndex = colIndex
-            Table.CurrentElement = If(rowIndex >= 0 AndAlso rowIndex < Table.DisplayElements.Count, Table.DisplayElements(rowIndex), Nothing)
+            Dim el = If(rowIndex >= 0 AndAlso rowIndex < Table.DisplayElements.Count, Table.DisplayElements(rowIndex), Nothing)
+            Table.CurrentElement = If(el IsNot Nothing AndAlso el.Kind = DisplayElementKind.Record, el.ParentRecord, el)
             Return New GridTableControlCellClickEventArgs With {.TableControl = grilla,
                 .Inner = New GridCellClickEventArgs With {.RowIndex = rowIndex, .ColIndex = colIndex, .MouseButton = boton}}
         End Function
@@ -689,16 +704,33 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private Sub Grilla_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs)
             Dim st = EstiloCelda(e.RowIndex, e.ColumnIndex)
             Dim a As New GridTableControlCancelEventArgs With {.TableControl = grilla}
-            a.Inner.Cancel = Not (TypeOf Table.DisplayElements(e.RowIndex) Is Record) OrElse st.CellType = "Static" OrElse st.ReadOnly
+            a.Inner.Cancel = Table.DisplayElements(e.RowIndex).Kind <> DisplayElementKind.Record OrElse st.CellType = "Static" OrElse st.ReadOnly
             RaiseEvent TableControlCurrentCellStartEditing(Me, a)
             e.Cancel = a.Inner.Cancel
         End Sub
 
         Private Sub Grilla_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
-            Dim r As Record = Table.DisplayElements(e.RowIndex)
+            Dim r = Table.DisplayElements(e.RowIndex).ParentRecord
             Dim v = grilla.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
             r.Row(grilla.Columns(e.ColumnIndex).Name) = If(v, DBNull.Value)
             estilos.Clear()
+        End Sub
+
+        Private Sub MostrarFiltro(nombre As String)
+            Dim menu As New ContextMenuStrip
+            menu.Items.Add("(Todos)", Nothing, Sub()
+                                                  TableDescriptor.Filtros.Remove(nombre)
+                                                  Dibujar()
+                                              End Sub)
+            For Each v In Table.Records.Cast(Of Record).Select(Function(r) Convert.ToString(r.GetValue(nombre))).Distinct().OrderBy(Function(x) x)
+                Dim valor = v
+                Dim item = CType(menu.Items.Add(valor, Nothing, Sub()
+                                                                     TableDescriptor.Filtros(nombre) = valor
+                                                                     Dibujar()
+                                                                 End Sub), ToolStripMenuItem)
+                item.Checked = TableDescriptor.Filtros.ContainsKey(nombre) AndAlso Convert.ToString(TableDescriptor.Filtros(nombre)) = valor
+            Next
+            menu.Show(Cursor.Position)
         End Sub
 
         ''' <summary>A header click sorts by that column (again: descending); a right click groups by it.</summary>
@@ -708,6 +740,10 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 Dim q As New GridQueryAllowGroupByColumnEventArgs With {.Column = nombre, .Reason = GridQueryAllowDragColumnReason.GroupByColumn}
                 RaiseEvent TableControlQueryAllowGroupByColumn(Me, q)
                 If q.AllowGroupByColumn AndAlso Not TableDescriptor.GroupedColumns.Contains(nombre) Then TableDescriptor.GroupedColumns.Add(nombre)
+                Return
+            End If
+            If Filtrable Then
+                MostrarFiltro(nombre)
                 Return
             End If
             If Not TableOptions.AllowSortColumns Then Return

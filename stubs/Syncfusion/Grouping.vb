@@ -41,6 +41,11 @@ Namespace Syncfusion.Grouping
                 Return ParentTable.TableDescriptor
             End Get
         End Property
+
+        ''' <summary>The DataRowView of the record this element shows, else Nothing.</summary>
+        Public Function GetData() As Object
+            Return ParentRecord?.Row
+        End Function
     End Class
 
     Public Class Record
@@ -212,8 +217,20 @@ Namespace Syncfusion.Grouping
         End Function
     End Class
 
-    Public Class Table
-        Public Overridable ReadOnly Property TableDescriptor As TableDescriptor
+    Public MustInherit Class Table
+        Friend Property CurrentElement As Element
+
+        Public ReadOnly Property TableDescriptor As TableDescriptor
+            Get
+                Return Descriptor()
+            End Get
+        End Property
+
+        Protected MustOverride Function Descriptor() As TableDescriptor
+
+        Public Function GetInnerMostCurrentElement() As Element
+            Return CurrentElement
+        End Function
     End Class
 
     Public Class RecordsInTableCollectionEnumerator
