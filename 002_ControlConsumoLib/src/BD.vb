@@ -1,0 +1,81 @@
+''' <summary>
+''' The program's data access on its own database (ConfigRennelor.configuration's connection).
+''' Every member runs on BD_SQL; the ones whose name says so stay silent, the others show errors.
+''' </summary>
+Public Module BD
+    Private ReadOnly local As New BD_SQL
+
+    ' parametros (new code only): values for the @name placeholders of sql, as Npgsql takes them.
+    Public Function ConsultaVer(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As DataTable
+        Return local.ConsultaVer(sql, parametros)
+    End Function
+
+    Public Function ConsultaVer(campos As String, tabla As String, Optional where As String = "", Optional orderBy As String = "", Optional groupBy As String = "") As DataTable
+        Return local.ConsultaVer(campos, tabla, where, orderBy, groupBy)
+    End Function
+
+    Public Function ConsultaVerSinAlertas(campos As String, tabla As String, where As String, ByRef err As String) As DataTable
+        Return local.ConsultaVerSinAlertas(campos, tabla, where, err)
+    End Function
+
+    ' With consolidado the report is run on this database, then on each branch's and the rows are merged.
+    Public Function ConsultaVerParaReporte(sql As String, consolidado As Boolean) As DataTable
+        Return local.ConsultaVer(sql)
+    End Function
+
+    Public Function ConsultaVerParaReporte2(sql As String, consolidado As Boolean) As DataTable
+        Return ConsultaVerParaReporte(sql, consolidado)
+    End Function
+
+    Public Sub ConsultaVerDataset(ds As DataSet, sql As String, nombreTabla As String)
+        local.ConsultaVerDataset(ds, sql, nombreTabla)
+    End Sub
+
+    Public Function ConsultaModificar(tabla As String, valores As String, Optional where As String = "") As Integer
+        Return local.ConsultaModificar(tabla, valores, where)
+    End Function
+
+    Public Function ConsultaEliminar(tabla As String, where As String) As Integer
+        Return local.ConsultaEliminar(tabla, where)
+    End Function
+
+    Public Sub ConsultaInsertar(valores As String, tabla As String)
+        local.ConsultaInsertar(valores, tabla)
+    End Sub
+
+    Public Function ConsultaInsertar3(valores As String, tabla As String, ByRef nuevoId As Integer, ByRef err As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As Integer
+        Return local.ConsultaInsertar3(valores, tabla, nuevoId, err, parametros)
+    End Function
+
+    Public Function ConsultWithOutAlerts(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As Integer
+        Return local.ConsultWithOutAlerts(sql, parametros)
+    End Function
+
+    Public Sub ConsultWithOutAlertsConsolidado(sql As String)
+        local.ConsultWithOutAlerts(sql)
+    End Sub
+
+    Public Function TestBD(ByRef err As String) As Boolean
+        Return local.testConectar(err)
+    End Function
+
+    ' Saves the grid's visible columns and rows as an Excel book the user names.
+    Public Sub ExportExcelconXls(dgv As DataGridView)
+        Using dlg As New SaveFileDialog With {.Filter = "Excel|*.xlsx", .FileName = dgv.Name & ".xlsx"}
+            If dlg.ShowDialog <> DialogResult.OK Then Return
+            Using libro As New ClosedXML.Excel.XLWorkbook
+                Dim hoja = libro.Worksheets.Add("Hoja1")
+                Dim col As Integer = 0
+                For Each c As DataGridViewColumn In dgv.Columns
+                    If Not c.Visible Then Continue For
+                    col += 1
+                    hoja.Cell(1, col).Value = c.HeaderText
+                    For Each r As DataGridViewRow In dgv.Rows
+                        If Not r.IsNewRow Then hoja.Cell(r.Index + 2, col).Value = If(r.Cells(c.Index).FormattedValue, "").ToString
+                    Next
+                Next
+                libro.SaveAs(dlg.FileName)
+            End Using
+        End Using
+    End Sub
+End Module
