@@ -622,7 +622,7 @@ Partial Public Class frmMain
             If gPeluqueria And gStyleBoliches1 <> 101 Then
                 pbwelravio.Visible = False
                 butVentas.Image = My.Resources.VentasPeluqueria
-                myFormSplash = New SplashScreenBeautyTech
+                myFormSplash = New SplashScreenWelravio
                 myFormSplash.Show()
             Else
                 If gStyleBoliches1 = 172 Then
@@ -641,7 +641,7 @@ Partial Public Class frmMain
                         butVentas.Image = My.Resources.VentasGimnasio
 
                         pbwelravio.Visible = False
-                        myFormSplash = New SplashScreenGymTech
+                        myFormSplash = New SplashScreenWelravio
                         myFormSplash.Show()
                     Else
                         If gSoloFacturacionGrande Or gFormatoFacturaGrande Or gSupermercado Then
@@ -649,7 +649,7 @@ Partial Public Class frmMain
                             butLayout.Image = My.Resources.FacturacionManual2
                             butLayout.Text = ""
                             pbwelravio.Visible = False
-                            myFormSplash = New SplashScreenToptech
+                            myFormSplash = New SplashScreenWelravio
                             myFormSplash.Show()
                         Else
                             myFormSplash = New SplashScreenWelravio
