@@ -2,7 +2,7 @@ Imports CrystalDecisions.Shared
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports ControlConsumoLib
-Imports ConfigToptech.configuration
+Imports ConfigRennelor.configuration
 Imports System.Speech
 Imports System.IO
 Imports System.Text

@@ -1,4 +1,4 @@
-Imports ConfigToptech
+Imports ConfigRennelor
 
 Public Class ctlSimbolos
 

@@ -1,7 +1,7 @@
 Imports ControlConsumo.PropiedadesGenerales
 Imports System.Data.OleDb
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports Syncfusion.Grid.Windows
 
 ''' <summary>

@@ -1,4 +1,4 @@
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports ControlConsumoLib
 
 Public Class frmCompras

@@ -1,4 +1,4 @@
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports ControlConsumoLib.clsNegDependencia
 Imports ControlConsumoLib.clsNegTipoUsuario
 Imports ControlConsumoLib.clsNegUsuario

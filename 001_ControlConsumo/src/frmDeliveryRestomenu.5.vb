@@ -7,7 +7,7 @@ Imports ControlConsumoLib.BD
 Imports ControlConsumoLib.VariableGeneral
 Imports System.Net.Security
 Imports System.Security.Cryptography.X509Certificates
-Imports ConfigToptech
+Imports ConfigRennelor
 
 Partial Public Class frmDeliveryRestomenu
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Imports ControlConsumoLib
 Imports System.Configuration
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports System.Xml
 Imports System.IO
 Imports System.Text

@@ -1,6 +1,6 @@
 Imports Syncfusion.GroupingGridExcelConverter
 Imports Excel = Microsoft.Office.Interop.Excel
-Imports ConfigToptech
+Imports ConfigRennelor
 ''' <summary>
 ''' Inventory adjustment screen. A title starting with "Insertar" puts it in insert mode, where
 ''' counts can be typed and saved. Any other title shows a saved adjustment read-only, with the

@@ -2,7 +2,7 @@ Imports Syncfusion.Windows.Forms.Diagram
 Imports Syncfusion.Windows.Forms.Tools
 Imports Syncfusion.Windows.Forms
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 
 ''' <summary>
 ''' This is the floor-plan form. In edit mode it places and saves tables and walls. In operating

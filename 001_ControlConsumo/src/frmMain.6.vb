@@ -3,7 +3,7 @@ Imports System.Windows
 Imports ControlConsumoLib.clsMaquinas
 Imports ControlConsumo.clsCalculos
 Imports ControlConsumo.ConsumosJornalizacion
-Imports ConfigToptech
+Imports ConfigRennelor
 
 
 Partial Public Class frmMain

@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports System.IO
 
-Imports ConfigToptech.configuration
+Imports ConfigRennelor.configuration
 Imports ControlConsumoLib.BD
 Imports System.Linq
 

@@ -1,6 +1,6 @@
 Imports CrystalDecisions.ReportSource
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports Syncfusion.Windows.Forms
 
 Partial Public Class frmOrdenesPedido

@@ -1,5 +1,5 @@
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 
 Partial Public Class frmOrdenesPedido
     Inherits Syncfusion.Windows.Forms.MetroForm

@@ -1,6 +1,6 @@
 Imports System.Math
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports System.Drawing.Printing
 
 Imports System.Runtime.InteropServices

@@ -2,7 +2,7 @@ Imports System.Data
 Imports System.Net.NetworkInformation
 Imports System.Resources
 Imports ControlConsumoLib
-Imports ConfigToptech.configuration
+Imports ConfigRennelor.configuration
 
 Partial Public Class frmOrdenesPedidoExpress
     Inherits Syncfusion.Windows.Forms.MetroForm

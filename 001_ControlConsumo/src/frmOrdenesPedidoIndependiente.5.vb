@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports System.Data.SqlClient
 
 Partial Public Class frmOrdenesPedidoIndependiente

@@ -1,5 +1,5 @@
 Imports ControlConsumoLib
-Imports ConfigToptech.configuration
+Imports ConfigRennelor.configuration
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 

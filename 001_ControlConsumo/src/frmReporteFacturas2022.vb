@@ -5,7 +5,7 @@ Imports System.IO
 Imports System.Threading
 Imports System.Globalization
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 ''' <summary>
 ''' Invoice report form: it loads the chosen period into the grid, can relist it in the sales-book
 ''' layout for text export, and acts on the selected record from the context menu and double-click.

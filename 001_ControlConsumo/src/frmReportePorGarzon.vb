@@ -1,5 +1,5 @@
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 
 ''' <summary>
 ''' Sales report per staff member with assistants, products and summary views, all sharing one grid

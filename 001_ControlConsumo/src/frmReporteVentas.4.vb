@@ -1,5 +1,5 @@
 Imports ControlConsumoLib
-Imports ConfigToptech.configuration
+Imports ConfigRennelor.configuration
 
 Imports Syncfusion.Windows.Forms.Grid
 Imports Syncfusion.Grouping

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports System.Data.Odbc
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 Imports Syncfusion.Windows.Forms.Grid
 Imports Syncfusion.Windows.Forms.Grid.Grouping
 

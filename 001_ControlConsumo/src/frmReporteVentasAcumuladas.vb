@@ -1,5 +1,5 @@
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 Public Class frmReporteVentasAcumuladas
     Inherits ControlConsumo.frmAHeredarReporte
     Dim dt As DataTable

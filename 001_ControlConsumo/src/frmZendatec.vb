@@ -4,7 +4,7 @@ Imports System.Threading
 Imports System.Xml.Serialization
 Imports System.Xml
 Imports ControlConsumoLib
-Imports ConfigToptech
+Imports ConfigRennelor
 
 Public Class frmZendatec
     Private processing As Boolean = False

@@ -1,4 +1,4 @@
-Imports ConfigToptech.configuration
+Imports ConfigRennelor.configuration
 Imports System.Net.Mail
 Imports System.Drawing.Printing
 Imports System.Drawing

@@ -7,7 +7,7 @@ Imports CloudinaryDotNet.Actions
 Imports System.Net.Mail
 Imports System.Math
 Imports System.Windows.Forms
-Imports ConfigToptech.configuration
+Imports ConfigRennelor.configuration
 
 Partial Public Module ImprimiendoComandas
     ''' <summary>

@@ -3,7 +3,7 @@ Imports System.Net
 Imports System.Text
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
-Imports ConfigToptech
+Imports ConfigRennelor
 
 
 ''' <summary>
