@@ -1,0 +1,119 @@
+Imports System.ComponentModel
+Imports System.ServiceModel
+Imports System.Xml.Schema
+Imports System.Xml.Serialization
+
+Namespace FactElectCompraVenta
+
+    <ServiceContract([Namespace]:="https://siat.impuestos.gob.bo/", ConfigurationName:="FactElectCompraVenta.ServicioFacturacion")>
+    Public Interface ServicioFacturacion
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function recepcionFactura(request As recepcionFactura) As recepcionFacturaResponse
+
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function verificacionEstadoFactura(request As verificacionEstadoFactura) As verificacionEstadoFacturaResponse
+
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function anulacionFactura(request As anulacionFactura) As anulacionFacturaResponse
+
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function verificarComunicacion(request As verificarComunicacion) As verificarComunicacionResponse
+
+    End Interface
+
+    <MessageContract(WrapperName:="recepcionFactura", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class recepcionFactura
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("SolicitudServicioRecepcionFactura", Form:=XmlSchemaForm.Unqualified)>
+        Public SolicitudServicioRecepcionFactura As solicitudRecepcionFactura
+    End Class
+
+    <MessageContract(WrapperName:="recepcionFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class recepcionFacturaResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
+        Public RespuestaServicioFacturacion As respuestaRecepcion
+    End Class
+
+    <MessageContract(WrapperName:="verificacionEstadoFactura", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class verificacionEstadoFactura
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("SolicitudServicioVerificacionEstadoFactura", Form:=XmlSchemaForm.Unqualified)>
+        Public SolicitudServicioVerificacionEstadoFactura As solicitudVerificacionEstado
+    End Class
+
+    <MessageContract(WrapperName:="verificacionEstadoFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class verificacionEstadoFacturaResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
+        Public RespuestaServicioFacturacion As respuestaRecepcion
+    End Class
+
+    <MessageContract(WrapperName:="anulacionFactura", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class anulacionFactura
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("SolicitudServicioAnulacionFactura", Form:=XmlSchemaForm.Unqualified)>
+        Public SolicitudServicioAnulacionFactura As solicitudAnulacion
+    End Class
+
+    <MessageContract(WrapperName:="anulacionFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class anulacionFacturaResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
+        Public RespuestaServicioFacturacion As respuestaRecepcion
+    End Class
+
+    <MessageContract(WrapperName:="verificarComunicacion", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class verificarComunicacion
+    End Class
+
+    <MessageContract(WrapperName:="verificarComunicacionResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class verificarComunicacionResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("return", Form:=XmlSchemaForm.Unqualified)>
+        Public [return] As respuestaComunicacion
+    End Class
+
+    Public Class ServicioFacturacionClient
+        Inherits ClientBase(Of ServicioFacturacion)
+        Implements ServicioFacturacion
+
+        Public Sub New(binding As System.ServiceModel.Channels.Binding, remoteAddress As EndpointAddress)
+            MyBase.New(binding, remoteAddress)
+        End Sub
+
+        Private Function ServicioFacturacion_recepcionFactura(request As recepcionFactura) As recepcionFacturaResponse Implements ServicioFacturacion.recepcionFactura
+            Return MyBase.Channel.recepcionFactura(request)
+        End Function
+
+        Public Function recepcionFactura(SolicitudServicioRecepcionFactura As solicitudRecepcionFactura) As respuestaRecepcion
+            Dim inValue As New recepcionFactura()
+            inValue.SolicitudServicioRecepcionFactura = SolicitudServicioRecepcionFactura
+            Return CType(Me, ServicioFacturacion).recepcionFactura(inValue).RespuestaServicioFacturacion
+        End Function
+
+        Private Function ServicioFacturacion_verificacionEstadoFactura(request As verificacionEstadoFactura) As verificacionEstadoFacturaResponse Implements ServicioFacturacion.verificacionEstadoFactura
+            Return MyBase.Channel.verificacionEstadoFactura(request)
+        End Function
+
+        Public Function verificacionEstadoFactura(SolicitudServicioVerificacionEstadoFactura As solicitudVerificacionEstado) As respuestaRecepcion
+            Dim inValue As New verificacionEstadoFactura()
+            inValue.SolicitudServicioVerificacionEstadoFactura = SolicitudServicioVerificacionEstadoFactura
+            Return CType(Me, ServicioFacturacion).verificacionEstadoFactura(inValue).RespuestaServicioFacturacion
+        End Function
+
+        Private Function ServicioFacturacion_anulacionFactura(request As anulacionFactura) As anulacionFacturaResponse Implements ServicioFacturacion.anulacionFactura
+            Return MyBase.Channel.anulacionFactura(request)
+        End Function
+
+        Public Function anulacionFactura(SolicitudServicioAnulacionFactura As solicitudAnulacion) As respuestaRecepcion
+            Dim inValue As New anulacionFactura()
+            inValue.SolicitudServicioAnulacionFactura = SolicitudServicioAnulacionFactura
+            Return CType(Me, ServicioFacturacion).anulacionFactura(inValue).RespuestaServicioFacturacion
+        End Function
+
+        Private Function ServicioFacturacion_verificarComunicacion(request As verificarComunicacion) As verificarComunicacionResponse Implements ServicioFacturacion.verificarComunicacion
+            Return MyBase.Channel.verificarComunicacion(request)
+        End Function
+
+        Public Function verificarComunicacion() As respuestaComunicacion
+            Dim inValue As New verificarComunicacion()
+            Return CType(Me, ServicioFacturacion).verificarComunicacion(inValue).return
+        End Function
+
+    End Class
+
+End Namespace
