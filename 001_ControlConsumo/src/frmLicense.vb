@@ -1,3 +1,5 @@
+Imports ControlConsumoLib
+
 ''' <summary>
 ''' Asks for the licence's user name and key. A key that License.IsGoodKey accepts is stored in
 ''' the registry, where frmMain's check reads it; this window grants no temporary licence.
