@@ -163,6 +163,24 @@ Namespace Syncfusion.Windows.Forms.Chart
             Me.New(name)
             Me.Type = type
         End Sub
+
+        Public Sub ResetSeriesModel()
+            Points.Clear()
+        End Sub
+    End Class
+
+    Public Class ChartDateTimeRange
+        Public ReadOnly Property Start As Date
+        Public ReadOnly Property [End] As Date
+        Public ReadOnly Property Interval As Double
+        Public ReadOnly Property Type As ChartDateTimeIntervalType
+
+        Public Sub New(start As Date, [end] As Date, interval As Double, type As ChartDateTimeIntervalType)
+            Me.Start = start
+            Me.End = [end]
+            Me.Interval = interval
+            Me.Type = type
+        End Sub
     End Class
 
     Public Class ChartDateTimeInterval
@@ -181,7 +199,7 @@ Namespace Syncfusion.Windows.Forms.Chart
         Public Property ValueType As ChartValueType
         Public Property Format As String
         Public Property DateTimeFormat As String
-        Public Property DateTimeRange As Object
+        Public Property DateTimeRange As ChartDateTimeRange
         Public Property IntervalType As ChartDateTimeIntervalType
         Public Property RangeType As ChartAxisRangeType
         Public Property ZoomFactor As Double = 1

@@ -146,9 +146,20 @@ Namespace Syncfusion.Windows.Forms
         Public Property UseOffice2007SchemeBackColor As Boolean
     End Class
 
+    ''' <summary>A button that asks for a colour and raises ColorSelected.</summary>
     Public Class ColorPickerButton
         Inherits Button
         Public Property SelectedColor As Color
+        Public Event ColorSelected As EventHandler
+
+        Protected Overrides Sub OnClick(e As EventArgs)
+            MyBase.OnClick(e)
+            Using d As New ColorDialog With {.Color = SelectedColor}
+                If d.ShowDialog(Me) <> DialogResult.OK Then Return
+                SelectedColor = d.Color
+            End Using
+            RaiseEvent ColorSelected(Me, EventArgs.Empty)
+        End Sub
     End Class
 
     Public Class BannerTextInfo

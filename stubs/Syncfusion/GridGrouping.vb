@@ -345,7 +345,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Dim td As GridTableDescriptor = TableDescriptor
             Dim orden As New List(Of String)
             For Each g In td.GroupedColumns
-                If dt.Columns.Contains(g) Then orden.Add("[" & g & "]")
+                If dt.Columns.Contains(g) Then orden.Add("[" & g & "]" & If(td.GroupedColumns.Descendentes.Contains(g), " DESC", ""))
             Next
             If Not String.IsNullOrEmpty(OrdenColumna) AndAlso dt.Columns.Contains(OrdenColumna) Then
                 orden.Add("[" & OrdenColumna & "]" & If(OrdenDescendente, " DESC", ""))

@@ -102,6 +102,12 @@ Namespace Syncfusion.Grouping
     Public Class ColumnNameCollection
         Inherits System.Collections.ObjectModel.Collection(Of String)
         Friend Cambio As Action
+        Friend ReadOnly Descendentes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+
+        Public Overloads Sub Add(name As String, direction As System.ComponentModel.ListSortDirection)
+            If direction = System.ComponentModel.ListSortDirection.Descending Then Descendentes.Add(name) Else Descendentes.Remove(name)
+            Add(name)
+        End Sub
 
         Public Overloads Function Contains(name As String) As Boolean
             Return Me.Any(Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase))

@@ -139,6 +139,10 @@ Namespace Syncfusion.Pdf.Graphics
         Public Sub New(image As Image)
             Imagen = image
         End Sub
+
+        Public Sub New(fileName As String)
+            Imagen = Image.FromFile(fileName)
+        End Sub
     End Class
 
     ''' <summary>Keeps what is drawn on a template; each page replays it at the template's place.</summary>

@@ -20,12 +20,20 @@ Namespace Syncfusion.Windows.Forms.Tools
         Public Property ThemesEnabled As Boolean
         Public Property BeforeTouchSize As Size
         Public Property MetroColor As Color
+        Public Property ThemeName As String
+        Public Property DrawFocusRectangle As Boolean
     End Class
 
     Public Class RadioButtonAdv
         Inherits RadioButton
         Public Property ThemesEnabled As Boolean
         Public Property BeforeTouchSize As Size
+        Public Event CheckChanged As EventHandler
+
+        Protected Overrides Sub OnCheckedChanged(e As EventArgs)
+            MyBase.OnCheckedChanged(e)
+            RaiseEvent CheckChanged(Me, e)
+        End Sub
     End Class
 
     Namespace Enums
@@ -47,7 +55,7 @@ Namespace Syncfusion.Windows.Forms.Tools
 
     Public Class GradientPanelExt
         Inherits Panel
-        Public Property Border As Border3DSide
+        Public Property Border As Padding
         Public Property BorderGap As Integer
     End Class
 
@@ -290,6 +298,7 @@ Namespace Syncfusion.Windows.Forms.Tools
         End Enum
 
         Public Property ColorScheme As ColorSchemeType
+        Public Property HelpButtonImage As Image
     End Class
 
 End Namespace
