@@ -105,3 +105,6 @@ CREATE FUNCTION numero_igual_texto(numeric, text) RETURNS boolean
   LANGUAGE sql IMMUTABLE AS 'SELECT $1 = $2::numeric';
 CREATE OPERATOR = (LEFTARG = text, RIGHTARG = numeric, FUNCTION = texto_igual_numero);
 CREATE OPERATOR = (LEFTARG = numeric, RIGHTARG = text, FUNCTION = numero_igual_texto);
+
+-- Dates written as text are read day first, as SQL Server reads them in Spanish.
+DO $$ BEGIN EXECUTE format('ALTER DATABASE %I SET datestyle = %L', current_database(), 'ISO, DMY'); END $$;

@@ -18,13 +18,45 @@ Public Module BD
         Return local.ConsultaVerSinAlertas(campos, tabla, where, err)
     End Function
 
-    ' With consolidado the report is run on this database, then on each branch's and the rows are merged.
+    ' With consolidado the report also runs on each branch database that answers, and the rows are
+    ' merged; the Suc column ('Local' in the query) then names the branch.
     Public Function ConsultaVerParaReporte(sql As String, consolidado As Boolean) As DataTable
-        Return local.ConsultaVer(sql)
+        Return Consolidar(sql, consolidado, True)
     End Function
 
+    ' As ConsultaVerParaReporte, for queries that name their branch themselves.
     Public Function ConsultaVerParaReporte2(sql As String, consolidado As Boolean) As DataTable
-        Return ConsultaVerParaReporte(sql, consolidado)
+        Return Consolidar(sql, consolidado, False)
+    End Function
+
+    Private Function Consolidar(sql As String, consolidado As Boolean, nombrarSuc As Boolean) As DataTable
+        Dim dt As DataTable = local.ConsultaVer(sql)
+        If Not consolidado Then Return dt
+        For Each suc As DataRow In Sucursales().Rows
+            Dim db As BD_SQL = Sucursal(suc)
+            If Not db.testConectar() Then Continue For
+            Dim dtSuc As DataTable = db.ConsultaVer(sql)
+            If nombrarSuc AndAlso dtSuc.Columns.Contains("Suc") Then
+                dtSuc.Columns("Suc").ReadOnly = False
+                For Each fila As DataRow In dtSuc.Rows
+                    fila("Suc") = suc("Nombre")
+                Next
+            End If
+            dt.Merge(dtSuc, False, MissingSchemaAction.Ignore)
+        Next
+        Return dt
+    End Function
+
+    ' The other branches: warehouses kept in another database, with its connection.
+    Private Function Sucursales() As DataTable
+        Return local.ConsultaVer("Nombre, IP, Instancia, Usuario, Pass", "Almacenes", "Interno = 0 AND IP <> ''")
+    End Function
+
+    Private Function Sucursal(suc As DataRow) As BD_SQL
+        Dim db As New BD_SQL
+        db.setSQLs(New Npgsql.NpgsqlConnectionStringBuilder With {.Host = suc("IP").ToString, .Database = suc("Instancia").ToString,
+            .Username = suc("Usuario").ToString, .Password = suc("Pass").ToString}.ConnectionString)
+        Return db
     End Function
 
     Public Sub ConsultaVerDataset(ds As DataSet, sql As String, nombreTabla As String)
@@ -51,8 +83,12 @@ Public Module BD
         Return local.ConsultWithOutAlerts(sql, parametros)
     End Function
 
+    ' Runs the statement here and on each branch database that answers.
     Public Sub ConsultWithOutAlertsConsolidado(sql As String)
         local.ConsultWithOutAlerts(sql)
+        For Each suc As DataRow In Sucursales().Rows
+            Sucursal(suc).ConsultWithOutAlerts(sql)
+        Next
     End Sub
 
     Public Function TestBD(ByRef err As String) As Boolean

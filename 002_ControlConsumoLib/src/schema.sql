@@ -428,7 +428,8 @@ CREATE TABLE DetallesProduccion (
 CREATE TABLE DetallesTraspasos (
   Cantidad numeric,
   ProductoID integer,
-  TraspasoID integer
+  TraspasoID integer,
+  CantidadFinal numeric
 );
 
 CREATE TABLE FactElectActividades (
@@ -587,7 +588,12 @@ CREATE TABLE Almacenes (
 );
 
 CREATE TABLE Movimientos (
-  Fecha timestamp
+  Fecha timestamp,
+  Observacion varchar,
+  Descripcion varchar,
+  Monto numeric,
+  CuentaID integer,
+  TipoCambio numeric
 );
 
 CREATE TABLE Observaciones (
@@ -643,11 +649,15 @@ CREATE TABLE Preprocesamientos (
 );
 
 CREATE TABLE PreprocesamientosDe (
-  PreprocesamientoID integer
+  PreprocesamientoID integer,
+  ProductoID integer,
+  Cantidad numeric
 );
 
 CREATE TABLE PreprocesamientosPara (
-  PreprocesamientoID integer
+  PreprocesamientoID integer,
+  ProductoID integer,
+  Cantidad numeric
 );
 
 CREATE TABLE Produccion (
@@ -691,7 +701,8 @@ CREATE TABLE Productos (
   TienePreparacion integer,
   TipoProductoID integer,
   UnidadContenido numeric,
-  unidadSIN integer
+  unidadSIN integer,
+  LinkFoto varchar
 );
 
 CREATE TABLE ProductosCombos (

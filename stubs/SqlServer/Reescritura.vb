@@ -6,7 +6,7 @@ Namespace SqlServer
     ''' Stand-in for SQL Server: PostgreSQL runs the program's T-SQL. Functions and operators live in
     ''' stubs/sqlserver.sql; this rewrite carries only what a function can't: TOP n, [names], 'text' aliases, CHAR(n), @@VERSION,
     ''' 'True'/'False' for bit columns, the unit word of DATEADD/DATEDIFF/DATEPART/DATENAME, the type word of
-    ''' CONVERT, IDENTITY(1,1), UPDATE/DELETE ... FROM joins, and LIKE without case (SQL Server's collation).
+    ''' CONVERT, IDENTITY(1,1), UPDATE/DELETE ... FROM joins, a batch of UPDATE and SELECT, and LIKE without case (SQL Server's collation).
     ''' </summary>
     Public Class Reescritura
         Private Const Marca As Char = ChrW(1)
@@ -27,8 +27,13 @@ Namespace SqlServer
             s = Regex.Replace(s, "(?<!\b(as|convert)\s*\(?\s*)\bchar\s*\(\s*(\d+)\s*\)", "chr($2)", RegexOptions.IgnoreCase)
             s = Convertir(s)
             s = Top(s)
-            s = UpdateFrom(s)
-            s = DeleteFrom(s)
+            ' A SELECT after an UPDATE or DELETE starts a second statement of the batch.
+            Dim segunda As Integer = If(Regex.IsMatch(s, "^\s*(update|delete)\b", RegexOptions.IgnoreCase), EnNivel0(s, "select", 0), -1)
+            If segunda > 0 Then
+                s = DeleteFrom(UpdateFrom(s.Substring(0, segunda))) & "; " & s.Substring(segunda)
+            Else
+                s = DeleteFrom(UpdateFrom(s))
+            End If
             Return Regex.Replace(s, Marca & "(\d+)" & Marca, Function(m)
                                                                  Dim t As String = textos(CInt(m.Groups(1).Value))
                                                                  Select Case t.ToLower
@@ -92,7 +97,11 @@ Namespace SqlServer
             While m.Success
                 Dim fin As Integer = FinDeNivel(s, m.Index + m.Length)
                 If fin = s.Length Then fin = s.TrimEnd(" "c, ";"c, ControlChars.Cr, ControlChars.Lf, ControlChars.Tab).Length
-                s = s.Substring(0, m.Index) & "select" & m.Groups(1).Value & " " & s.Substring(m.Index + m.Length, fin - m.Index - m.Length).TrimEnd & " LIMIT " & m.Groups(2).Value & s.Substring(fin)
+                ' Before a UNION, TOP limits only its own SELECT.
+                Dim union As Integer = EnNivel0(s, "union", m.Index + m.Length)
+                Dim abre As String = ""
+                If union > 0 AndAlso union < fin Then fin = union : abre = "("
+                s = s.Substring(0, m.Index) & abre & "select" & m.Groups(1).Value & " " & s.Substring(m.Index + m.Length, fin - m.Index - m.Length).TrimEnd & " LIMIT " & m.Groups(2).Value & If(abre = "", "", ") ") & s.Substring(fin)
                 m = Regex.Match(s.Substring(0, m.Index), "\bselect(\s+distinct)?\s+top\s*\(?\s*(\d+)\s*\)?\s", RegexOptions.IgnoreCase Or RegexOptions.RightToLeft)
             End While
             Return s
@@ -121,7 +130,7 @@ Namespace SqlServer
             If Not Regex.IsMatch(desde, "\b" & nombre & "\b", RegexOptions.IgnoreCase) Then
                 Return "UPDATE " & nombre & " SET " & String.Join(", ", sets) & If(desde = "", "", " FROM" & desde) & If(where = "", "", " WHERE" & where)
             End If
-            Return "UPDATE " & TablaDe(desde, nombre) & " AS upd_ SET" & String.Join(",", sets) & " FROM" & desde &
+            Return "UPDATE " & TablaDe(desde, nombre) & " AS upd_ SET " & String.Join(", ", sets) & " FROM" & desde &
                 " WHERE upd_.ctid = " & nombre & ".ctid" & If(where = "", "", " AND (" & where & ")")
         End Function
 
