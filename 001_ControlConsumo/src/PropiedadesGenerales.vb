@@ -620,7 +620,7 @@ Public Module PropiedadesGenerales
     ''' <summary>
     ''' True only on the listed machine names, and never under style 491.
     ''' </summary>
-    Public Function SoyComputadoraToptech() As Boolean
+    Public Function SoyComputadoraRennelor() As Boolean
         If (My.Computer.Name = "EQUIPO-DEV1" Or My.Computer.Name = "EQUIPO-DEV2" Or My.Computer.Name = "EQUIPO-DEV3" Or
             My.Computer.Name = "EQUIPO-DEV4" Or My.Computer.Name = "EQUIPO-DEV5" Or My.Computer.Name = "EQUIPO-OFICINA") And
             Not ConfigToptech.configuration.gStyleBoliches1 = 491 Then Return True

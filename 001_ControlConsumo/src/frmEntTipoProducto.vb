@@ -154,7 +154,7 @@ Public Class frmEntTipoProducto
         Me.cboSector.SelectedValue = clsTipProd._DocumentoSector
         cboAlmacen.SelectedValue = clsTipProd._AlmacenID
         ' The image is loaded only for the same styles under which Load shows PictureBox1.
-        If gStyleBoliches1 = PropiedadesGenerales.bole.BoliApoyo Or gStyleBoliches1 = PropiedadesGenerales.bole.Spiderman Then
+        If gStyleBoliches1 = styleBolichesId.BoliApoyo Or gStyleBoliches1 = styleBolichesId.Spiderman Then
             Me.PictureBox1.BackgroundImage = clsTipProd.getImage
         End If
         If gVersionLite = True Then

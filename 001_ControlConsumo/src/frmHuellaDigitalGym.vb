@@ -14,8 +14,8 @@ Partial Public Class frmHuellaDigitalGym
     Dim iCanSaveTmp As String = "0"
 
     Private Sub frmHuellaDigital_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' The test button is shown only on machines where SoyComputadoraToptech is set.
-        If PropiedadesGenerales.SoyComputadoraToptech Then buttest.Visible = True
+        ' The test button is shown only on machines where SoyComputadoraRennelor is set.
+        If PropiedadesGenerales.SoyComputadoraRennelor Then buttest.Visible = True
         ' A setting under five characters is treated as having no reader, so the form closes
         ' before loading images or connecting.
         If My.Settings.SettingPuertoBalanza.Length < 5 Then
