@@ -599,6 +599,21 @@ Public Module PropiedadesGenerales
 
     End Sub
     ''' <summary>
+    ''' Reads how the current configuration rounds cents: 0 none, 1 to half a unit, 2 to the unit.
+    ''' </summary>
+    Public Sub setRedondearDecimales()
+        Dim dt As DataTable = ControlConsumoLib.BD.ConsultaVer("RedondearCentavos", "Configuraciones", "idConfiguracion=" & ControlConsumoLib.VariableGeneral.gConfiguracionID)
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
+            ControlConsumoLib.VariableGeneral.gRedonderCentavosGlocal = ControlConsumoLib.VariableGeneral.NZ(dt.Rows(0).Item(0), 0)
+        End If
+    End Sub
+    ''' <summary>
+    ''' Turns the keyboard entry of the express sale on or off for this session.
+    ''' </summary>
+    Public Sub setVentaExpressTeclado(valor As Boolean)
+        ConfigRennelor.configuration.gVentaExpressTeclado = valor
+    End Sub
+    ''' <summary>
     ''' Busy-waits for dblSecs seconds on the UI thread. Any event handled during DoEvents runs to
     ''' completion before this call returns.
     ''' </summary>

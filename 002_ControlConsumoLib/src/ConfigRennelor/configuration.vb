@@ -82,6 +82,8 @@ Namespace Global.ConfigRennelor
             Meseros = 1
         End Enum
 
+        ' The customers' styles, by the numbers gStyleBoliches1 is compared with elsewhere;
+        ' styles known only by name are numbered from 600.
         Public Enum styleBolichesId
             _Chinatown_ = 600
             _SyraTo_ = 601
