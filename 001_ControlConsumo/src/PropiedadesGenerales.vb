@@ -1,6 +1,5 @@
 Imports System.Text.RegularExpressions
 Imports System.Runtime.InteropServices
-Imports CrystalDecisions
 Imports System.IO
 Imports System.Net
 Imports System.Data.SqlClient

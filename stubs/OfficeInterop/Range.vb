@@ -49,6 +49,12 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
+        Public WriteOnly Property NumberFormat As Object
+            Set(formato As Object)
+                _rango.Style.NumberFormat.Format = CStr(formato)
+            End Set
+        End Property
+
         ''' <summary>Takes the Excel value for centred (-4108); other values leave the alignment as it is.</summary>
         Public WriteOnly Property HorizontalAlignment As Object
             Set(valor As Object)
