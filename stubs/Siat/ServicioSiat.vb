@@ -17,6 +17,10 @@ Namespace Siat
         ' Documents received, by CUF: True while valid, False once voided.
         Private Shared ReadOnly documentos As New Dictionary(Of String, Boolean)
         Private Shared ReadOnly bloqueo As New Object
+        ' CUFDs handed out, significant events registered (number and the CUFD they were issued under) and packages received.
+        Private Shared ReadOnly cufds As New HashSet(Of String)
+        Private Shared ReadOnly eventos As New Dictionary(Of Long, String)
+        Private Shared ReadOnly paquetes As New HashSet(Of String)
 
         ''' <summary>Starts listening on http://127.0.0.1:puerto/ (every path); a second call does nothing.</summary>
         Public Shared Sub Iniciar(puerto As Integer)
@@ -107,7 +111,11 @@ Namespace Siat
                 Case "cufd"
                     If Valor(sol, "cuis") <> Huella("CUIS|" & sistema, 8) Then Return Respuesta(op, "RespuestaCufd", Mensaje(989, "CUIS INVALIDO") & "<transaccion>false</transaccion>")
                     Dim semilla = sistema & "|" & Fecha(Now) & "|" & Guid.NewGuid.ToString
-                    Return Respuesta(op, "RespuestaCufd", "<codigo>" & Convert.ToBase64String(Encoding.ASCII.GetBytes(Huella("CUFD|" & semilla, 24))).TrimEnd("="c) & "</codigo><codigoControl>" & Huella("CTRL|" & semilla, 15) &
+                    Dim cufd = Convert.ToBase64String(Encoding.ASCII.GetBytes(Huella("CUFD|" & semilla, 24))).TrimEnd("="c)
+                    SyncLock bloqueo
+                        cufds.Add(cufd)
+                    End SyncLock
+                    Return Respuesta(op, "RespuestaCufd", "<codigo>" & cufd & "</codigo><codigoControl>" & Huella("CTRL|" & semilla, 15) &
                                      "</codigoControl><direccion>" & Valor(sol, "codigoSucursal") & "</direccion><fechaVigencia>" & Fecha(Now.AddDays(1)) & "</fechaVigencia><transaccion>true</transaccion>")
                 Case "verificarNit"
                     Dim nit = Valor(sol, "nitParaVerificacion")
@@ -115,6 +123,15 @@ Namespace Siat
                     Return Respuesta(op, "RespuestaVerificarNit", If(existe, Mensaje(986, "NIT ACTIVO"), Mensaje(994, "NIT INEXISTENTE")) & "<transaccion>" & existe.ToString.ToLower & "</transaccion>")
                 Case "sincronizarFechaHora"
                     Return Respuesta(op, "RespuestaFechaHora", "<transaccion>true</transaccion><fechaHora>" & Fecha(Now) & "</fechaHora>")
+                Case "registroEventoSignificativo"
+                    Return Respuesta(op, "RespuestaListaEventos", Evento(sol))
+                Case "recepcionPaqueteFactura"
+                    Return Respuesta(op, "RespuestaServicioFacturacion", RecepcionPaquete(sol))
+                Case "validacionRecepcionPaqueteFactura"
+                    SyncLock bloqueo
+                        If paquetes.Contains(Valor(sol, "codigoRecepcion")) Then Return Respuesta(op, "RespuestaServicioFacturacion", "<codigoDescripcion>VALIDADA</codigoDescripcion><codigoEstado>908</codigoEstado><codigoRecepcion>" & Valor(sol, "codigoRecepcion") & "</codigoRecepcion><transaccion>true</transaccion>")
+                    End SyncLock
+                    Return Respuesta(op, "RespuestaServicioFacturacion", "<codigoDescripcion>RECHAZADA</codigoDescripcion><codigoEstado>902</codigoEstado>" & Mensaje(902, "NO EXISTE EL PAQUETE") & "<transaccion>false</transaccion>")
                 Case "recepcionFactura", "recepcionDocumentoAjuste"
                     Return Respuesta(op, "RespuestaServicioFacturacion", Recepcion(sol))
                 Case "verificacionEstadoFactura", "verificacionEstadoDocumentoAjuste"
@@ -139,6 +156,13 @@ Namespace Siat
                         documentos(cuf) = True
                         Return Respuesta(op, "RespuestaServicioFacturacion", "<codigoDescripcion>REVERSION CONFIRMADA</codigoDescripcion><codigoEstado>907</codigoEstado><transaccion>true</transaccion>")
                     End SyncLock
+                Case "sincronizarActividades"
+                    Return Respuesta(op, "RespuestaListaActividades", "<transaccion>true</transaccion>" & Lista("listaActividades", {"codigoCaeb", "descripcion", "tipoActividad"}, {"561000|ACTIVIDADES DE RESTAURANTES|P", "563000|ACTIVIDADES DE SERVICIO DE BEBIDAS|S"}))
+                Case "sincronizarListaLeyendasFactura"
+                    Return Respuesta(op, "RespuestaListaParametricasLeyendas", "<transaccion>true</transaccion>" & Lista("listaLeyendas", {"codigoActividad", "descripcionLeyenda"},
+                        {"561000|Ley N° 453: Tienes derecho a recibir información sobre las características y contenidos de los servicios que utilices.", "561000|Ley N° 453: El proveedor debe brindar atención sin discriminación, con respeto, calidez y cordialidad a los usuarios y consumidores.", "563000|Ley N° 453: Está prohibido importar, distribuir o comercializar productos prohibidos o retirados en el país de origen por atentar a la integridad física y a la salud."}))
+                Case "sincronizarListaProductosServicios"
+                    Return Respuesta(op, "RespuestaListaProductos", "<transaccion>true</transaccion>" & Lista("listaCodigos", {"codigoActividad", "codigoProducto", "descripcionProducto"}, {"561000|99100|SERVICIO DE COMIDAS", "563000|99200|SERVICIO DE BEBIDAS"}))
                 Case Else
                     If op.StartsWith("sincronizar") Then Return Respuesta(op, "RespuestaListaParametricas", Catalogo(op))
                     Throw New InvalidOperationException("Operacion desconocida: " & op)
@@ -179,6 +203,84 @@ Namespace Siat
             Return "<codigoDescripcion>VALIDADA</codigoDescripcion><codigoEstado>908</codigoEstado><codigoRecepcion>" & Guid.NewGuid.ToString & "</codigoRecepcion><transaccion>true</transaccion>"
         End Function
 
+        ''' <summary>
+        ''' Registers a significant event: it must have been issued under a CUFD of this service, be
+        ''' reported under another (the current one), and end after it starts and not in the future.
+        ''' </summary>
+        Private Shared Function Evento(sol As XmlElement) As String
+            Dim inicio = Date.Parse(Valor(sol, "fechaHoraInicioEvento"))
+            Dim fin = Date.Parse(Valor(sol, "fechaHoraFinEvento"))
+            Dim problema As String = ""
+            SyncLock bloqueo
+                If Not cufds.Contains(Valor(sol, "cufdEvento")) Then
+                    problema = "CUFD DEL EVENTO INEXISTENTE"
+                ElseIf Not cufds.Contains(Valor(sol, "cufd")) OrElse Valor(sol, "cufd") = Valor(sol, "cufdEvento") Then
+                    problema = "EL CUFD VIGENTE DEBE SER DISTINTO AL DEL EVENTO"
+                ElseIf fin <= inicio OrElse fin > Now.AddMinutes(1) Then
+                    problema = "FECHAS DEL EVENTO INVALIDAS"
+                End If
+                If problema.Length > 0 Then Return Mensaje(981, problema) & "<transaccion>false</transaccion>"
+                Dim codigo As Long = eventos.Count + 1001
+                eventos(codigo) = Valor(sol, "cufdEvento")
+                Return "<codigoRecepcionEventoSignificativo>" & codigo & "</codigoRecepcionEventoSignificativo><transaccion>true</transaccion>"
+            End SyncLock
+        End Function
+
+        ''' <summary>
+        ''' Takes a contingency package: a tar.gz matching its hash, of a registered event, holding as
+        ''' many invoices as declared, each issued under the event's CUFD by the NIT of the request.
+        ''' </summary>
+        Private Shared Function RecepcionPaquete(sol As XmlElement) As String
+            Dim archivo = Convert.FromBase64String(Valor(sol, "archivo"))
+            Dim problema As String = ""
+            Dim cufs As New List(Of String)
+            Dim cufdEvento As String = Nothing
+            SyncLock bloqueo
+                eventos.TryGetValue(CLng(Val(Valor(sol, "codigoEvento"))), cufdEvento)
+            End SyncLock
+            Using sha = SHA256.Create
+                If String.Concat(sha.ComputeHash(archivo).Select(Function(b) b.ToString("x2"))) <> Valor(sol, "hashArchivo").ToLower Then problema = "EL HASH DEL ARCHIVO NO CORRESPONDE"
+            End Using
+            If problema.Length = 0 AndAlso cufdEvento Is Nothing Then problema = "EVENTO SIGNIFICATIVO NO REGISTRADO"
+            If problema.Length = 0 Then
+                For Each contenido In Tar(archivo)
+                    Dim xml As New XmlDocument
+                    xml.LoadXml(Encoding.UTF8.GetString(contenido).TrimStart(ChrW(&HFEFF)))
+                    Dim cab = xml.DocumentElement.SelectSingleNode("cabecera")
+                    If cab?.SelectSingleNode("cufd")?.InnerText <> cufdEvento Then problema = "FACTURA FUERA DEL EVENTO" : Exit For
+                    If cab.SelectSingleNode("nitEmisor")?.InnerText <> Valor(sol, "nit") Then problema = "EL NIT DEL EMISOR NO CORRESPONDE" : Exit For
+                    cufs.Add(cab.SelectSingleNode("cuf").InnerText)
+                Next
+                If problema.Length = 0 AndAlso cufs.Count.ToString <> Valor(sol, "cantidadFacturas") Then problema = "LA CANTIDAD DE FACTURAS NO CORRESPONDE"
+            End If
+            If problema.Length > 0 Then Return "<codigoDescripcion>RECHAZADA</codigoDescripcion><codigoEstado>902</codigoEstado>" & Mensaje(902, problema) & "<transaccion>false</transaccion>"
+            Dim recepcion = Guid.NewGuid.ToString
+            SyncLock bloqueo
+                For Each cuf In cufs
+                    documentos(cuf) = True
+                Next
+                paquetes.Add(recepcion)
+            End SyncLock
+            Return "<codigoDescripcion>PENDIENTE</codigoDescripcion><codigoEstado>901</codigoEstado><codigoRecepcion>" & recepcion & "</codigoRecepcion><transaccion>true</transaccion>"
+        End Function
+
+        ' The files of a gzipped tar: 512-byte headers (size in octal at 124), data padded to 512.
+        Private Shared Function Tar(archivo As Byte()) As List(Of Byte())
+            Dim datos As Byte()
+            Using gz As New GZipStream(New MemoryStream(archivo), CompressionMode.Decompress), ms As New MemoryStream
+                gz.CopyTo(ms)
+                datos = ms.ToArray
+            End Using
+            Dim archivos As New List(Of Byte())
+            Dim pos As Integer = 0
+            While pos + 512 <= datos.Length AndAlso datos(pos) <> 0
+                Dim tamano = Convert.ToInt64(Encoding.ASCII.GetString(datos, pos + 124, 12).Trim(ChrW(0), " "c), 8)
+                If datos(pos + 156) = AscW("0"c) OrElse datos(pos + 156) = 0 Then archivos.Add(datos.Skip(pos + 512).Take(CInt(tamano)).ToArray)
+                pos += 512 + CInt((tamano + 511) \ 512) * 512
+            End While
+            Return archivos
+        End Function
+
         ' The tax office's catalogues are its own data: a short list for each parametric one.
         Private Shared Function Catalogo(op As String) As String
             Dim filas As String()
@@ -190,7 +292,11 @@ Namespace Siat
                 Case "sincronizarParametricaTipoDocumentoIdentidad" : filas = {"1|CI - CEDULA DE IDENTIDAD", "5|NIT - NUMERO DE IDENTIFICACION TRIBUTARIA"}
                 Case Else : filas = {}
             End Select
-            Return "<transaccion>true</transaccion>" & String.Concat(filas.Select(Function(f) "<listaCodigos><codigoClasificador>" & f.Split("|"c)(0) & "</codigoClasificador><descripcion>" & f.Split("|"c)(1) & "</descripcion></listaCodigos>"))
+            Return "<transaccion>true</transaccion>" & Lista("listaCodigos", {"codigoClasificador", "descripcion"}, filas)
+        End Function
+
+        Private Shared Function Lista(etiqueta As String, campos As String(), filas As String()) As String
+            Return String.Concat(filas.Select(Function(f) "<" & etiqueta & ">" & String.Concat(f.Split("|"c).Select(Function(v, i) "<" & campos(i) & ">" & Escapar(v) & "</" & campos(i) & ">")) & "</" & etiqueta & ">"))
         End Function
     End Class
 End Namespace

@@ -17,6 +17,12 @@ Namespace FactElectCompraVenta
         Function anulacionFactura(request As anulacionFactura) As anulacionFacturaResponse
 
         <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function recepcionPaqueteFactura(request As recepcionPaqueteFactura) As recepcionPaqueteFacturaResponse
+
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function validacionRecepcionPaqueteFactura(request As validacionRecepcionPaqueteFactura) As validacionRecepcionPaqueteFacturaResponse
+
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
         Function verificarComunicacion(request As verificarComunicacion) As verificarComunicacionResponse
 
     End Interface
@@ -53,6 +59,30 @@ Namespace FactElectCompraVenta
 
     <MessageContract(WrapperName:="anulacionFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
     Public Class anulacionFacturaResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
+        Public RespuestaServicioFacturacion As respuestaRecepcion
+    End Class
+
+    <MessageContract(WrapperName:="recepcionPaqueteFactura", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class recepcionPaqueteFactura
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("SolicitudServicioRecepcionPaquete", Form:=XmlSchemaForm.Unqualified)>
+        Public SolicitudServicioRecepcionPaquete As solicitudRecepcionPaquete
+    End Class
+
+    <MessageContract(WrapperName:="recepcionPaqueteFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class recepcionPaqueteFacturaResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
+        Public RespuestaServicioFacturacion As respuestaRecepcion
+    End Class
+
+    <MessageContract(WrapperName:="validacionRecepcionPaqueteFactura", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class validacionRecepcionPaqueteFactura
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("SolicitudServicioValidacionRecepcionPaquete", Form:=XmlSchemaForm.Unqualified)>
+        Public SolicitudServicioValidacionRecepcionPaquete As solicitudValidacionRecepcion
+    End Class
+
+    <MessageContract(WrapperName:="validacionRecepcionPaqueteFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class validacionRecepcionPaqueteFacturaResponse
         <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
         Public RespuestaServicioFacturacion As respuestaRecepcion
     End Class
@@ -103,6 +133,26 @@ Namespace FactElectCompraVenta
             Dim inValue As New anulacionFactura()
             inValue.SolicitudServicioAnulacionFactura = SolicitudServicioAnulacionFactura
             Return CType(Me, ServicioFacturacion).anulacionFactura(inValue).RespuestaServicioFacturacion
+        End Function
+
+        Private Function ServicioFacturacion_recepcionPaqueteFactura(request As recepcionPaqueteFactura) As recepcionPaqueteFacturaResponse Implements ServicioFacturacion.recepcionPaqueteFactura
+            Return MyBase.Channel.recepcionPaqueteFactura(request)
+        End Function
+
+        Public Function recepcionPaqueteFactura(SolicitudServicioRecepcionPaquete As solicitudRecepcionPaquete) As respuestaRecepcion
+            Dim inValue As New recepcionPaqueteFactura()
+            inValue.SolicitudServicioRecepcionPaquete = SolicitudServicioRecepcionPaquete
+            Return CType(Me, ServicioFacturacion).recepcionPaqueteFactura(inValue).RespuestaServicioFacturacion
+        End Function
+
+        Private Function ServicioFacturacion_validacionRecepcionPaqueteFactura(request As validacionRecepcionPaqueteFactura) As validacionRecepcionPaqueteFacturaResponse Implements ServicioFacturacion.validacionRecepcionPaqueteFactura
+            Return MyBase.Channel.validacionRecepcionPaqueteFactura(request)
+        End Function
+
+        Public Function validacionRecepcionPaqueteFactura(SolicitudServicioValidacionRecepcionPaquete As solicitudValidacionRecepcion) As respuestaRecepcion
+            Dim inValue As New validacionRecepcionPaqueteFactura()
+            inValue.SolicitudServicioValidacionRecepcionPaquete = SolicitudServicioValidacionRecepcionPaquete
+            Return CType(Me, ServicioFacturacion).validacionRecepcionPaqueteFactura(inValue).RespuestaServicioFacturacion
         End Function
 
         Private Function ServicioFacturacion_verificarComunicacion(request As verificarComunicacion) As verificarComunicacionResponse Implements ServicioFacturacion.verificarComunicacion

@@ -107,4 +107,42 @@ Public Class clsFactElecSectorCompraVenta
             Return False
         End Try
     End Function
+
+    ''' <summary>Sends a contingency package (tar.gz of invoice XMLs) of the registered event codigoEvento.</summary>
+    Public Function RecepcionPaquete(cufd As String, cuis As String, tipoFacturaDocumento As Integer, docSector As Integer, archivo() As Byte, cafc As String,
+                                     cantidadFacturas As Integer, codigoEvento As Long, ByRef codigoRecepcion As String, ByRef err As String) As Boolean
+        Try
+            Dim sol = Solicitud(Of solicitudRecepcionPaquete)(2, cufd, cuis, tipoFacturaDocumento, docSector)
+            sol.archivo = archivo
+            sol.hashArchivo = New ctlFacturaElectronicaAlgoritmo().getAlgoritmoHashSHA256(archivo)
+            sol.fechaEnvio = Now.ToString("yyyy-MM-ddTHH:mm:ss.fff")
+            sol.cafc = If(String.IsNullOrEmpty(cafc), Nothing, cafc)
+            sol.cantidadFacturas = cantidadFacturas
+            sol.codigoEvento = codigoEvento
+            Dim cli = Cliente()
+            Dim resp As respuestaRecepcion = cfg.Llamar(cli.InnerChannel, Function() cli.recepcionPaqueteFactura(sol))
+            err = Mensajes(resp)
+            If Not resp.transaccion Then Return False
+            codigoRecepcion = resp.codigoRecepcion
+            Return True
+        Catch ex As Exception
+            err = ex.Message
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>True when the tax office has validated every invoice of the package codigoRecepcion.</summary>
+    Public Function ValidacionPaquete(cufd As String, cuis As String, tipoFacturaDocumento As Integer, docSector As Integer, codigoRecepcion As String, ByRef err As String) As Boolean
+        Try
+            Dim sol = Solicitud(Of solicitudValidacionRecepcion)(2, cufd, cuis, tipoFacturaDocumento, docSector)
+            sol.codigoRecepcion = codigoRecepcion
+            Dim cli = Cliente()
+            Dim resp As respuestaRecepcion = cfg.Llamar(cli.InnerChannel, Function() cli.validacionRecepcionPaqueteFactura(sol))
+            err = Mensajes(resp)
+            Return resp.transaccion AndAlso resp.codigoEstado = 908
+        Catch ex As Exception
+            err = ex.Message
+            Return False
+        End Try
+    End Function
 End Class

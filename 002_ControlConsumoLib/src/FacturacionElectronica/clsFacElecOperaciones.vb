@@ -1,0 +1,35 @@
+Imports ControlConsumoLib.FactElectCodigos
+
+''' <summary>The tax office's operations service: registration of a significant event (a contingency).</summary>
+Public Class clsFacElecOperaciones
+    Private ReadOnly cfg As New clsFactElecConfig
+    Private ReadOnly codigoAmbiente As Integer
+
+    Public Sub New(codigoAmbiente As Integer)
+        Me.codigoAmbiente = codigoAmbiente
+    End Sub
+
+    ''' <summary>
+    ''' Registers the event (motive, the CUFD it was issued under, its start and end) while cufd is
+    ''' the current one; codigoRecepcion returns the tax office's number of the event.
+    ''' </summary>
+    Public Function RegistroEventoSignificativo(ByRef mensaje As String, codigoMotivo As Integer, cuis As String, cufd As String, cufdEvento As String,
+                                                inicio As Date, fin As Date, descripcion As String, ByRef codigoRecepcion As Long) As Boolean
+        Try
+            Dim sol As New solicitudEventoSignificativo With {.codigoAmbiente = codigoAmbiente, .codigoMotivoEvento = codigoMotivo, .codigoPuntoVenta = cfg.CodigoPuntoVenta,
+                .codigoPuntoVentaSpecified = True, .codigoSistema = cfg.CodigoSistema, .codigoSucursal = cfg.codigoSucursal, .cufd = cufd, .cufdEvento = cufdEvento, .cuis = cuis,
+                .descripcion = descripcion, .fechaHoraInicioEvento = inicio, .fechaHoraFinEvento = fin, .nit = cfg.NIT}
+            Dim cli As New ServicioFacturacionOperacionesClient(cfg.Enlace, cfg.Direccion("FacturacionOperaciones"))
+            Dim resp As respuestaListaEventos = cfg.Llamar(cli.InnerChannel, Function() cli.registroEventoSignificativo(sol))
+            If resp.transaccion Then
+                codigoRecepcion = resp.codigoRecepcionEventoSignificativo
+                Return True
+            End If
+            If resp.mensajesList IsNot Nothing Then mensaje = String.Join(vbCrLf, resp.mensajesList.Select(Function(m) m.descripcion))
+            Return False
+        Catch ex As Exception
+            mensaje = ex.Message
+            Return False
+        End Try
+    End Function
+End Class
