@@ -20,6 +20,7 @@ Namespace Siat
         ' CUFDs handed out, significant events registered (number and the CUFD they were issued under) and packages received.
         Private Shared ReadOnly cufds As New HashSet(Of String)
         Private Shared ReadOnly eventos As New Dictionary(Of Long, String)
+        Private Shared ReadOnly detalleEventos As New Dictionary(Of Long, String)
         Private Shared ReadOnly paquetes As New HashSet(Of String)
 
         ''' <summary>Starts listening on http://127.0.0.1:puerto/ (every path); a second call does nothing.</summary>
@@ -125,6 +126,13 @@ Namespace Siat
                     Return Respuesta(op, "RespuestaFechaHora", "<transaccion>true</transaccion><fechaHora>" & Fecha(Now) & "</fechaHora>")
                 Case "registroEventoSignificativo"
                     Return Respuesta(op, "RespuestaListaEventos", Evento(sol))
+                Case "consultaEventoSignificativo"
+                    Dim dia = Date.Parse(Valor(sol, "fechaEvento")).Date
+                    SyncLock bloqueo
+                        Dim filas = detalleEventos.Where(Function(ev) ev.Value.StartsWith(Valor(sol, "nit") & "|") AndAlso Date.Parse(ev.Value.Split("|"c)(4)).Date = dia).
+                            Select(Function(ev) ev.Value.Split("|"c)(1) & "|" & ev.Key & "|" & String.Join("|", ev.Value.Split("|"c).Skip(2))).ToArray
+                        Return Respuesta(op, "RespuestaListaEventos", Lista("listaCodigos", {"codigoEvento", "codigoRecepcionEventoSignificativo", "descripcion", "fechaFin", "fechaInicio"}, filas) & "<transaccion>true</transaccion>")
+                    End SyncLock
                 Case "recepcionPaqueteFactura"
                     Return Respuesta(op, "RespuestaServicioFacturacion", RecepcionPaquete(sol))
                 Case "validacionRecepcionPaqueteFactura"
@@ -222,6 +230,7 @@ Namespace Siat
                 If problema.Length > 0 Then Return Mensaje(981, problema) & "<transaccion>false</transaccion>"
                 Dim codigo As Long = eventos.Count + 1001
                 eventos(codigo) = Valor(sol, "cufdEvento")
+                detalleEventos(codigo) = Valor(sol, "nit") & "|" & Valor(sol, "codigoMotivoEvento") & "|" & Valor(sol, "descripcion") & "|" & Fecha(fin) & "|" & Fecha(inicio)
                 Return "<codigoRecepcionEventoSignificativo>" & codigo & "</codigoRecepcionEventoSignificativo><transaccion>true</transaccion>"
             End SyncLock
         End Function

@@ -10,6 +10,9 @@ Namespace FactElectCodigos
         <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
         Function registroEventoSignificativo(request As registroEventoSignificativo) As registroEventoSignificativoResponse
 
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function consultaEventoSignificativo(request As consultaEventoSignificativo) As consultaEventoSignificativoResponse
+
     End Interface
 
     <MessageContract(WrapperName:="registroEventoSignificativo", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
@@ -20,6 +23,18 @@ Namespace FactElectCodigos
 
     <MessageContract(WrapperName:="registroEventoSignificativoResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
     Public Class registroEventoSignificativoResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaListaEventos", Form:=XmlSchemaForm.Unqualified)>
+        Public RespuestaListaEventos As respuestaListaEventos
+    End Class
+
+    <MessageContract(WrapperName:="consultaEventoSignificativo", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class consultaEventoSignificativo
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("SolicitudConsultaEvento", Form:=XmlSchemaForm.Unqualified)>
+        Public SolicitudConsultaEvento As solicitudConsultaEvento
+    End Class
+
+    <MessageContract(WrapperName:="consultaEventoSignificativoResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class consultaEventoSignificativoResponse
         <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaListaEventos", Form:=XmlSchemaForm.Unqualified)>
         Public RespuestaListaEventos As respuestaListaEventos
     End Class
@@ -40,6 +55,16 @@ Namespace FactElectCodigos
             Dim inValue As New registroEventoSignificativo()
             inValue.SolicitudEventoSignificativo = SolicitudEventoSignificativo
             Return CType(Me, ServicioFacturacionOperaciones).registroEventoSignificativo(inValue).RespuestaListaEventos
+        End Function
+
+        Private Function ServicioFacturacionOperaciones_consultaEventoSignificativo(request As consultaEventoSignificativo) As consultaEventoSignificativoResponse Implements ServicioFacturacionOperaciones.consultaEventoSignificativo
+            Return MyBase.Channel.consultaEventoSignificativo(request)
+        End Function
+
+        Public Function consultaEventoSignificativo(SolicitudConsultaEvento As solicitudConsultaEvento) As respuestaListaEventos
+            Dim inValue As New consultaEventoSignificativo()
+            inValue.SolicitudConsultaEvento = SolicitudConsultaEvento
+            Return CType(Me, ServicioFacturacionOperaciones).consultaEventoSignificativo(inValue).RespuestaListaEventos
         End Function
 
     End Class

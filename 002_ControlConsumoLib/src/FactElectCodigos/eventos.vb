@@ -35,15 +35,53 @@ Namespace FactElectCodigos
     End Class
 
     <Serializable, DesignerCategory("code"), XmlType([Namespace]:="https://siat.impuestos.gob.bo/")>
+    Public Partial Class solicitudConsultaEvento
+        <XmlElement("codigoAmbiente", Form:=XmlSchemaForm.Unqualified, Order:=0)>
+        Public Property codigoAmbiente As Integer
+        <XmlElement("codigoPuntoVenta", Form:=XmlSchemaForm.Unqualified, Order:=1)>
+        Public Property codigoPuntoVenta As Integer
+        <XmlIgnore>
+        Public Property codigoPuntoVentaSpecified As Boolean
+        <XmlElement("codigoSistema", Form:=XmlSchemaForm.Unqualified, Order:=2)>
+        Public Property codigoSistema As String
+        <XmlElement("codigoSucursal", Form:=XmlSchemaForm.Unqualified, Order:=3)>
+        Public Property codigoSucursal As Integer
+        <XmlElement("cufd", Form:=XmlSchemaForm.Unqualified, Order:=4)>
+        Public Property cufd As String
+        <XmlElement("cuis", Form:=XmlSchemaForm.Unqualified, Order:=5)>
+        Public Property cuis As String
+        <XmlElement("fechaEvento", Form:=XmlSchemaForm.Unqualified, Order:=6)>
+        Public Property fechaEvento As Date
+        <XmlElement("nit", Form:=XmlSchemaForm.Unqualified, Order:=7)>
+        Public Property nit As Long
+    End Class
+
+    <Serializable, DesignerCategory("code"), XmlType([Namespace]:="https://siat.impuestos.gob.bo/")>
+    Public Partial Class eventosDto
+        <XmlElement("codigoEvento", Form:=XmlSchemaForm.Unqualified, Order:=0)>
+        Public Property codigoEvento As Integer
+        <XmlElement("codigoRecepcionEventoSignificativo", Form:=XmlSchemaForm.Unqualified, Order:=1)>
+        Public Property codigoRecepcionEventoSignificativo As Long
+        <XmlElement("descripcion", Form:=XmlSchemaForm.Unqualified, Order:=2)>
+        Public Property descripcion As String
+        <XmlElement("fechaFin", Form:=XmlSchemaForm.Unqualified, Order:=3)>
+        Public Property fechaFin As Date
+        <XmlElement("fechaInicio", Form:=XmlSchemaForm.Unqualified, Order:=4)>
+        Public Property fechaInicio As Date
+    End Class
+
+    <Serializable, DesignerCategory("code"), XmlType([Namespace]:="https://siat.impuestos.gob.bo/")>
     Public Partial Class respuestaListaEventos
         Inherits modelDto
         <XmlElement("codigoRecepcionEventoSignificativo", Form:=XmlSchemaForm.Unqualified, Order:=0)>
         Public Property codigoRecepcionEventoSignificativo As Long
         <XmlIgnore>
         Public Property codigoRecepcionEventoSignificativoSpecified As Boolean
-        <XmlElement("mensajesList", Form:=XmlSchemaForm.Unqualified, IsNullable:=True, Order:=1)>
+        <XmlElement("listaCodigos", Form:=XmlSchemaForm.Unqualified, IsNullable:=True, Order:=1)>
+        Public Property listaCodigos As eventosDto()
+        <XmlElement("mensajesList", Form:=XmlSchemaForm.Unqualified, IsNullable:=True, Order:=2)>
         Public Property mensajesList As mensajeServicio()
-        <XmlElement("transaccion", Form:=XmlSchemaForm.Unqualified, Order:=2)>
+        <XmlElement("transaccion", Form:=XmlSchemaForm.Unqualified, Order:=3)>
         Public Property transaccion As Boolean
     End Class
 

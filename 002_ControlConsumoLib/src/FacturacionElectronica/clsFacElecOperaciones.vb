@@ -32,4 +32,28 @@ Public Class clsFacElecOperaciones
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' Looks among the events the tax office holds for the day of inicio for the one of this motive
+    ''' that started at inicio, and stores its number and end in the contingency.
+    ''' </summary>
+    Public Function consultaEventoSignificativo1(ByRef mensaje As String, codigoMotivo As Integer, cuis As String, cufd As String, inicio As Date, contingenciaID As Integer) As Boolean
+        Try
+            Dim sol As New solicitudConsultaEvento With {.codigoAmbiente = codigoAmbiente, .codigoPuntoVenta = cfg.CodigoPuntoVenta, .codigoPuntoVentaSpecified = True,
+                .codigoSistema = cfg.CodigoSistema, .codigoSucursal = cfg.codigoSucursal, .cufd = cufd, .cuis = cuis, .fechaEvento = inicio, .nit = cfg.NIT}
+            Dim cli As New ServicioFacturacionOperacionesClient(cfg.Enlace, cfg.Direccion("FacturacionOperaciones"))
+            Dim resp As respuestaListaEventos = cfg.Llamar(cli.InnerChannel, Function() cli.consultaEventoSignificativo(sol))
+            Dim evento = If(resp.listaCodigos, {}).FirstOrDefault(Function(ev) ev.codigoEvento = codigoMotivo AndAlso Math.Abs((ev.fechaInicio - inicio).TotalSeconds) < 1)
+            If evento Is Nothing Then
+                mensaje = "Impuestos no tiene registrado el evento"
+                Return False
+            End If
+            BD.ConsultWithOutAlerts("update FactElectFueraLinea set CodigoRecepcionEvento = @codigo, Final = @fin where FactElectFueraLineaID = @id",
+                                    New Dictionary(Of String, Object) From {{"codigo", evento.codigoRecepcionEventoSignificativo.ToString}, {"fin", evento.fechaFin}, {"id", contingenciaID}})
+            Return True
+        Catch ex As Exception
+            mensaje = ex.Message
+            Return False
+        End Try
+    End Function
 End Class
