@@ -1,0 +1,3 @@
+''' <summary>Imported by a form; the form uses none of its members.</summary>
+Public Class clsDeliveryRestomenu
+End Class
