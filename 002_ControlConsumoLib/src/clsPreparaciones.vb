@@ -21,6 +21,8 @@ Public Class clsPreparaciones
         Dim p = Parametros("@c", _cantidad, "@co", _Concepto, "@pp", _ParaProductoID, "@pc", _ParaCategoriaID, "@d", If(_PuedeDisminuir, 1, 0), "@id", _PreparacionID)
         If _PreparacionID = 0 Then
             BD.ConsultaInsertar3("@c,@co,@pp,@pc,@d", "Preparaciones(Cantidad,Concepto,ParaProductoID,ParaCategoriaID,PuedeDisminuir)", _PreparacionID, "", p)
+            ' The row's own id is its PreparacionID, the key the options and reports join on.
+            BD.ConsultWithOutAlerts("UPDATE Preparaciones SET PreparacionID=id WHERE id=@id", Parametros("@id", _PreparacionID))
         Else
             BD.ConsultWithOutAlerts("UPDATE Preparaciones SET Cantidad=@c,Concepto=@co,ParaProductoID=@pp,ParaCategoriaID=@pc,PuedeDisminuir=@d WHERE PreparacionID=@id", p)
         End If

@@ -76,7 +76,7 @@ Public Class clsProductos
     End Function
 
     ''' <summary>Inserts the product when _ID is 0, else updates it; returns the id, 0 on failure.</summary>
-    Public Function Guardar() As Integer
+    Public Function Guardar(Optional db As BD_SQL = Nothing) As Integer
         Dim p As New Dictionary(Of String, Object)
         Dim v As Object() = Valores()
         For i As Integer = 0 To Columnas.Length - 1
@@ -85,7 +85,9 @@ Public Class clsProductos
         p("@id") = _ID
         If _ID = 0 Then
             Dim err As String = ""
-            BD.ConsultaInsertar3(String.Join(",", Columnas.Select(Function(c, i) "@p" & i)), "Productos(" & String.Join(",", Columnas) & ")", _ID, err, p)
+            Dim valores As String = String.Join(",", Columnas.Select(Function(c, i) "@p" & i))
+            Dim tabla As String = "Productos(" & String.Join(",", Columnas) & ")"
+            If db Is Nothing Then BD.ConsultaInsertar3(valores, tabla, _ID, err, p) Else db.ConsultaInsertar3(valores, tabla, _ID, err, p)
         Else
             BD.ConsultWithOutAlerts("UPDATE Productos SET " & String.Join(",", Columnas.Select(Function(c, i) c & "=@p" & i)) & " WHERE ID=@id", p)
         End If

@@ -63,7 +63,7 @@ Public Class ctlProductos
         clsProd.llenarclase()
     End Sub
     ''' <summary>Loads the product set with SetProductoID (its category too).</summary>
-    Public Sub cargarDatosCombo(tipoEnvio As String)
+    Public Sub cargarDatosCombo(Optional tipoEnvio As String = "")
         clsProd.llenarclase()
         clsTipo._TipoProductoID = clsProd._TipoProductoID
         clsTipo.llenarclase()
@@ -123,6 +123,13 @@ Public Class ctlProductos
         Return clsProd.Guardar() > 0
     End Function
 
+    ''' <summary>Copies the product with this id into another branch's database.</summary>
+    Public Sub SaveDesdeTraspaso(productoID As Integer, db As BD_SQL)
+        Dim copia As New clsProductos With {._ID = productoID}
+        If Not copia.llenarclase() Then Exit Sub
+        copia._ID = 0
+        copia.Guardar(db)
+    End Sub
     Public Function Delete() As Boolean
         Return BD.ConsultaEliminar("Productos", "ID=" & clsProd._ID) > 0
     End Function
@@ -180,8 +187,10 @@ Public Class ctlProductos
         esPorPeso = clsProd._esPorPeso
         Return clsProd._ID
     End Function
-    Public Function ToReturnIdbyName(nombre As String) As Integer
-        Dim dt As DataTable = BD.ConsultaVer("SELECT ID FROM Productos WHERE Nombre=@n AND COALESCE(borrado,0)=0", Parametros("@n", nombre))
+    ''' <summary>Loads the id of the product with that name (in another branch's database when db is given); 0 when none.</summary>
+    Public Function ToReturnIdbyName(nombre As String, Optional db As BD_SQL = Nothing) As Integer
+        Const sql As String = "SELECT ID FROM Productos WHERE Nombre=@n AND COALESCE(borrado,0)=0"
+        Dim dt As DataTable = If(db Is Nothing, BD.ConsultaVer(sql, Parametros("@n", nombre)), db.ConsultaVer(sql, Parametros("@n", nombre)))
         If dt.Rows.Count = 0 Then Return 0
         clsProd._ID = dt.Rows(0)(0)
         Return clsProd._ID

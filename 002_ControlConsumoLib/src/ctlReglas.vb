@@ -6,7 +6,7 @@ Public Class ctlReglas
         ReglaID = id
     End Sub
     Public Sub GuardarReglas(dia As Integer, horaIni As Date, horaFin As Date, productoID As Integer, habilitado As Boolean)
-        Dim p = Parametros("@d", dia, "@i", horaIni.TimeOfDay, "@f", horaFin.TimeOfDay, "@p", productoID, "@h", If(habilitado, 1, 0), "@id", ReglaID)
+        Dim p = Parametros("@d", dia, "@i", horaIni, "@f", horaFin, "@p", productoID, "@h", If(habilitado, 1, 0), "@id", ReglaID)
         If ReglaID = 0 Then
             BD.ConsultaInsertar3("@d,@i,@f,@p,@h", "REGLAS(Dia,HoraIni,HoraFIn,productoID,Habilitado)", ReglaID, "", p)
         Else
@@ -21,7 +21,7 @@ Public Class ctlReglas
     End Function
     ''' <summary>The product whose enabled rule covers this weekday and hour, 0 when none does.</summary>
     Public Function GetproductoVigenteEnEstehorario() As Integer
-        Dim dt As DataTable = BD.ConsultaVer("SELECT productoID FROM REGLAS WHERE Habilitado=1 AND Dia=@d AND @h BETWEEN HoraIni AND HoraFIn ORDER BY ReglaID", Parametros("@d", Weekday(Now), "@h", Now.TimeOfDay))
+        Dim dt As DataTable = BD.ConsultaVer("SELECT productoID FROM REGLAS WHERE Habilitado=1 AND Dia=@d AND CAST(@h AS TIME) BETWEEN CAST(HoraIni AS TIME) AND CAST(HoraFIn AS TIME) ORDER BY ReglaID", Parametros("@d", Weekday(Now), "@h", Now))
         Return If(dt.Rows.Count = 0, 0, CInt(dt.Rows(0)(0)))
     End Function
     Public Function devolverDias() As DataTable
