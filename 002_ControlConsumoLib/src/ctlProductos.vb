@@ -2,7 +2,6 @@ Public Class ctlProductos
     Private ReadOnly clsProd As New clsProductos
     Private ReadOnly clsTipo As New clsTiposProductos
     Private ReadOnly clsFam As New clsFamilia
-    Private ParaLlevarID As Integer
 
     Public Sub SetProductoID(id As Integer)
         clsProd._ID = id
@@ -44,9 +43,6 @@ Public Class ctlProductos
     Public Function GetTipoProductoAlmacenID() As Integer
         Return clsTipo._AlmacenID
     End Function
-    Public Sub SetParaLlevarID(id As Integer)
-        ParaLlevarID = id
-    End Sub
 
     Public Function LlenarClase() As clsProductos
         clsProd.llenarclase()
@@ -398,4 +394,189 @@ Public Class ctlProductos
     Public Function devolverFamiliaPorDescripcion() As DataTable
         Return BD.ConsultaVer("FamiliaID,Descripcion", "Familias", "", "Descripcion")
     End Function
+    ''' <summary>The package data of the product: sessions/units it gives and the days it lasts (both 0 when it is no package).</summary>
+    Public Sub EsPaquete(ByRef cantidadPaquete As Integer, ByRef diasUtiles As Integer)
+        Dim dt As DataTable = BD.ConsultaVer("SELECT CantidadPaquete, DiasUtiles FROM Productos WHERE ID=@id", Parametros("@id", clsProd._ID))
+        If dt.Rows.Count = 0 Then Exit Sub
+        cantidadPaquete = CInt(VariableGeneral.NZ(dt.Rows(0)(0), 0))
+        diasUtiles = CInt(VariableGeneral.NZ(dt.Rows(0)(1), 0))
+    End Sub
+    Public Sub EsProductoPorPeso(productoID As Integer, ByRef porPeso As Boolean)
+        porPeso = BD.ConsultaVer("SELECT ID FROM Productos WHERE ID=@id AND esPorPeso=1", Parametros("@id", productoID)).Rows.Count > 0
+    End Sub
+    Public Sub DevolverPrecioUnit(productoID As Integer, ByRef precio As Double)
+        Dim dt As DataTable = BD.ConsultaVer("SELECT Precio FROM Productos WHERE ID=@id", Parametros("@id", productoID))
+        precio = If(dt.Rows.Count = 0, 0, CDbl(VariableGeneral.NZ(dt.Rows(0)(0), 0)))
+    End Sub
+    Public Sub DevolverCostoCantidad(ByRef costo As Double, ByRef cantidad As Double)
+        Dim dt As DataTable = BD.ConsultaVer("SELECT Costo, (" & devolverStocksXXX() & ") FROM Productos WHERE ID=@id", Parametros("@id", clsProd._ID))
+        If dt.Rows.Count = 0 Then Exit Sub
+        costo = VariableGeneral.NZ(dt.Rows(0)(0), 0)
+        cantidad = VariableGeneral.NZ(dt.Rows(0)(1), 0)
+    End Sub
+    ''' <summary>The unit cost after producing cantidad units at costo each: the weighted average with what the warehouse holds.</summary>
+    Public Sub ModificarCostoProduccion(cantidad As Double, costo As Double, almacenID As Integer)
+        Dim stock As String = "COALESCE(Stock" & almacenID & ",0)"
+        BD.ConsultWithOutAlerts("UPDATE Productos SET Costo=CASE WHEN " & stock & "+@c<=0 THEN @k ELSE (" & stock & "*COALESCE(Costo,0)+@c*@k)/(" & stock & "+@c) END WHERE ID=@id",
+                                Parametros("@c", cantidad, "@k", costo, "@id", clsProd._ID))
+    End Sub
+    ''' <summary>Adds cantidad (negative takes out) to the stock of the product in the warehouse.</summary>
+    Public Sub modificarStock(cantidad As Double, productoID As Integer, detalleID As Integer, preprocesamientoDeID As Integer, almacenID As Integer, db As BD_SQL)
+        If productoID > 0 Then clsProd._ID = productoID
+        anhadirStockProducto(cantidad, almacenID)
+    End Sub
+    ''' <summary>Creates an enabled product with that name (no category, price 0).</summary>
+    Public Sub crearProducto(nombre As String)
+        clsProd._ID = 0
+        clsProd._Nombre = nombre
+        clsProd._codigo = proximoCodigo().ToString
+        clsProd._Habilitado = True
+        clsProd.Guardar()
+    End Sub
+    Public Function DevolverCodigoPYXNombre(nombre As String) As String
+        Dim dt As DataTable = BD.ConsultaVer("SELECT CodigoPY FROM Productos WHERE UPPER(Nombre)=UPPER(@n) AND COALESCE(borrado,0)=0", Parametros("@n", nombre))
+        Return If(dt.Rows.Count = 0, "", VariableGeneral.NZ(dt.Rows(0)(0), "").ToString)
+    End Function
+    ''' <summary>The product as the delivery platform names it (its code there or its own name).</summary>
+    Public Function ToReturnIdbyNameDelivery(nombre As String) As Integer
+        Dim dt As DataTable = BD.ConsultaVer("SELECT ID FROM Productos WHERE (UPPER(Nombre)=UPPER(@n) OR CodigoPY=@n) AND COALESCE(borrado,0)=0", Parametros("@n", nombre))
+        Return If(dt.Rows.Count = 0, 0, CInt(dt.Rows(0)(0)))
+    End Function
+    ''' <summary>The product with the platform's SKU or, failing that, the given name.</summary>
+    Public Function ToReturnIdbySKUpedidosYa(sku As String, nombre As Object) As Integer
+        Dim dt As DataTable = BD.ConsultaVer("SELECT ID FROM Productos WHERE (CodigoPY=@s OR Nombre=@n) AND COALESCE(borrado,0)=0 ORDER BY CASE WHEN CodigoPY=@s THEN 0 ELSE 1 END", Parametros("@s", sku, "@n", VariableGeneral.NZ(nombre, "").ToString))
+        Return If(dt.Rows.Count = 0, 0, CInt(dt.Rows(0)(0)))
+    End Function
+    ''' <summary>The stock and price shown over a product name in the order window.</summary>
+    Public Function toReturnToolTipStock(nombre As String, paraLlevar As Boolean) As String
+        Dim dt As DataTable = BD.ConsultaVer("SELECT Precio, (" & devolverStocksXXX() & ") FROM Productos WHERE Nombre=@n AND COALESCE(borrado,0)=0", Parametros("@n", nombre))
+        If dt.Rows.Count = 0 Then Return ""
+        Return nombre & " - Stock: " & CDbl(VariableGeneral.NZ(dt.Rows(0)(1), 0)).ToString("0.##") & " - Precio: " & CDbl(VariableGeneral.NZ(dt.Rows(0)(0), 0)).ToString("0.00")
+    End Function
+    Public Function toReturnToolTipCodigo(nombre As String) As String
+        Dim dt As DataTable = BD.ConsultaVer("SELECT Codigo FROM Productos WHERE Nombre=@n AND COALESCE(borrado,0)=0", Parametros("@n", nombre))
+        Return If(dt.Rows.Count = 0, "", nombre & " - Codigo: " & VariableGeneral.NZ(dt.Rows(0)(0), "").ToString)
+    End Function
+    ''' <summary>Description, stock, price, cost, presentation and gross cost of the product, as the purchase line shows them.</summary>
+    Public Sub devolverDetalleProductos(ByRef descripcion As String, ByRef stock As String, ByRef precio As String, ByRef costo As String, ByRef presentacion As String, ByRef costoBruto As String)
+        If Not clsProd.llenarclase() Then Exit Sub
+        descripcion = clsProd._Descripcion
+        stock = VariableGeneral.NZ(BD.ConsultaVer("SELECT (" & devolverStocksXXX() & ") FROM Productos WHERE ID=@id", Parametros("@id", clsProd._ID)).Rows(0)(0), 0).ToString
+        precio = clsProd._Precio.ToString
+        costo = clsProd._Costo.ToString
+        presentacion = clsProd._Presentacion
+        costoBruto = clsProd._CostoBruto.ToString
+    End Sub
+    Public Function ToReturnObservaciones() As String
+        Dim dt As DataTable = BD.ConsultaVer("SELECT Descripcion FROM Productos WHERE ID=@id", Parametros("@id", clsProd._ID))
+        Return If(dt.Rows.Count = 0, "", VariableGeneral.NZ(dt.Rows(0)(0), "").ToString)
+    End Function
+    Public Function DevolverNombreXcodigo(codigo As String) As String
+        Dim dt As DataTable = BD.ConsultaVer("SELECT Nombre FROM Productos WHERE Codigo=@c AND COALESCE(borrado,0)=0", Parametros("@c", codigo))
+        Return If(dt.Rows.Count = 0, "", VariableGeneral.NZ(dt.Rows(0)(0), "").ToString)
+    End Function
+    Public Function devolverTipoProductoPorCodigo(codigo As String) As Integer
+        Dim dt As DataTable = BD.ConsultaVer("SELECT TipoProductoID FROM TiposProductos WHERE Codigo=@c", Parametros("@c", codigo))
+        Return If(dt.Rows.Count = 0, 0, CInt(dt.Rows(0)(0)))
+    End Function
+    Public Function ToReturnProductosByTipo1(tipoProductoID As Integer) As DataTable
+        Return BD.ConsultaVer("SELECT ID,Nombre,Precio,Codigo FROM Productos WHERE COALESCE(borrado,0)=0 AND TipoProductoID=@t ORDER BY Orden,Nombre", Parametros("@t", tipoProductoID))
+    End Function
+
+    Private Const CategoriasVenta As String = "SELECT TiposProductos.TipoProductoID, TiposProductos.Descripcion, TiposProductos.Imagen FROM TiposProductos WHERE EXISTS (SELECT 1 FROM Productos WHERE Productos.TipoProductoID=TiposProductos.TipoProductoID AND Productos.Habilitado=1 AND COALESCE(Productos.borrado,0)=0)"
+    ''' <summary>The categories with products for sale offered at the table (its room's categories when the room lists some), of a family and a user type.</summary>
+    Public Function devolverTiposProductosQtenganProductos(mesaID As Integer, familiaID As Object, tipoUsuarioID As Integer) As DataTable
+        Dim familia As Integer = If(IsNumeric(familiaID), CInt(familiaID), 0)
+        Return BD.ConsultaVer(CategoriasVenta & FiltroSalon & If(familia > 0, " AND TiposProductos.FamiliaID=@f", "") &
+            " AND (COALESCE(TiposProductos.TipoUsuarioId,0)=0 OR TiposProductos.TipoUsuarioId=@u) ORDER BY TiposProductos.Orden, TiposProductos.Descripcion", Parametros("@m", mesaID, "@f", familia, "@u", tipoUsuarioID))
+    End Function
+    Private Const FiltroSalon As String = " AND (NOT EXISTS (SELECT 1 FROM Categorias_Salones INNER JOIN Mesas ON Mesas.SalonID=Categorias_Salones.SalonID WHERE Mesas.ID=@m)" &
+        " OR TiposProductos.TipoProductoID IN (SELECT Categorias_Salones.TipoProductoID FROM Categorias_Salones INNER JOIN Mesas ON Mesas.SalonID=Categorias_Salones.SalonID WHERE Mesas.ID=@m))"
+    Public Function devolverFamiliasQtenganProductos(mesaID As Integer) As DataTable
+        Return BD.ConsultaVer("SELECT Familias.FamiliaID, Familias.Descripcion FROM Familias WHERE Familias.FamiliaID IN (SELECT TiposProductos.FamiliaID FROM TiposProductos WHERE EXISTS (SELECT 1 FROM Productos WHERE Productos.TipoProductoID=TiposProductos.TipoProductoID AND Productos.Habilitado=1 AND COALESCE(Productos.borrado,0)=0)" &
+            FiltroSalon & ") ORDER BY Familias.Descripcion", Parametros("@m", mesaID))
+    End Function
+    ''' <summary>The categories whose description is the given one (the invoicing-only categories).</summary>
+    Public Function devolverTiposProductosFacturacion(descripcion As String) As DataTable
+        Return BD.ConsultaVer(CategoriasVenta & " AND UPPER(TiposProductos.Descripcion)=UPPER(@d) ORDER BY TiposProductos.Orden", Parametros("@d", descripcion))
+    End Function
+    Public Function devolverImagenesTiposProductosQtenganProductos1() As DataTable
+        Return BD.ConsultaVer(CategoriasVenta & " ORDER BY TiposProductos.Orden, TiposProductos.Descripcion")
+    End Function
+
+    Private Function Combos(soloActivos As Boolean, orden As String) As DataTable
+        Return BD.ConsultaVer("SELECT Productos.ID, Productos.Nombre, PreparacionesComodines.Precio, PreparacionesComodines.ModificaPrecio, PreparacionesComodines.ModificaProductoID, Preparaciones.Cantidad, Preparaciones.PuedeDisminuir, Preparaciones.Concepto" &
+            " FROM (Preparaciones INNER JOIN PreparacionesComodines ON PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID) INNER JOIN Productos ON Productos.ID=PreparacionesComodines.DeProductoID" &
+            " WHERE Preparaciones.ParaProductoID=@p" & If(soloActivos, " AND Productos.Habilitado=1 AND COALESCE(Productos.borrado,0)=0", "") & " ORDER BY Preparaciones.PreparacionID, " & orden, Parametros("@p", clsProd._ID))
+    End Function
+    ''' <summary>The options of each line of the combo (Concepto groups them).</summary>
+    Public Function obtenerCombosProductosByProducto(tipoEnvio As Integer) As DataTable
+        Return Combos(False, "Productos.Nombre")
+    End Function
+    Public Function obtenerCombosProductosByProductoActivo(tipoEnvio As Integer) As DataTable
+        Return Combos(True, "Productos.Nombre")
+    End Function
+    ''' <summary>As obtenerCombosProductosByProducto, in the order the options were set in the recipe.</summary>
+    Public Function obtenerCombosProductosByProductoOrder(tipoEnvio As Integer) As DataTable
+        Return Combos(False, "PreparacionesComodines.PreparacionComodinID")
+    End Function
+    ''' <summary>The lines of the combo: what is chosen, how many, and whether it may be left out.</summary>
+    Public Function obtenerCombosConceptosByProducto() As DataTable
+        Return BD.ConsultaVer("SELECT Concepto, Cantidad, PuedeDisminuir FROM Preparaciones WHERE ParaProductoID=@p ORDER BY PreparacionID", Parametros("@p", clsProd._ID))
+    End Function
+    Public Function obtenerCombosConceptosByProductoActivo() As DataTable
+        Return BD.ConsultaVer("SELECT Concepto, Cantidad, PuedeDisminuir FROM Preparaciones WHERE ParaProductoID=@p AND EXISTS (SELECT 1 FROM PreparacionesComodines INNER JOIN Productos ON Productos.ID=PreparacionesComodines.DeProductoID WHERE PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID AND Productos.Habilitado=1) ORDER BY PreparacionID", Parametros("@p", clsProd._ID))
+    End Function
+    ''' <summary>Loads the product and gives the kitchen display (the physical name of its category's display) it shows on.</summary>
+    Public Sub cargarDatosComboKitchenDisplay(ByRef pantalla As String)
+        cargarDatosCombo()
+        Dim dt As DataTable = BD.ConsultaVer("SELECT Impresoras.NombreFisico FROM Impresoras WHERE ImpresoraID=@k", Parametros("@k", clsTipo._kitchenDisplayID))
+        pantalla = If(dt.Rows.Count = 0, "", VariableGeneral.NZ(dt.Rows(0)(0), "").ToString)
+    End Sub
+
+    ''' <summary>What was used of each product between two dates (by sales, and by production when conProduccion), of one category (0 = all).</summary>
+    Public Function devolverProductosUsos(desde As Date, hasta As Date, tipoProductoID As Integer, conProduccion As Boolean) As DataTable
+        Return BD.ConsultaVer("SELECT Productos.Codigo, Productos.Nombre, TiposProductos.Descripcion AS Categoria, SUM(ProductosUsos.Cantidad) AS Cantidad, SUM(ProductosUsos.Cantidad*COALESCE(Productos.Costo,0)) AS Costo" &
+            " FROM (ProductosUsos INNER JOIN Productos ON Productos.ID=ProductosUsos.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID=Productos.TipoProductoID" &
+            " WHERE ProductosUsos.Fecha BETWEEN @d AND @h" & If(tipoProductoID > 0, " AND Productos.TipoProductoID=@t", "") & If(conProduccion, "", " AND COALESCE(ProductosUsos.ProduccionID,0)=0") &
+            " GROUP BY Productos.Codigo, Productos.Nombre, TiposProductos.Descripcion ORDER BY Productos.Nombre", Parametros("@d", desde, "@h", hasta, "@t", tipoProductoID))
+    End Function
+    ''' <summary>How much of the named product was used between two dates (one cell).</summary>
+    Public Function devolverProductosUsosZenroTix(desde As Date, hasta As Date, nombre As String) As DataTable
+        Return BD.ConsultaVer("SELECT SUM(ProductosUsos.Cantidad) FROM ProductosUsos INNER JOIN Productos ON Productos.ID=ProductosUsos.ProductoID WHERE ProductosUsos.Fecha BETWEEN @d AND @h AND UPPER(Productos.Nombre)=UPPER(@n)", Parametros("@d", desde, "@h", hasta, "@n", nombre))
+    End Function
+    ''' <summary>Stock and value of each product in every warehouse, a column pair a warehouse.</summary>
+    Public Function DevolverInventarioValorizadoAlmacenesSeparados(soloConStock As Boolean) As DataTable
+        Dim campos As String = ""
+        For Each r As DataRow In BD.ConsultaVer("AlmacenID,Nombre", "Almacenes", "", "AlmacenID").Rows
+            Dim nombre As String = VariableGeneral.NZ(r("Nombre"), "").ToString.Replace("""", "")
+            campos &= ", COALESCE(Productos.Stock" & r("AlmacenID") & ",0) AS """ & nombre & """, COALESCE(Productos.Stock" & r("AlmacenID") & ",0)*COALESCE(Productos.Costo,0) AS """ & nombre & " Bs."""
+        Next
+        Return BD.ConsultaVer("SELECT Productos.Codigo, Productos.Nombre, TiposProductos.Descripcion AS Categoria, Productos.Costo" & campos & ", (" & devolverStocksXXX() & ") AS Total" &
+            " FROM Productos LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID=Productos.TipoProductoID WHERE COALESCE(Productos.borrado,0)=0 AND COALESCE(Productos.TienePreparacion,0)=0 AND COALESCE(Productos.esCombo,0)=0" &
+            If(soloConStock, " AND (" & devolverStocksXXX() & ")<>0", "") & " ORDER BY Productos.Nombre")
+    End Function
+    ''' <summary>The valued inventory of the warehouse with the counted quantities of an adjustment.</summary>
+    Public Function DevolverProductosInventarioValorizadoXAjuste(almacenID As Integer, ajusteID As Integer) As DataTable
+        Return BD.ConsultaVer("SELECT Productos.Codigo, Productos.Nombre, TiposProductos.Descripcion AS Categoria, DetallesAjustes.CantidadFinal AS Cantidad, Productos.Costo, DetallesAjustes.CantidadFinal*COALESCE(Productos.Costo,0) AS Total" &
+            " FROM (DetallesAjustes INNER JOIN Productos ON Productos.ID=DetallesAjustes.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID=Productos.TipoProductoID" &
+            " WHERE DetallesAjustes.AjusteID=@a ORDER BY Productos.Nombre", Parametros("@a", ajusteID))
+    End Function
+    ''' <summary>The recipe of every product: product, price, line, possible ingredient and its cost (only those for sale when soloHabilitados; combos when combos).</summary>
+    Public Function devolverPreparacionesParTodosProductos(combos As Boolean, soloHabilitados As Boolean) As DataTable
+        Return BD.ConsultaVer("SELECT P.ID, P.Nombre AS Producto, P.Precio, Preparaciones.Concepto, Preparaciones.Cantidad, I.Nombre AS PosibleInsumo, I.Costo, I.TienePreparacion" &
+            " FROM ((Productos P INNER JOIN Preparaciones ON Preparaciones.ParaProductoID=P.ID) INNER JOIN PreparacionesComodines ON PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID) INNER JOIN Productos I ON I.ID=PreparacionesComodines.DeProductoID" &
+            " WHERE COALESCE(P.borrado,0)=0 AND COALESCE(P.esCombo,0)=@c" & If(soloHabilitados, " AND P.Habilitado=1", "") & " ORDER BY P.Nombre, Preparaciones.PreparacionID", Parametros("@c", If(combos, 1, 0)))
+    End Function
+    ''' <summary>As devolverPreparacionesParTodosProductos, only the lines whose ingredient has a recipe of its own.</summary>
+    Public Function devolverpreparacionesParaTodosProductosSubReceta() As DataTable
+        Return BD.ConsultaVer("SELECT P.ID, P.Nombre AS Producto, P.Precio, Preparaciones.Concepto, Preparaciones.Cantidad, I.Nombre AS PosibleInsumo, I.Costo, I.TienePreparacion" &
+            " FROM ((Productos P INNER JOIN Preparaciones ON Preparaciones.ParaProductoID=P.ID) INNER JOIN PreparacionesComodines ON PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID) INNER JOIN Productos I ON I.ID=PreparacionesComodines.DeProductoID" &
+            " WHERE COALESCE(P.borrado,0)=0 AND I.TienePreparacion=1 ORDER BY P.Nombre, Preparaciones.PreparacionID")
+    End Function
+    ''' <summary>Recomputes the cost of the products whose recipe uses this product: the sum of their ingredients' cost by quantity.</summary>
+    Public Sub modificarCostoProductosYPreparacionesByProductoNOseUSAmas()
+        BD.ConsultWithOutAlerts("UPDATE Productos SET Costo=(SELECT SUM(Preparaciones.Cantidad*COALESCE(I.Costo,0)) FROM (Preparaciones INNER JOIN PreparacionesComodines ON PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID) INNER JOIN Productos I ON I.ID=PreparacionesComodines.DeProductoID WHERE Preparaciones.ParaProductoID=Productos.ID)" &
+            " WHERE ID IN (SELECT Preparaciones.ParaProductoID FROM Preparaciones INNER JOIN PreparacionesComodines ON PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID WHERE PreparacionesComodines.DeProductoID=@id)", Parametros("@id", clsProd._ID))
+    End Sub
 End Class
