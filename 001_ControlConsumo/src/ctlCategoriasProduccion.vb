@@ -1,3 +1,5 @@
+Imports ControlConsumoLib
+
 Public Class ctlCategoriasProduccion
     Private ReadOnly clsCat As New clsCategoriasProduccion
 

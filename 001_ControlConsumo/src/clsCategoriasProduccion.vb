@@ -1,3 +1,5 @@
+Imports ControlConsumoLib
+
 Public Class clsCategoriasProduccion
     Public Property _CategoriaProduccionID As Integer
     Public Property _Nombre As String = ""
