@@ -155,6 +155,17 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
 
     Public Class GridSummaryRowDescriptorCollection
         Inherits System.Collections.ObjectModel.Collection(Of GridSummaryRowDescriptor)
+        Friend Cambio As Action
+
+        Protected Overrides Sub InsertItem(index As Integer, item As GridSummaryRowDescriptor)
+            MyBase.InsertItem(index, item)
+            Cambio?.Invoke()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            Cambio?.Invoke()
+        End Sub
 
         Default Public Overloads ReadOnly Property Item(name As String) As GridSummaryRowDescriptor
             Get
@@ -210,6 +221,8 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
     ''' <summary>The shown row of a record.</summary>
     Public Class GridRecordRow
         Inherits Element
+        ''' <summary>Position among the shown records, for the alternate row style.</summary>
+        Friend Property Orden As Integer
 
         Public Sub New(record As Record)
             Kind = DisplayElementKind.Record
@@ -254,6 +267,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Dim cambio = VisibleColumns.Cambio
             VisibleColumns.Cambio = Nothing
             GroupedColumns.Cambio = Nothing
+            SummaryRows.Cambio = Nothing
             VisibleColumns.Clear()
             For Each f In Fields
                 VisibleColumns.Add(f.Name)
@@ -263,6 +277,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Filtros.Clear()
             VisibleColumns.Cambio = cambio
             GroupedColumns.Cambio = cambio
+            SummaryRows.Cambio = cambio
             cambio?.Invoke()
         End Sub
     End Class
@@ -276,6 +291,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private ReadOnly filtrados As New List(Of Record)
         Private ReadOnly elementos As New List(Of Element)
         Private ReadOnly plegados As New HashSet(Of String)
+        Private mostrados As Integer
         Friend Property OrdenColumna As String
         Friend Property OrdenDescendente As Boolean
 
@@ -340,6 +356,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             todos.Clear()
             filtrados.Clear()
             elementos.Clear()
+            mostrados = 0
             CurrentElement = Nothing
             If dt Is Nothing Then Return
             Dim td As GridTableDescriptor = TableDescriptor
@@ -368,7 +385,8 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 For Each r In records
                     r.ParentGroup = padre
                     r.GroupLevel = nivel
-                    elementos.Add(New GridRecordRow(r))
+                    elementos.Add(New GridRecordRow(r) With {.Orden = mostrados})
+                    mostrados += 1
                 Next
                 Return
             End If
@@ -470,6 +488,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Table = New GridTable(Me)
             TableDescriptor.VisibleColumns.Cambio = AddressOf Dibujar
             TableDescriptor.GroupedColumns.Cambio = AddressOf Dibujar
+            TableDescriptor.SummaryRows.Cambio = AddressOf Dibujar
             grilla.Dock = DockStyle.Fill
             grilla.AllowUserToAddRows = False
             grilla.AllowUserToDeleteRows = False
@@ -562,6 +581,12 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
+        ''' <summary>Draws again when shown, so that options set after the data took effect.</summary>
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible Then Dibujar()
+        End Sub
+
         ''' <summary>Fills the DataGridView again from the table's display elements.</summary>
         Friend Sub Dibujar()
             Table.Construir(Datos())
@@ -580,13 +605,12 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             If TableOptions.RecordRowHeight > 0 Then grilla.RowTemplate.Height = TableOptions.RecordRowHeight
             If TableOptions.GridLineBorder IsNot Nothing Then grilla.GridColor = TableOptions.GridLineBorder.Color
             For Each el In Table.DisplayElements
-                Dim i = grilla.Rows.Add()
-                Dim fila = grilla.Rows(i)
+                If el.Kind = DisplayElementKind.Record Then
+                    grilla.Rows.Add(grilla.Columns.Cast(Of DataGridViewColumn).Select(Function(c) el.ParentRecord.GetValue(c.Name)).ToArray())
+                    Continue For
+                End If
+                Dim fila = grilla.Rows(grilla.Rows.Add())
                 Select Case el.Kind
-                    Case DisplayElementKind.Record
-                        For c = 0 To grilla.ColumnCount - 1
-                            fila.Cells(c).Value = el.ParentRecord.GetValue(grilla.Columns(c).Name)
-                        Next
                     Case DisplayElementKind.Caption
                         LlenarCaption(fila, CType(el, GridGroup))
                     Case DisplayElementKind.Summary
@@ -602,8 +626,13 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private Sub LlenarCaption(fila As DataGridViewRow, g As GridGroup)
             Dim texto = If(g.GroupOptions.CaptionText, "").Replace("{Category}", Convert.ToString(g.Category)).Replace("{RecordCount}", g.Records.Count.ToString())
             Dim columna = 0
-            Dim rango = TableModel.OnQueryCoveredRange(fila.Index, 0)
-            If rango IsNot Nothing Then columna = Math.Max(0, Math.Min(rango.Left, grilla.ColumnCount - 1))
+            For c = 0 To grilla.ColumnCount - 1
+                Dim rango = TableModel.OnQueryCoveredRange(fila.Index, c)
+                If rango IsNot Nothing Then
+                    columna = Math.Max(0, Math.Min(rango.Left, grilla.ColumnCount - 1))
+                    Exit For
+                End If
+            Next
             If g.GroupOptions.ShowCaptionSummaryCells AndAlso Not String.IsNullOrEmpty(g.GroupOptions.CaptionSummaryRow) Then
                 Dim sr = TableDescriptor.SummaryRows(g.GroupOptions.CaptionSummaryRow)
                 If sr IsNot Nothing Then LlenarResumen(fila, sr, g.Records)
@@ -623,8 +652,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private Function TipoCelda(el As Element, col As Integer) As GridTableCellType
             Select Case el.Kind
                 Case DisplayElementKind.Record
-                    Return If(Table.DisplayElements.Take(Table.DisplayElements.IndexOf(el)).Count(Function(x) x.Kind = DisplayElementKind.Record) Mod 2 = 0,
-                        GridTableCellType.RecordFieldCell, GridTableCellType.AlternateRecordFieldCell)
+                    Return If(CType(el, GridRecordRow).Orden Mod 2 = 0, GridTableCellType.RecordFieldCell, GridTableCellType.AlternateRecordFieldCell)
                 Case DisplayElementKind.Caption
                     Return If(col = 0, GridTableCellType.GroupCaptionCell, GridTableCellType.GroupCaptionSummaryCell)
                 Case Else
