@@ -93,7 +93,6 @@ Namespace Syncfusion.Windows.Forms
         Public Property BorderStyleAdv As ButtonAdvBorderStyle
         Public Property ComboEditBackColor As Color
         Public Property PushButton As Boolean
-        Public Property IsBackStageButton As Boolean
         Public Property MetroColor As Color
     End Class
 
@@ -108,35 +107,16 @@ Namespace Syncfusion.Windows.Forms
         Inherits System.Collections.ObjectModel.Collection(Of CaptionImage)
     End Class
 
-    Public Class CaptionLabel
-        Public Property Name As String
-        Public Property Text As String
-        Public Property Font As Font
-        Public Property ForeColor As Color
-        Public Property Location As Point
-        Public Property Size As Size
-    End Class
-
-    Public Class CaptionLabelCollection
-        Inherits System.Collections.ObjectModel.Collection(Of CaptionLabel)
-    End Class
-
     ''' <summary>Form with a coloured caption bar; here a plain Form keeping the caption settings.</summary>
     Public Class MetroForm
         Inherits Form
         Public Property CaptionBarColor As Color
         Public Property CaptionForeColor As Color
         Public Property CaptionFont As Font
-        Public Property CaptionAlign As HorizontalAlignment
-        Public Property CaptionBarHeight As Integer
-        Public Property CaptionButtonColor As Color
-        Public Property CaptionButtonHoverColor As Color
         Public Property BorderColor As Color
         Public Property BorderThickness As Integer
         Public Property MetroColor As Color
-        Public Property AllowRoundedCorners As Boolean
         Public ReadOnly Property CaptionImages As New CaptionImageCollection
-        Public ReadOnly Property CaptionLabels As New CaptionLabelCollection
     End Class
 
     Public Class Office2007Form
@@ -167,7 +147,6 @@ Namespace Syncfusion.Windows.Forms
         Public Property Visible As Boolean
         Public Property Font As Font
         Public Property Mode As BannerTextMode
-        Public Property Color As Color = SystemColors.GrayText
     End Class
 
     ' Keeps the hint text of each text box; the hint is not drawn here.

@@ -143,7 +143,7 @@ Namespace Syncfusion.Windows.Forms.Grid
         End Property
 
         ''' <summary>Copies onto this style what the other one sets.</summary>
-        Public Sub ModifyStyle(otro As GridStyleInfo)
+        Friend Sub ModifyStyle(otro As GridStyleInfo)
             If otro Is Nothing Then Return
             If otro.Format IsNot Nothing Then Format = otro.Format
             If otro.CellType IsNot Nothing Then CellType = otro.CellType
@@ -199,7 +199,7 @@ Namespace Syncfusion.Windows.Forms.Grid
         Public ReadOnly Property Options As New GridModelOptions
         Public Event QueryCoveredRange As GridQueryCoveredRangeEventHandler
 
-        Public Function OnQueryCoveredRange(rowIndex As Integer, colIndex As Integer) As GridRangeInfo
+        Friend Function OnQueryCoveredRange(rowIndex As Integer, colIndex As Integer) As GridRangeInfo
             Dim e As New GridQueryCoveredRangeEventArgs(rowIndex, colIndex)
             RaiseEvent QueryCoveredRange(Me, e)
             Return If(e.Handled, e.Range, Nothing)

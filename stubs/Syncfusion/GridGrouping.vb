@@ -53,7 +53,6 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Property HeaderText As String
         Public Property Width As Integer
         Public Property AllowFilter As Boolean
-        Public ReadOnly Property Appearance As New GridAppearance
 
         Public Sub New(name As String)
             Me.Name = name
@@ -176,12 +175,10 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
 
     Public Class GridAppearance
         Public ReadOnly Property AnyCell As New GridTableCellStyleInfo
-        Public ReadOnly Property AnyRecordFieldCell As New GridTableCellStyleInfo
         Public ReadOnly Property RecordFieldCell As New GridTableCellStyleInfo
         Public ReadOnly Property AlternateRecordFieldCell As New GridTableCellStyleInfo
         Public ReadOnly Property GroupCaptionCell As New GridTableCellStyleInfo
         Public ReadOnly Property AnySummaryCell As New GridTableCellStyleInfo
-        Public ReadOnly Property ColumnHeaderCell As New GridTableCellStyleInfo
     End Class
 
     Public Class GridGroupOptionsStyleInfo
@@ -248,7 +245,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public ReadOnly Property VisibleColumns As New ColumnNameCollection
         Public ReadOnly Property SummaryRows As New GridSummaryRowDescriptorCollection
         ''' <summary>Column name and the value its records must have (set by the filter).</summary>
-        Public ReadOnly Property Filtros As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        Friend ReadOnly Property Filtros As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
         Friend Sub Cargar(dt As DataTable)
             Name = dt.TableName
@@ -427,7 +424,6 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Property TableCellType As GridTableCellType
         Public Property RowIndex As Integer
         Public Property ColIndex As Integer
-        Public Property DisplayElement As Element
     End Class
 
     Public Class GridTableCellStyleInfoEventArgs
@@ -440,7 +436,6 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Inherits EventArgs
         Public Property RowIndex As Integer
         Public Property ColIndex As Integer
-        Public Property MouseButton As MouseButtons
     End Class
 
     Public Class GridTableControlCellClickEventArgs
@@ -672,19 +667,19 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Dim tipo = TipoCelda(el, colIndex)
             Select Case el.Kind
                 Case DisplayElementKind.Record
-                    st.ModifyStyle(Appearance.AnyRecordFieldCell)
                     st.ModifyStyle(If(tipo = GridTableCellType.RecordFieldCell, Appearance.RecordFieldCell, Appearance.AlternateRecordFieldCell))
-                    st.ModifyStyle(cd.Appearance.AnyRecordFieldCell)
                 Case DisplayElementKind.Caption
                     st.ModifyStyle(Appearance.GroupCaptionCell)
                 Case DisplayElementKind.Summary
                     Dim sr As GridSummaryRowDescriptor = CType(el, SummaryRowElement).SummaryRow
                     st.ModifyStyle(sr.Appearance.AnyCell)
                     st.ModifyStyle(sr.Appearance.AnySummaryCell)
+                    Dim sc = sr.SummaryColumns.FirstOrDefault(Function(x) String.Equals(x.Columna, cd.MappingName, StringComparison.OrdinalIgnoreCase))
+                    If sc IsNot Nothing Then st.ModifyStyle(sc.Appearance.AnySummaryCell)
             End Select
             st.CellValue = grilla.Rows(rowIndex).Cells(colIndex).Value
             Dim e As New GridTableCellStyleInfoEventArgs With {.Style = st, .TableCellIdentity = New GridTableCellStyleInfoIdentity With {
-                .Column = cd, .TableCellType = tipo, .RowIndex = rowIndex, .ColIndex = colIndex, .DisplayElement = el}}
+                .Column = cd, .TableCellType = tipo, .RowIndex = rowIndex, .ColIndex = colIndex}}
             RaiseEvent QueryCellStyleInfo(Me, e)
             estilos(k) = st
             Return st
@@ -710,13 +705,13 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             End If
         End Sub
 
-        Private Function Argumentos(rowIndex As Integer, colIndex As Integer, Optional boton As MouseButtons = MouseButtons.Left) As GridTableControlCellClickEventArgs
+        Private Function Argumentos(rowIndex As Integer, colIndex As Integer) As GridTableControlCellClickEventArgs
             grilla.CurrentCell.RowIndex = rowIndex
             grilla.CurrentCell.ColIndex = colIndex
             Dim el = If(rowIndex >= 0 AndAlso rowIndex < Table.DisplayElements.Count, Table.DisplayElements(rowIndex), Nothing)
             Table.CurrentElement = If(el IsNot Nothing AndAlso el.Kind = DisplayElementKind.Record, el.ParentRecord, el)
             Return New GridTableControlCellClickEventArgs With {.TableControl = grilla,
-                .Inner = New GridCellClickEventArgs With {.RowIndex = rowIndex, .ColIndex = colIndex, .MouseButton = boton}}
+                .Inner = New GridCellClickEventArgs With {.RowIndex = rowIndex, .ColIndex = colIndex}}
         End Function
 
         Private Sub Grilla_CellClick(sender As Object, e As DataGridViewCellEventArgs)

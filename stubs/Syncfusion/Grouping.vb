@@ -69,7 +69,7 @@ Namespace Syncfusion.Grouping
         Inherits Element
         Public Property Name As String
         Public Property Category As Object
-        Public Property IsExpanded As Boolean = True
+        Friend Property IsExpanded As Boolean = True
         Public ReadOnly Property Records As New List(Of Record)
         Public ReadOnly Property Groups As New List(Of Group)
     End Class
