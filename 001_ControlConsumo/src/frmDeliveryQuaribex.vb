@@ -2,6 +2,7 @@ Imports System.IO
 Imports System.Net
 Imports ControlConsumoLib
 Imports Newtonsoft.Json
+Imports ControlConsumo.frmDeliveryRestomenu
 
 Partial Public Class frmDeliveryQuaribex
     Inherits System.Windows.Forms.Form

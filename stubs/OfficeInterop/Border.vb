@@ -15,8 +15,8 @@ Namespace Microsoft.Office.Interop.Excel
         End Sub
 
         Public WriteOnly Property LineStyle As Object
-            Set(estilo As Object)
-                Dim linea = Estilo(estilo)
+            Set(valor As Object)
+                Dim linea = Estilo(valor)
                 Select Case _borde
                     Case XlBordersIndex.xlEdgeLeft : _rango.Style.Border.LeftBorder = linea
                     Case XlBordersIndex.xlEdgeTop : _rango.Style.Border.TopBorder = linea
