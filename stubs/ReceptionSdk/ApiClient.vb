@@ -6,10 +6,8 @@ Namespace ReceptionSdk
 
     Public Class ApiClient
         Public Sub New(credenciales As Http.Credentials)
-            Credentials = credenciales
         End Sub
 
-        Public ReadOnly Property Credentials As Http.Credentials
         Public ReadOnly Property Connection As New ConnectionClient
         Public ReadOnly Property Order As New OrderClient
         Public ReadOnly Property Section As New MenuClient(Of Models.Section)
