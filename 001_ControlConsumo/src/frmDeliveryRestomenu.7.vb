@@ -400,6 +400,11 @@ Partial Public Class frmDeliveryRestomenu
         frmProds.Show()
     End Sub
 
+    Private Sub butComparar_Click(sender As Object, e As EventArgs) Handles butComparar.Click
+        Dim frm As New frmCheckProductosRestomenu
+        frm.Show()
+    End Sub
+
     Private Sub butServidorSecundario_Click(sender As Object, e As EventArgs) Handles butServidorSecundario.Click
         If butServidorSecundario.Checked Then
             butServidorSecundario.Checked = False

@@ -5,7 +5,7 @@ Imports Newtonsoft.Json
 Partial Public Class frmDeliveryRestomenu
     Inherits Form
 
-    Public Async Sub tick1()
+    Public Async Sub tick1() Handles TimerRestomenu.Tick
         ProcesarRestomenu()
         ' PedidosYa and Patio calls start only after Tapeke processing completes.
         Await ProcesarTapeke()
