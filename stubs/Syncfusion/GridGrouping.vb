@@ -51,8 +51,20 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Property MappingName As String
         Public Property Name As String
         Public Property HeaderText As String
-        Public Property Width As Integer
         Public Property AllowFilter As Boolean
+        Friend Columna As DataGridViewColumn
+        Private _width As Integer
+
+        ''' <summary>Width of the shown column; set after the grid is drawn, it resizes the column at once.</summary>
+        Public Property Width As Integer
+            Get
+                Return _width
+            End Get
+            Set(value As Integer)
+                _width = value
+                If Columna IsNot Nothing AndAlso value > 0 Then Columna.Width = value
+            End Set
+        End Property
 
         Public Sub New(name As String)
             Me.Name = name
@@ -594,6 +606,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 Dim col As New DataGridViewTextBoxColumn With {.Name = cd.MappingName, .HeaderText = cd.HeaderText,
                     .SortMode = DataGridViewColumnSortMode.Programmatic, .Tag = cd}
                 If cd.Width > 0 Then col.Width = cd.Width
+                cd.Columna = col
                 grilla.Columns.Add(col)
             Next
             If grilla.Columns.Count = 0 Then Return
