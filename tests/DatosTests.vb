@@ -30,6 +30,8 @@ Public Class DatosTests
         BD.ConsultaInsertar("'" & zona & "D', 0", "Zonas(Nombre, Activo)")
         Dim dt As DataTable = BD.ConsultaVer("Nombre", "Zonas", "Nombre like '" & zona & "%' and Activo = 1", "Nombre desc")
         Assert.Equal({zona & "C", zona & "B", zona & "A"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nombre"))).ToArray)
+        ' SELECT * gives the columns as the schema spells them (grids look them up by that name).
+        Assert.Equal({"ZonaID", "Activo", "Nombre", "RepartidorID"}, BD.ConsultaVer("*", "Zonas", "1=0").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray)
     End Sub
 
     ' The floor plan of a salon: ctlSimbolos.devolver's SQL Server query (ctlSimbolos.vb:46), as written

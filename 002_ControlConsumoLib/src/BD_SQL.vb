@@ -23,6 +23,7 @@ Public Class BD_SQL
             End Select
         Next
         cadena = destino.ConnectionString
+        nombresEscritos = Nothing
     End Sub
 
     Public Function getSQLs() As String
@@ -83,13 +84,41 @@ Public Class BD_SQL
         End Using
     End Function
 
-    ' PostgreSQL folds unquoted names to lower case: the columns take back the spelling the SQL gives them.
-    Private Shared Sub NombresComoEnSql(dt As DataTable, sql As String)
+    ' PostgreSQL folds unquoted names to lower case: the columns take back the spelling the SQL gives
+    ' them, else the one of the schema (table NombresColumnas).
+    Private Sub NombresComoEnSql(dt As DataTable, sql As String)
         For Each c As DataColumn In dt.Columns
             Dim m = Text.RegularExpressions.Regex.Match(sql, "(?<![\w@])" & Text.RegularExpressions.Regex.Escape(c.ColumnName) & "(?!\w)", Text.RegularExpressions.RegexOptions.IgnoreCase)
-            If m.Success AndAlso Not dt.Columns.Contains(m.Value) OrElse m.Success AndAlso dt.Columns(m.Value) Is c Then c.ColumnName = m.Value
+            Dim nombre As String = Nothing
+            If m.Success Then
+                nombre = m.Value
+            ElseIf c.ColumnName = c.ColumnName.ToLower Then
+                Escritos().TryGetValue(c.ColumnName, nombre)
+            End If
+            If nombre IsNot Nothing AndAlso (Not dt.Columns.Contains(nombre) OrElse dt.Columns(nombre) Is c) Then c.ColumnName = nombre
         Next
     End Sub
+
+    Private nombresEscritos As Dictionary(Of String, String)
+
+    Private Function Escritos() As Dictionary(Of String, String)
+        If nombresEscritos Is Nothing Then
+            Dim d As New Dictionary(Of String, String)
+            Try
+                Using cn As New NpgsqlConnection(getSQLs())
+                    cn.Open()
+                    Using lector = New NpgsqlCommand("SELECT Nombre FROM NombresColumnas", cn).ExecuteReader()
+                        While lector.Read()
+                            d(lector.GetString(0).ToLower) = lector.GetString(0)
+                        End While
+                    End Using
+                End Using
+            Catch ex As Exception
+            End Try
+            nombresEscritos = d
+        End If
+        Return nombresEscritos
+    End Function
 
     ' parametros: values for the @name placeholders of sql (as Npgsql takes them), for new code.
     Public Function ConsultaVer(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As DataTable
