@@ -56,7 +56,7 @@ Public Class BD_SQL
     End Function
 
     ' Runs a query; errors are thrown to the caller.
-    Public Function Leer(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As DataTable
+    Private Function Leer(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As DataTable
         Dim dt As New DataTable
         Using cn As New NpgsqlConnection(getSQLs())
             cn.Open()
@@ -69,7 +69,7 @@ Public Class BD_SQL
     End Function
 
     ' Runs a statement and returns the rows it touched; with conId, nuevoId gets the id the insert generated (0 if none).
-    Public Function Ejecutar(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing, Optional conId As Boolean = False, Optional ByRef nuevoId As Integer = 0) As Integer
+    Private Function Ejecutar(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing, Optional conId As Boolean = False, Optional ByRef nuevoId As Integer = 0) As Integer
         Using cn As New NpgsqlConnection(getSQLs())
             cn.Open()
             Dim filas As Integer = Comando(cn, sql, parametros).ExecuteNonQuery()
@@ -172,10 +172,22 @@ Public Class BD_SQL
         End Try
     End Function
 
-    ' Fills table nombreTabla of ds (a typed DataSet of a report).
+    ' Fills table nombreTabla of ds (a typed DataSet of a report), its values converted to the table's types.
     Public Sub ConsultaVerDataset(ds As DataSet, sql As String, nombreTabla As String)
         Dim dt As DataTable = ConsultaVer(sql)
-        If ds.Tables.Contains(nombreTabla) Then ds.Tables(nombreTabla).Merge(dt, False, MissingSchemaAction.Ignore) Else dt.TableName = nombreTabla : ds.Tables.Add(dt)
+        If Not ds.Tables.Contains(nombreTabla) Then dt.TableName = nombreTabla : ds.Tables.Add(dt) : Return
+        Dim destino As DataTable = ds.Tables(nombreTabla)
+        Try
+            For Each fila As DataRow In dt.Rows
+                Dim nueva As DataRow = destino.NewRow()
+                For Each c As DataColumn In dt.Columns
+                    If destino.Columns.Contains(c.ColumnName) AndAlso Not IsDBNull(fila(c)) Then nueva(c.ColumnName) = Convert.ChangeType(fila(c), destino.Columns(c.ColumnName).DataType)
+                Next
+                destino.Rows.Add(nueva)
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+        End Try
     End Sub
 
     Public Sub ConsultaInsertar(valores As String, tabla As String)
