@@ -120,12 +120,17 @@ Public Class BD_SQL
         Return nombresEscritos
     End Function
 
+    ' The error of a query, shown to the user; with no window open (tests) it goes to the error output.
+    Private Shared Sub Avisar(mensaje As String)
+        If Application.OpenForms.Count > 0 Then MsgBox(mensaje, MsgBoxStyle.Critical) Else Console.Error.WriteLine(mensaje)
+    End Sub
+
     ' parametros: values for the @name placeholders of sql (as Npgsql takes them), for new code.
     Public Function ConsultaVer(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As DataTable
         Try
             Return Leer(sql, parametros)
         Catch ex As Exception
-            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+            Avisar(ex.Message & vbCrLf & sql)
             Return New DataTable
         End Try
     End Function
@@ -158,7 +163,7 @@ Public Class BD_SQL
         Try
             Return Ejecutar(sql)
         Catch ex As Exception
-            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+            Avisar(ex.Message & vbCrLf & sql)
             Return -1
         End Try
     End Function
@@ -186,7 +191,7 @@ Public Class BD_SQL
                 destino.Rows.Add(nueva)
             Next
         Catch ex As Exception
-            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+            Avisar(ex.Message & vbCrLf & sql)
         End Try
     End Sub
 
@@ -202,7 +207,7 @@ Public Class BD_SQL
             Return 1
         Catch ex As Exception
             err = ex.Message
-            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+            Avisar(ex.Message & vbCrLf & sql)
             Return 0
         End Try
     End Function
