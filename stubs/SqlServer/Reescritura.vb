@@ -1,4 +1,3 @@
-Imports System.Text
 Imports System.Text.RegularExpressions
 
 Namespace SqlServer
