@@ -34,6 +34,16 @@ Public Class DatosTests
         Assert.Equal({"ZonaID", "Activo", "Nombre", "RepartidorID"}, BD.ConsultaVer("*", "Zonas", "1=0").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub ZonaConClientesNoSeElimina()
+        Dim zona As Integer = Insertar("'" & Unico("Zona ") & "', 1", "Zonas(Nombre, Activo)")
+        Dim cliente As Integer = Insertar("'Ana', " & zona, "Clientes_NT(Nombre, ZonaID)")
+        Assert.Equal(0, BD.ConsultaEliminar("Zonas", "ZonaId = " & zona))
+        BD.ConsultaEliminar("Clientes_NT", "ID = " & cliente)
+        Assert.Equal(1, BD.ConsultaEliminar("Zonas", "ZonaId = " & zona))
+        Assert.Equal(0, CInt(BD.ConsultaVer("count(*)", "Zonas", "ZonaId = " & zona).Rows(0)(0)))
+    End Sub
+
     ' The floor plan of a salon: ctlSimbolos.devolver's SQL Server query (ctlSimbolos.vb:46), as written
     ' there, with codigoMesas = "Mesas.Codigo" and armarBolean(0)/(1) as 0/1. It has TOP in a sub-query,
     ' text + text, IIF and CASE ... IS NULL.

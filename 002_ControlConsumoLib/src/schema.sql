@@ -899,6 +899,28 @@ CREATE TABLE Zonas (
   RepartidorID integer
 );
 
+-- A row still referenced is not deleted: ConsultaEliminar then returns 0, which the code reports as
+-- "en uso". Arguments: the referencing table, its column, the key of the row (lower case).
+CREATE FUNCTION en_uso() RETURNS trigger LANGUAGE plpgsql AS $$
+DECLARE usado boolean;
+BEGIN
+  EXECUTE format('SELECT EXISTS (SELECT 1 FROM %I WHERE %I = $1)', TG_ARGV[0], TG_ARGV[1])
+    INTO usado USING (to_jsonb(OLD) ->> TG_ARGV[2])::integer;
+  IF usado THEN
+    RAISE EXCEPTION '% está en uso en %', TG_TABLE_NAME, TG_ARGV[0];
+  END IF;
+  RETURN OLD;
+END $$;
+CREATE TRIGGER en_uso BEFORE DELETE ON Zonas FOR EACH ROW EXECUTE FUNCTION en_uso('clientes_nt', 'zonaid', 'zonaid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Referencias FOR EACH ROW EXECUTE FUNCTION en_uso('clientes_nt', 'referidopor', 'referenciaid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Formularios FOR EACH ROW EXECUTE FUNCTION en_uso('accesos', 'formularioid', 'formularioid');
+CREATE TRIGGER en_uso BEFORE DELETE ON DetalleCuentas_Paquetes FOR EACH ROW EXECUTE FUNCTION en_uso('usopaquetes', 'detallecuenta_paqueteid', 'detallecuenta_paqueteid');
+CREATE TRIGGER en_uso BEFORE DELETE ON TipoEnvios FOR EACH ROW EXECUTE FUNCTION en_uso('visitas', 'tipoenvioid', 'tipoenvioid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Salones FOR EACH ROW EXECUTE FUNCTION en_uso('mesas', 'salonid', 'salonid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Mesas FOR EACH ROW EXECUTE FUNCTION en_uso('visitas', 'mesaid', 'id');
+CREATE TRIGGER en_uso BEFORE DELETE ON TiposProductos FOR EACH ROW EXECUTE FUNCTION en_uso('productos', 'tipoproductoid', 'tipoproductoid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Familias FOR EACH ROW EXECUTE FUNCTION en_uso('tiposproductos', 'familiaid', 'familiaid');
+
 -- What a fresh install needs to start: its configuration, an internal warehouse (its stock is
 -- Productos.Stock1), the administrator type and a first administrator. The administrator has no
 -- password yet (the login compares Meseros.Contrasenha as typed): set it before the first start.
