@@ -922,12 +922,13 @@ CREATE TRIGGER en_uso BEFORE DELETE ON TiposProductos FOR EACH ROW EXECUTE FUNCT
 CREATE TRIGGER en_uso BEFORE DELETE ON Familias FOR EACH ROW EXECUTE FUNCTION en_uso('tiposproductos', 'familiaid', 'familiaid');
 
 -- What a fresh install needs to start: its configuration, an internal warehouse (its stock is
--- Productos.Stock1), the administrator type and a first administrator. The administrator has no
--- password yet (the login compares Meseros.Contrasenha as typed): set it before the first start.
+-- Productos.Stock1), the administrator type and a first administrator. Passwords are kept as typed
+-- (Meseros.Contrasenha); the administrator's password and code are '0', the staff form's mark for
+-- "none set".
 INSERT INTO Configuraciones (idConfiguracion, descripcion) VALUES (1, 'Principal');
 INSERT INTO Almacenes (AlmacenID, Nombre, Descripcion, Interno) VALUES (1, 'Almacen', 'Almacen interno', 1);
 INSERT INTO TiposUsuarios (TipoUsuarioID, Descripcion) VALUES (1, 'Administrador');
-INSERT INTO Meseros (MeseroID, Nombre, Activo, TipoUsuarioID, EsAsistente) VALUES (1, 'Administrador', 1, 1, 0);
+INSERT INTO Meseros (MeseroID, Nombre, Activo, TipoUsuarioID, EsAsistente, Codigo, Contrasenha) VALUES (1, 'Administrador', 1, 1, 0, '0', '0');
 SELECT setval(pg_get_serial_sequence(t, c), 1) FROM (VALUES ('configuraciones', 'idconfiguracion'),
   ('almacenes', 'almacenid'), ('tiposusuarios', 'tipousuarioid'), ('meseros', 'meseroid')) AS v(t, c);
 
