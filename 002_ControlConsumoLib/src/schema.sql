@@ -149,7 +149,7 @@ CREATE TABLE Clientes_NT (
   Merienda varchar,
   Meriendea integer,
   MotivoConsulta varchar,
-  MovilizaIntestino integer,
+  MovilizaIntestino varchar,
   Nombre varchar,
   NroEntrega numeric,
   Observacion varchar,
@@ -163,8 +163,8 @@ CREATE TABLE Clientes_NT (
   PesoInicial numeric,
   PostreAlmuerzo varchar,
   PostreCena varchar,
-  PresentaAcidez integer,
-  ProblemaDePeso integer,
+  PresentaAcidez varchar,
+  ProblemaDePeso varchar,
   RealizaActFisica integer,
   RealizoDieta integer,
   RecuperoPeso integer,
@@ -177,7 +177,7 @@ CREATE TABLE Clientes_NT (
   TiempoEjercicio varchar,
   TipoEjercicio varchar,
   UltimoChequeo integer,
-  VEN numeric,
+  VEN varchar,
   ZonaID integer
 );
 
@@ -237,18 +237,18 @@ CREATE TABLE Controles_NT (
   Estreñimiento varchar,
   FechaControl timestamp,
   Grasa numeric,
-  Hidratacion numeric,
-  Hipoglucemia integer,
+  Hidratacion varchar,
+  Hipoglucemia varchar,
   IMC numeric,
   Masa numeric,
   Observaciones varchar,
-  Permitido integer,
+  Permitido varchar,
   Peso numeric,
   PesoPerdido numeric,
-  PlanEntregado integer,
+  PlanEntregado varchar,
   PorcentajePerdido numeric,
   PorcentajeTotalPerdido numeric,
-  VEN numeric
+  VEN varchar
 );
 
 CREATE TABLE CredencialesEconomico (
@@ -809,7 +809,7 @@ CREATE TABLE Simbolo (
   tamanoX numeric,
   tamanoY numeric,
   temp_vb varchar,
-  tipo integer
+  tipo varchar
 );
 
 CREATE TABLE TipoCambio (
