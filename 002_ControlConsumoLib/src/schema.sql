@@ -149,7 +149,7 @@ CREATE TABLE Clientes_NT (
   Merienda varchar,
   Meriendea integer,
   MotivoConsulta varchar,
-  MovilizaIntestino integer,
+  MovilizaIntestino varchar,
   Nombre varchar,
   NroEntrega numeric,
   Observacion varchar,
@@ -163,8 +163,8 @@ CREATE TABLE Clientes_NT (
   PesoInicial numeric,
   PostreAlmuerzo varchar,
   PostreCena varchar,
-  PresentaAcidez integer,
-  ProblemaDePeso integer,
+  PresentaAcidez varchar,
+  ProblemaDePeso varchar,
   RealizaActFisica integer,
   RealizoDieta integer,
   RecuperoPeso integer,
@@ -177,7 +177,7 @@ CREATE TABLE Clientes_NT (
   TiempoEjercicio varchar,
   TipoEjercicio varchar,
   UltimoChequeo integer,
-  VEN numeric,
+  VEN varchar,
   ZonaID integer
 );
 
@@ -237,18 +237,18 @@ CREATE TABLE Controles_NT (
   Estreñimiento varchar,
   FechaControl timestamp,
   Grasa numeric,
-  Hidratacion numeric,
-  Hipoglucemia integer,
+  Hidratacion varchar,
+  Hipoglucemia varchar,
   IMC numeric,
   Masa numeric,
   Observaciones varchar,
-  Permitido integer,
+  Permitido varchar,
   Peso numeric,
   PesoPerdido numeric,
-  PlanEntregado integer,
+  PlanEntregado varchar,
   PorcentajePerdido numeric,
   PorcentajeTotalPerdido numeric,
-  VEN numeric
+  VEN varchar
 );
 
 CREATE TABLE CredencialesEconomico (
@@ -809,7 +809,7 @@ CREATE TABLE Simbolo (
   tamanoX numeric,
   tamanoY numeric,
   temp_vb varchar,
-  tipo integer
+  tipo varchar
 );
 
 CREATE TABLE TipoCambio (
@@ -899,12 +899,88 @@ CREATE TABLE Zonas (
   RepartidorID integer
 );
 
+-- A row still referenced is not deleted: ConsultaEliminar then returns 0, which the code reports as
+-- "en uso". Arguments: the referencing table, its column, the key of the row (lower case).
+CREATE FUNCTION en_uso() RETURNS trigger LANGUAGE plpgsql AS $$
+DECLARE usado boolean;
+BEGIN
+  EXECUTE format('SELECT EXISTS (SELECT 1 FROM %I WHERE %I = $1)', TG_ARGV[0], TG_ARGV[1])
+    INTO usado USING (to_jsonb(OLD) ->> TG_ARGV[2])::integer;
+  IF usado THEN
+    RAISE EXCEPTION '% está en uso en %', TG_TABLE_NAME, TG_ARGV[0];
+  END IF;
+  RETURN OLD;
+END $$;
+CREATE TRIGGER en_uso BEFORE DELETE ON Zonas FOR EACH ROW EXECUTE FUNCTION en_uso('clientes_nt', 'zonaid', 'zonaid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Referencias FOR EACH ROW EXECUTE FUNCTION en_uso('clientes_nt', 'referidopor', 'referenciaid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Formularios FOR EACH ROW EXECUTE FUNCTION en_uso('accesos', 'formularioid', 'formularioid');
+CREATE TRIGGER en_uso BEFORE DELETE ON DetalleCuentas_Paquetes FOR EACH ROW EXECUTE FUNCTION en_uso('usopaquetes', 'detallecuenta_paqueteid', 'detallecuenta_paqueteid');
+CREATE TRIGGER en_uso BEFORE DELETE ON TipoEnvios FOR EACH ROW EXECUTE FUNCTION en_uso('visitas', 'tipoenvioid', 'tipoenvioid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Salones FOR EACH ROW EXECUTE FUNCTION en_uso('mesas', 'salonid', 'salonid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Mesas FOR EACH ROW EXECUTE FUNCTION en_uso('visitas', 'mesaid', 'id');
+CREATE TRIGGER en_uso BEFORE DELETE ON TiposProductos FOR EACH ROW EXECUTE FUNCTION en_uso('productos', 'tipoproductoid', 'tipoproductoid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Familias FOR EACH ROW EXECUTE FUNCTION en_uso('tiposproductos', 'familiaid', 'familiaid');
+
 -- What a fresh install needs to start: its configuration, an internal warehouse (its stock is
--- Productos.Stock1), the administrator type and a first administrator. The administrator has no
--- password yet (the login compares Meseros.Contrasenha as typed): set it before the first start.
+-- Productos.Stock1), the administrator type and a first administrator. Passwords are kept as typed
+-- (Meseros.Contrasenha); the administrator's password and code are '0', the staff form's mark for
+-- "none set".
 INSERT INTO Configuraciones (idConfiguracion, descripcion) VALUES (1, 'Principal');
 INSERT INTO Almacenes (AlmacenID, Nombre, Descripcion, Interno) VALUES (1, 'Almacen', 'Almacen interno', 1);
 INSERT INTO TiposUsuarios (TipoUsuarioID, Descripcion) VALUES (1, 'Administrador');
-INSERT INTO Meseros (MeseroID, Nombre, Activo, TipoUsuarioID, EsAsistente) VALUES (1, 'Administrador', 1, 1, 0);
+INSERT INTO Meseros (MeseroID, Nombre, Activo, TipoUsuarioID, EsAsistente, Codigo, Contrasenha) VALUES (1, 'Administrador', 1, 1, 0, '0', '0');
 SELECT setval(pg_get_serial_sequence(t, c), 1) FROM (VALUES ('configuraciones', 'idconfiguracion'),
   ('almacenes', 'almacenid'), ('tiposusuarios', 'tipousuarioid'), ('meseros', 'meseroid')) AS v(t, c);
+
+-- PostgreSQL keeps unquoted names in lower case: BD_SQL gives the columns of a result back their
+-- spelling from this list when the query itself does not spell them (SELECT *).
+CREATE TABLE NombresColumnas (Nombre varchar PRIMARY KEY);
+INSERT INTO NombresColumnas SELECT unnest(string_to_array(
+'Accion,ActividadFisica,ActividadSIN,Activo,AgruparPagoID,AjusteID,AlmacenId,AlmacenId2,Almuerza'
+|| ',' || 'Almuerzo,Alta,Anillo,Ansiedad,Antecedentes,AntecedentesFamiliares,AnticipoID,Anulada,Apellidos'
+|| ',' || 'ArqueoID,AsistenteID,Autorizacion,B1,B10,B100,B2,B20,B200,B5,B50,BILL_NAME,Barrio,BlackListID'
+|| ',' || 'Borrada,C10,C20,C50,CAFC,CHECKOUT_METHOD,CI,Calle,Cambio,CampoNombre,Cant,CantFactura2,Cantidad'
+|| ',' || 'CantidadFinal,CantidadML,CantidadMinima,CantidadPaquete,CantidadUsada,Categoria'
+|| ',' || 'CategoriaProduccionID,Catering,Cel,Celular,Cena,Cenea,Cerrada,ClientID,ClienteID,Codigo'
+|| ',' || 'CodigoAmbiente,CodigoCUFD,CodigoControl,CodigoEventoRespuesta,CodigoID,CodigoPY'
+|| ',' || 'CodigoRecepcionEvento,CodigoSIN,Colaciones,Comentarios,Comision,CompanyID,Complicaciones,CompraID'
+|| ',' || 'Con,ConCatering,ConPastillas,ConRecipienteLlevar,Concepto,ConfiguracionID,ConsumeAlcohol'
+|| ',' || 'ConsumeAlcoholCad,Contrasenha,Controles_NT,Correo,Costo,CostoBruto,Cuadrante,CuentaID'
+|| ',' || 'CuponesCuentaID,D1,D10,D100,D20,D5,D50,DELIVERY_ADDRESS_1,DELIVERY_ADDRESS_2,DELIVERY_DSCTO'
+|| ',' || 'DELIVERY_NAME,DELIVERY_NOTES,DELIVERY_PHONE,DELIVERY_TIME,DELIVERY_TOTAL,DISCOUNTS,DeProductoID,Debe'
+|| ',' || 'DebitoCreditoID,Del,DeliveryAppID,DeliveryApp_DetalleID,DeliveryDetalleID,DeliveryID,Desayuna'
+|| ',' || 'Desayuno,Descripcion,Descuento,DetalleCuentaID,DetalleCuenta_PaqueteID,Dia,DiaKey,DiasUtiles'
+|| ',' || 'Direccion,DireccionEntrega,DocumentoSector,Eliminada,EnMesa,Environment,EsAsistente,EsGiftCard'
+|| ',' || 'EscogePersonal,Especificacion,Estado,EstadoSiat,Estimado,Estreñimiento,ExtraEnMesaID'
+|| ',' || 'ExtraParaLlevarID,FactElectCUFDID,FactElectFueraLineaID,FacturaBucle,FacturaCredito,FacturaID'
+|| ',' || 'FacturaObligatoria,FamiliaID,Favoritos,Fecha,FechaAnulacion,FechaConsulta,FechaControl,FechaDesde'
+|| ',' || 'FechaEmision,FechaEntrega,FechaExpiracion,FechaFin,FechaHasta,FechaIni,FechaInicio'
+|| ',' || 'FechaModificacionPrecio,FechaNacimiento,FechaProgramada,FechaRecepcion,FechaRecordatorio,FechaSalida'
+|| ',' || 'FechaUso,Fijo,Final,Formulario,FormularioID,Frecuencia,Fuma,GastoID,GradoSatisfecho,Grasa,Grupo'
+|| ',' || 'GrupoCantidad,Habilitado,HabilitadoPY,Hidratacion,Hipoglucemia,Hora,HoraAlmuerzo,HoraDesayuno'
+|| ',' || 'HoraFIn,HoraIni,HoraMediaManana,HoraMerienda,HoraRecoger,ID,IMC,IP,Identificador,ImpresoraID'
+|| ',' || 'ImprimioCuenta,ImprimirTicket,IncluirDelivery,Instancia,Interno,KgABajar,LATY_NUM,LONX_NUM'
+|| ',' || 'LayoutSymbolDescripcion,LinkFoto,Lista,LugarAlmuerzo,LugarCena,LugarDesayuno,LugarMediaManana'
+|| ',' || 'LugarMerienda,MODIFICA_PRECIO,MaquinaPago,MaquinaPropina,Masa,MaxDeuda,MediaManana,MediaMananea'
+|| ',' || 'MedicacionDiaria,MensajeTransferencia,Merienda,Meriendea,MesaAdicionalID,MesaID,MesasID,MeseroID'
+|| ',' || 'MeserosID,MetodoPagoSIN,Modi,ModificaPrecio,ModificaProductoID,Moneda,Monto,MontoBs,MontoDelivery'
+|| ',' || 'MontoDevuelto,MontoFin,MontoFinDolar,MontoIni,MontoIniDolar,MotivoConsulta,MovilizaIntestino,NIT'
+|| ',' || 'NIT_TYPE,Nacionalidad,Name_,Nombre,NombreEmpresa,NombreFactura,NombreLocal,Notas,Nro,NroCasa'
+|| ',' || 'NroCupon,NroEntrega,NroFactura,NroNotaCreditoDebito,NroTarjeta,ORDER_DISCOUNT,ORDER_EMAIL,ORDER_NAME'
+|| ',' || 'ORDER_NO,ORDER_NOTE,ORDER_PRICE,ORDER_SKU,ORDER_TOTAL,ORDER_TYPE,Observacion,Observaciones'
+|| ',' || 'ObservacionesInfoAdicional,Orden,OrdenesQRid,PC,PICKUP_TIME,PIN_SKIPPED,PLACE_TIME,PLATAFORMA,PRICE'
+|| ',' || 'Pago,Paquete,ParaCategoriaID,ParaLlevarID,ParaProductoID,Pass,Pastillas,PeYaId,PedidoListo'
+|| ',' || 'PedidosYaID,Permitido,PersonalID,PersonalProgramoID,PersonasConsumidoras,Peso,PesoDeseado'
+|| ',' || 'PesoHabitual,PesoIdeal,PesoIdealCorregido,PesoInicial,PesoPerdido,PlanEntregado,Porcentaje'
+|| ',' || 'PorcentajePerdido,PorcentajeTotalPerdido,PostreAlmuerzo,PostreCena,Precio,PrecioUni,PrecioUnit'
+|| ',' || 'PreparacionComodinID,PreparacionID,PreprocesamientoID,PresentaAcidez,Presentacion,ProblemaDePeso'
+|| ',' || 'ProduccionID,Producida,ProductoComboID,ProductoID,ProgramacionID,ProgramacionServicioID,Proveedor'
+|| ',' || 'ProveedorID,PuedeAsignarMotosPropias,QT_ID,QT_STATE,QUANTITY,REPARTIDOR_ID,Radial,RealizaActFisica'
+|| ',' || 'RealizoDieta,Reciclada,RecuperoPeso,ReferenciaID,Referencias,ReferidoPor,RefrescoAlmuerzo'
+|| ',' || 'RefrescoCena,RepartidorID,RepitePlato,ResponsableID,SalonID,Sexo,SimboloId,Stock1,Sucursal,Talla'
+|| ',' || 'TamanoEsProd,Telefono,Terminado,Tiempo,TiempoEjercicio,TienePreparacion,TipoCambio,TipoEjercicio'
+|| ',' || 'TipoEnvioID,TipoGastoID,TipoProductoID,TipoUsuarioID,TokenExpiracion,TomoPedidoMeseroID'
+|| ',' || 'TransaccionID,TraspasoID,TurnoID,UltimoChequeo,UnidadContenido,UsoPaqueteID,Usuario,UsuarioID,VEN'
+|| ',' || 'VISITA_ID,VisitaID,Zona,ZonaID,codigoPuntoVenta,cufdID,esCombo,esManual,esPorPeso,flagSync'
+|| ',' || 'fueraLineaid,idConfiguracion,kitchenDisplayID,montoGiftCard,posicionX,posicionY,qrID,qtID,tamanoX'
+|| ',' || 'tamanoY,unidadSIN,userID', ','));
