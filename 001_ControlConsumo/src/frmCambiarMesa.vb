@@ -103,7 +103,7 @@ Public Class frmCambiarMesa
 
                     ' The TorraTix style also reprints the whole order as comandas headed "CAMBIO
                     ' DE MESA".
-                    If ConfigToptech.gStyleBoliches1 = ConfigToptech.eStyleBoliches1.TorraTix Then
+                    If ConfigToptech.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.TorraTix Then
                         Dim ctlDet As New ctlDetalleCuenta
                         Dim ctlMe As New ctlMeseros
                         ctlMe.SetMeseroID(_meseroID)
@@ -201,7 +201,7 @@ Public Class frmCambiarMesa
             Dim p As New PrinterClass(Application.StartupPath, dtPedidosOfVisita.Rows(i)("NombreFisico"), encontro, "WelravioCambioMesa", False)
             ' In the Filete and brarelix styles, every slip goes to the invoice printer, once for
             ' each printer row.
-            If ConfigToptech.gStyleBoliches1 = ConfigToptech.eStyleBoliches1.Filete Or ConfigToptech.gStyleBoliches1 = ConfigToptech.eStyleBoliches1.brarelix Then
+            If ConfigToptech.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.Filete Or ConfigToptech.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.brarelix Then
                 p = New PrinterClass(Application.StartupPath, ctlImp.DevolverImprimirFacturaFisico(), encontro, "WelravioCambioMesa", False)
             End If
 

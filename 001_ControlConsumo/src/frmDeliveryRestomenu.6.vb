@@ -181,7 +181,7 @@ Partial Public Class frmDeliveryRestomenu
                 Dim prodPrice As Double = det1.subtotal / cantDet
 
                 If codProDet = "" Or codProDet = "0" Then
-                    If ConfigRennelor.configuration.gStyleBoliches1 <> ConfigRennelor.ConfiguracionStyle.Boliches Then
+                    If ConfigRennelor.configuration.gStyleBoliches1 <> ConfigRennelor.configuration.styleBolichesId.Boliches Then
                         MsgBox("El producto " & NomDet & " no tiene codigo Patio")
                     End If
                 End If
@@ -199,7 +199,7 @@ Partial Public Class frmDeliveryRestomenu
                     Dim NomTopp As String = topp1.subToppingName.Replace("'", "`")
                     Dim PrecioTopp As Double = topp1.price
                     If codProTopp = "" Or codProTopp = "0" Then
-                        If ConfigRennelor.configuration.gStyleBoliches1 <> ConfigRennelor.ConfiguracionStyle.Boliches Then
+                        If ConfigRennelor.configuration.gStyleBoliches1 <> ConfigRennelor.configuration.styleBolichesId.Boliches Then
                             MsgBox("El topping " & NomTopp & " no tiene codigo Patio")
 
                         End If

@@ -128,7 +128,7 @@ Partial Public Class frmKitchenDisplay3x3
     Dim _PedidoCant As Integer = 0
     Private Sub frmKitchenDisplay_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PropiedadesGenerales.setIcon(Icon)
-        If configuration.gStyleBoliches1 = Enumerados.EnumStyleBoliches1.Despacho Then
+        If configuration.gStyleBoliches1 = configuration.styleBolichesId.Despacho Then
             Me.Text = "Despacho"
         End If
         TextBox1.Font = My.Settings.SettingFontKDS
@@ -143,7 +143,7 @@ Partial Public Class frmKitchenDisplay3x3
         Cargar()
         KeyPreview = True
 
-        If configuration.gStyleBoliches1 = Enumerados.EnumStyleBoliches1.Smash Then
+        If configuration.gStyleBoliches1 = configuration.styleBolichesId.Smash Then
 
             dtConfi = ControlConsumoLib.BD_Mysql.ConsultaVer("*", "Config")
             startDriver()
@@ -208,7 +208,7 @@ Partial Public Class frmKitchenDisplay3x3
             agregado = ",(select " + VariableGeneral.setconcatStr("ProductosCombos.ProductoID") + " as combo from ProductosCombos where ProductosCombos.DetalleCuentaID = DetalleCuenta.ID ) as ProductosCombo"
         End If
 
-        If configuration.gStyleBoliches1 = Enumerados.EnumStyleBoliches1.Despacho Then
+        If configuration.gStyleBoliches1 = configuration.styleBolichesId.Despacho Then
             dt = ControlConsumoLib.BD.ConsultaVer("SELECT Visitas.Id, Mesas.Nombre as Mesa, Meseros.Nombre as Mesero, TipoEnvios.Nombre as TipoEnvio,ParaLlevar.Nombre as ParaLlevar, Productos.Nombre as Producto,DetalleCuenta.Orden, DetalleCuenta.Cantidad,  DetalleCuenta.Hora,DetalleCuenta.Borrada, Observaciones.Observacion " & agregado & " FROM  ((((((((DetalleCuenta INNER JOIN Visitas ON DetalleCuenta.visitaID = Visitas.ID)  INNER JOIN  Productos ON Productos.ID = DetalleCuenta.ProductoID)  INNER JOIN Meseros ON Meseros.MeseroID = DetalleCuenta.TomoPedidoMeseroID)  LEFT JOIN Observaciones ON Observaciones.DetalleCuentaID=DetalleCuenta.ID)  LEFT JOIN Mesas  ON Mesas.ID = Visitas.MesaID)  LEFT JOIN TipoEnvios ON Visitas.TipoEnvioID = TipoEnvios.TipoEnvioID)   LEFT JOIN ParaLlevar ON Visitas.ParaLlevarID = ParaLlevar.ParaLlevarID)    INNER JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID)   where DetalleCuenta.Hora > " + ArmarFecha(fecha) + " and Terminado is null  order by DetalleCuenta.Orden, Visitas.Id, DetalleCuenta.Hora, Productos.Nombre")
         Else
             dt = ControlConsumoLib.BD.ConsultaVer("SELECT Visitas.Id, Mesas.Nombre as Mesa, Meseros.Nombre as Mesero, TipoEnvios.Nombre as TipoEnvio,ParaLlevar.Nombre as ParaLlevar, Productos.Nombre as Producto,DetalleCuenta.Orden, DetalleCuenta.Cantidad,  DetalleCuenta.Hora,DetalleCuenta.Borrada, Observaciones.Observacion  " & agregado & " FROM  ((((((((DetalleCuenta INNER JOIN Visitas ON DetalleCuenta.visitaID = Visitas.ID)  INNER JOIN  Productos ON Productos.ID = DetalleCuenta.ProductoID)  INNER JOIN Meseros ON Meseros.MeseroID = DetalleCuenta.TomoPedidoMeseroID)  LEFT JOIN Observaciones ON Observaciones.DetalleCuentaID=DetalleCuenta.ID)  LEFT JOIN Mesas  ON Mesas.ID = Visitas.MesaID)  LEFT JOIN TipoEnvios ON Visitas.TipoEnvioID = TipoEnvios.TipoEnvioID)   LEFT JOIN ParaLlevar ON Visitas.ParaLlevarID = ParaLlevar.ParaLlevarID)    INNER JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID)   INNER JOIN Impresoras ON (TiposProductos.kitchenDisplayID = Impresoras.ImpresoraID  and NombreFisico LIKE '%" + My.Computer.Name + "%' )   where DetalleCuenta.Hora > " + ArmarFecha(fecha) + " and Terminado is null  order by DetalleCuenta.Orden, Visitas.Id, DetalleCuenta.Hora, Productos.Nombre")
@@ -305,7 +305,7 @@ Partial Public Class frmKitchenDisplay3x3
             mandar(id, mesa, TipoEnvio, ParaLlevar, mesero, orden, hora, detalle)
 
             If lastCant < _PedidoCant Then
-                If configuration.gStyleBoliches1 = Enumerados.EnumStyleBoliches1.Silencioso Then
+                If configuration.gStyleBoliches1 = configuration.styleBolichesId.Silencioso Then
                 Else
                     My.Computer.Audio.Play(Directory.GetCurrentDirectory & "/beep.wav")
                     System.Threading.Thread.Sleep(1200)

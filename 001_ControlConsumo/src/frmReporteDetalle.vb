@@ -649,7 +649,7 @@ Public Class frmReporteDetalle
         If Not ConfigToptech.configuration.gManejaTurnos Then
             cboTurnos.Visible = False
         End If
-        _TipoUsuarioID = VariableGeneral._DatosUsuario._TipoUsuarioID
+        _TipoUsuarioID = PropiedadesGenerales.gTipoUsuarioID
 
         Dim c As New ctlClientes
         Dim cNt As New ctlClientes_NT

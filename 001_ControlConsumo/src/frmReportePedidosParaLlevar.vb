@@ -72,7 +72,7 @@ Public Class frmReportePedidosParaLlevar
 
             ' This must run before rbPedido is tested further down, so that in this billing style
             ' the first query already filters by pickup time.
-            If (ConfigRennelor.configuration.gStyleBoliches1 = ConfigRennelor.StyleFacturacionCufEnum.modoLocalPedidosParaLlevar) Then
+            If (ConfigRennelor.configuration.gStyleBoliches1 = ConfigRennelor.configuration.styleBolichesId.modoLocalPedidosParaLlevar) Then
                 rbRecoger.Checked = True
             End If
             ' An account gets a column only if it has a payment whose Pagos.Fecha is in the range.

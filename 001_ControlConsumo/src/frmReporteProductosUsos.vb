@@ -40,7 +40,7 @@ Public Class frmReporteProductosUsos
         End If
 
         ' This style hides the between-adjustments report regardless of mode.
-        If ConfigToptech.configuration.gStyleBoliches1 = GenericosBase.TipoStyle.GM_Pizza Then Me.butReporteEntreAjustes.Visible = False
+        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.GM_Pizza Then Me.butReporteEntreAjustes.Visible = False
         ' Same business-day window as the shift fallback, with the condition inverted.
         If Now.Hour < ControlConsumoLib.VariableGeneral._horaCierreTurno Then
             Me.dtpDesdeDate.Value = Today.AddDays(-1).AddHours(ControlConsumoLib.VariableGeneral._horaCierreTurno)

@@ -11,12 +11,12 @@ Public Class frmReportesMainAlmacen
 
         ' Only the CORE style restricts Recetas by user type; every other style shows it to all
         ' users.
-        If ConfigToptech.configuration.gStyleBoliches1 = ControlConsumoLib.eStyleBoliches1.CORE And _tipoUsuarioId <> 1 Then 'Si no es admin
+        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.CORE And _tipoUsuarioId <> 1 Then 'Si no es admin
             butRecetas.Visible = False
         End If
 
         ' MOLEK hides Productos Usos for every user, admins included.
-        If ConfigToptech.configuration.gStyleBoliches1 = ControlConsumoLib.eStyleBoliches1.MOLEK Then
+        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.MOLEK Then
             butProductosUsos.Visible = False
         End If
 

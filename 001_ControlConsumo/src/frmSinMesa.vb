@@ -58,7 +58,7 @@ Public Class frmSinMesa
         ' Under requerimientosCantina an invoice name is required. The address is then checked
         ' against the last order and the client kardex, and any No to continuing stops the save
         ' before anything is written.
-        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.StyleBoliches1.requerimientosCantina Then
+        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.requerimientosCantina Then
             If txtPedidoNombreFactura.Text = "" Then
                 MsgBox("Escriba el nombre para la factura.", MsgBoxStyle.OkOnly)
                 Exit Sub
@@ -144,7 +144,7 @@ Public Class frmSinMesa
                 Dim fecha As DateTime = Now
                 ' Under pedidosWeb the visit is dated at the chosen delivery time; otherwise it is
                 ' dated at the moment of saving.
-                If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.StyleBoliches1.pedidosWeb Then
+                If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.pedidosWeb Then
                     fecha = DateTimePicker1.Value
                 End If
                 ctlVis.SetID(0)
@@ -181,7 +181,7 @@ Public Class frmSinMesa
             ElseIf rdbMesaAdicionales.Checked Then
 
                 ' In peluqueria style only the name is required.
-                If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.StyleBoliches1.peluqueria Then
+                If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.peluqueria Then
                     If txtNombre.Text.Length = 0 Then
                         MsgBox("Por favor rellene todos los campos")
                         Exit Sub
@@ -438,7 +438,7 @@ Public Class frmSinMesa
     Private Sub txtPedidoTelefono_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPedidoTelefono.Leave
         Dim ctlLLevar As New ControlConsumoLib.ctlParaLLevar()
         ' Cantina styles skip the phone lookup and use the client picker behind Button3 instead.
-        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.StyleBoliches1.requerimientosCantina Or ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.StyleBoliches1.requerimientosCantina2 Then
+        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.requerimientosCantina Or ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.requerimientosCantina2 Then
             Exit Sub
         End If
         ' "0" is the box's initial text and is treated as empty.
@@ -455,7 +455,7 @@ Public Class frmSinMesa
     End Sub
 
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.StyleBoliches1.requerimientosCantina Then
+        If ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.requerimientosCantina Then
 
             Dim nombre As String = ""
             Dim apellido As String = ""

@@ -65,6 +65,11 @@ Public Module VariableGeneral
         Return configuration.CaracterFecha & armarSoloLaFecha(fecha) & " " & armarSoloLaHora(fecha) & configuration.CaracterFecha
     End Function
 
+    ''' <summary>Date and time as ArmarFecha writes them, without the delimiters.</summary>
+    Public Function ArmarFechaSinCaracteres(fecha As Date) As String
+        Return armarSoloLaFecha(fecha) & " " & armarSoloLaHora(fecha)
+    End Function
+
     ''' <summary>Date and time literal for a branch's database server.</summary>
     Public Function ArmarFechaSQL(fecha As Date) As String
         Return "'" & armarSoloLaFecha(fecha) & " " & armarSoloLaHora(fecha) & "'"

@@ -168,7 +168,7 @@ Public Class clsQRmsc
                 qrID = CompanyIdRennelor & "-" & OrdenQRid.ToString
                 BD.ConsultaModificar("CobrosQR", "qrID='" & TextoSQL(qrID) & "'", "OrdenesQRid= " & OrdenQRid)
                 Dim descripcion As String = ""
-                If configuration.gStyleBoliches1 = clsCliente.cliente.restobol Or configuration.gStyleBoliches1 = clsCliente.cliente.RestoExpress Then
+                If configuration.gStyleBoliches1 = configuration.styleBolichesId.restobol Or configuration.gStyleBoliches1 = configuration.styleBolichesId.RestoExpress Then
                     Dim ctlConf As New ctlConfiguraciones
                     descripcion = ctlConf.devolverDescripcion()
                 End If
@@ -398,13 +398,13 @@ Public Class clsQRmsc
                                 Else
                                     ' Upload failures are logged only outside the ControlConsumo
                                     ' style, and they never change the True result.
-                                    If Not configuration.gStyleBoliches1 = clsCliente.cliente.ControlConsumo Then
+                                    If Not configuration.gStyleBoliches1 = configuration.styleBolichesId.ControlConsumo Then
                                         Dim clsLg As New clsLogg
                                         clsLg.Insertar("Mysql QR", "error subiendo " & campos, 0)
                                     End If
                                 End If
                             Catch ex As Exception
-                                If Not configuration.gStyleBoliches1 = clsCliente.cliente.ControlConsumo Then
+                                If Not configuration.gStyleBoliches1 = configuration.styleBolichesId.ControlConsumo Then
                                     Dim clsLg As New clsLogg
                                     clsLg.Insertar("Mysql QR", "error subiendo " & ex.Message, 0)
                                 End If
@@ -414,7 +414,7 @@ Public Class clsQRmsc
                     Client.Dispose()
                     Return True
                 Else
-                    If Not configuration.gStyleBoliches1 = clsCliente.cliente.ControlConsumo Then
+                    If Not configuration.gStyleBoliches1 = configuration.styleBolichesId.ControlConsumo Then
                         Dim clsLg As New clsLogg
                         clsLg.Insertar("CobrosQR", "error verificando " & mensaje, 0)
                     End If
