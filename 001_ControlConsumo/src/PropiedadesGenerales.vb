@@ -601,10 +601,7 @@ Public Module PropiedadesGenerales
     ''' Reads how the current configuration rounds cents: 0 none, 1 to half a unit, 2 to the unit.
     ''' </summary>
     Public Sub setRedondearDecimales()
-        Dim dt As DataTable = ControlConsumoLib.BD.ConsultaVer("RedondearCentavos", "Configuraciones", "idConfiguracion=" & ControlConsumoLib.VariableGeneral.gConfiguracionID)
-        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
-            ControlConsumoLib.VariableGeneral.gRedonderCentavosGlocal = ControlConsumoLib.VariableGeneral.NZ(dt.Rows(0).Item(0), 0)
-        End If
+        ControlConsumoLib.VariableGeneral.gRedonderCentavosGlocal = CInt(ControlConsumoLib.VariableGeneral.NZ(New ControlConsumoLib.clsConfiguraciones().Leer("RedondearCentavos"), 0))
     End Sub
     ''' <summary>
     ''' Turns the keyboard entry of the express sale on or off for this session.

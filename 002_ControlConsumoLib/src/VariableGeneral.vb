@@ -146,20 +146,28 @@ Public Module VariableGeneral
         Return Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
     End Function
 
+    ''' <summary>True when there is more than one own warehouse to choose from.</summary>
     Public Function SeleccionaAlmacen() As Boolean
-        Return False
+        Return New ctlAlmacenes().DevolverSoloMisAlmacenesInternos(0).Rows.Count > 1
     End Function
 
     Public Sub SetAlmacenUso(almacenID As Integer)
         gAlmacenOverride = almacenID
     End Sub
 
+    ''' <summary>Whether purchases update a product's cost as the weighted average with its stock.</summary>
     Public Function getUsaPromedioPonderado() As Boolean
-        Return False
+        Return New clsConfiguraciones().LeerBoolean("UsaPromedioPonderado")
     End Function
 
-    ''' <summary>Brings a database of an older version up to MyVersionProgram.</summary>
+    ''' <summary>
+    ''' Brings a database of an older version up to MyVersionProgram: adds the configuration
+    ''' columns this version reads, then records the version.
+    ''' </summary>
     Public Sub TestNewField(versionDB As Integer)
+        BD.ConsultWithOutAlerts("ALTER TABLE Configuraciones ADD COLUMN IF NOT EXISTS Version integer, " &
+            "ADD COLUMN IF NOT EXISTS RedondearCentavos integer DEFAULT 0, ADD COLUMN IF NOT EXISTS UsaPromedioPonderado integer DEFAULT 0")
+        BD.ConsultWithOutAlerts("UPDATE Configuraciones SET Version=@v", Parametros("@v", MyVersionProgram))
     End Sub
 
     ''' <summary>The maker's update service is not available here: nothing to update.</summary>

@@ -908,3 +908,7 @@ INSERT INTO TiposUsuarios (TipoUsuarioID, Descripcion) VALUES (1, 'Administrador
 INSERT INTO Meseros (MeseroID, Nombre, Activo, TipoUsuarioID, EsAsistente) VALUES (1, 'Administrador', 1, 1, 0);
 SELECT setval(pg_get_serial_sequence(t, c), 1) FROM (VALUES ('configuraciones', 'idconfiguracion'),
   ('almacenes', 'almacenid'), ('tiposusuarios', 'tipousuarioid'), ('meseros', 'meseroid')) AS v(t, c);
+
+-- config
+ALTER TABLE Configuraciones
+  ADD COLUMN IF NOT EXISTS RedondearCentavos integer DEFAULT 0, ADD COLUMN IF NOT EXISTS UsaPromedioPonderado integer DEFAULT 0;
