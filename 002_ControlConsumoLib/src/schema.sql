@@ -984,3 +984,6 @@ INSERT INTO NombresColumnas SELECT unnest(string_to_array(
 || ',' || 'VISITA_ID,VisitaID,Zona,ZonaID,codigoPuntoVenta,cufdID,esCombo,esManual,esPorPeso,flagSync'
 || ',' || 'fueraLineaid,idConfiguracion,kitchenDisplayID,montoGiftCard,posicionX,posicionY,qrID,qtID,tamanoX'
 || ',' || 'tamanoY,unidadSIN,userID', ','));
+-- config
+ALTER TABLE Configuraciones
+  ADD COLUMN IF NOT EXISTS RedondearCentavos integer DEFAULT 0, ADD COLUMN IF NOT EXISTS UsaPromedioPonderado integer DEFAULT 0;
