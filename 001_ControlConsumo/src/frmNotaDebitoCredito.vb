@@ -344,11 +344,11 @@ Public Class frmNotaDebitoCredito
                 MsgBox("no hay comunicacion") : Exit Sub
             End If
             Dim _estado_siat As Integer
-            If SD.RecepcionDocumentoAjuste(tipoFactura, generadoCUF, CUIS, documentoSector, archivoComprimido, hashArchivo, modalidad, FechaEmision, codigoRecepcion, _msgError, codigoRecepcion_) Then
+            If SD.RecepcionDocumentoAjuste(tipoFactura, CUFD, CUIS, documentoSector, archivoComprimido, hashArchivo, modalidad, FechaEmision, codigoRecepcion, _msgError, codigoRecepcion_) Then
                 ' The reception code is stored before validation, so it is kept even when
                 ' validation fails.
                 NotaCD.setCodigoRecepcion(codigoRecepcion_)
-                If SD.ValidacionDocumentoAjuste(tipoFactura, generadoCUF, CUIS, documentoSector, modalidad, generadoCUF, _estado_siat, _msgError) Then
+                If SD.ValidacionDocumentoAjuste(tipoFactura, CUFD, CUIS, documentoSector, modalidad, generadoCUF, _estado_siat, _msgError) Then
                     NotaCD._EstadoSiat = _estado_siat
                     NotaCD.setEstado()
                     ' In test runs, printing and emailing are skipped; the form is still closed
