@@ -1,0 +1,2 @@
+Public Class clsAnularFacturas
+End Class

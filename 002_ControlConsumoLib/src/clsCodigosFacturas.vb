@@ -1,0 +1,2 @@
+Public Class clsCodigosFacturas
+End Class

@@ -1,0 +1,2 @@
+Public Class clsDebitoCredito
+End Class

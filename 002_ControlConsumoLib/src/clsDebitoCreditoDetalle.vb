@@ -1,0 +1,2 @@
+Public Class clsDebitoCreditoDetalle
+End Class

@@ -1,0 +1,2 @@
+Public Class clsDetalleCuenta
+End Class

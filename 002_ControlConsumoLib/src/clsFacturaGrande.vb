@@ -1,0 +1,2 @@
+Public Class clsFacturaGrande
+End Class

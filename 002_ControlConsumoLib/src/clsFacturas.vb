@@ -1,0 +1,2 @@
+Public Class clsFacturas
+End Class

@@ -1,0 +1,2 @@
+Public Class clsMeseros
+End Class

@@ -1,0 +1,2 @@
+Public Class clsParaLLevar
+End Class

@@ -1,0 +1,2 @@
+Public Class clsPersonasSinMesa
+End Class

@@ -1,0 +1,2 @@
+Public Class ctlClientes
+End Class

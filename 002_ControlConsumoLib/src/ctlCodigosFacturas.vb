@@ -1,0 +1,2 @@
+Public Class ctlCodigosFacturas
+End Class

@@ -1,0 +1,2 @@
+Public Class ctlDetalleCuentaIntermediaria
+End Class

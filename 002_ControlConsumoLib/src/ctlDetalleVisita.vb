@@ -1,0 +1,2 @@
+Public Class ctlDetalleVisita
+End Class

@@ -1,0 +1,2 @@
+Public Class ctlFacturas
+End Class

@@ -1,0 +1,2 @@
+Public Class ctlMeseros
+End Class

@@ -1,0 +1,2 @@
+Public Class ctlParaLLevar
+End Class

@@ -1,0 +1,2 @@
+Public Class ctlPedido
+End Class

@@ -1,0 +1,2 @@
+Public Class ctlPersonasSinMesa
+End Class

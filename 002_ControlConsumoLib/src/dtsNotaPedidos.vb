@@ -1,0 +1,3 @@
+Public Class dtsNotaPedidos
+ Inherits DataSet
+End Class
