@@ -1,6 +1,5 @@
 Imports System.Text.RegularExpressions
 Imports System.Runtime.InteropServices
-Imports CrystalDecisions
 Imports System.IO
 Imports System.Net
 Imports System.Data.SqlClient
@@ -599,6 +598,21 @@ Public Module PropiedadesGenerales
 
     End Sub
     ''' <summary>
+    ''' Reads how the current configuration rounds cents: 0 none, 1 to half a unit, 2 to the unit.
+    ''' </summary>
+    Public Sub setRedondearDecimales()
+        Dim dt As DataTable = ControlConsumoLib.BD.ConsultaVer("RedondearCentavos", "Configuraciones", "idConfiguracion=" & ControlConsumoLib.VariableGeneral.gConfiguracionID)
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
+            ControlConsumoLib.VariableGeneral.gRedonderCentavosGlocal = ControlConsumoLib.VariableGeneral.NZ(dt.Rows(0).Item(0), 0)
+        End If
+    End Sub
+    ''' <summary>
+    ''' Turns the keyboard entry of the express sale on or off for this session.
+    ''' </summary>
+    Public Sub setVentaExpressTeclado(valor As Boolean)
+        ConfigRennelor.configuration.gVentaExpressTeclado = valor
+    End Sub
+    ''' <summary>
     ''' Busy-waits for dblSecs seconds on the UI thread. Any event handled during DoEvents runs to
     ''' completion before this call returns.
     ''' </summary>
@@ -620,7 +634,7 @@ Public Module PropiedadesGenerales
     ''' <summary>
     ''' True only on the listed machine names, and never under style 491.
     ''' </summary>
-    Public Function SoyComputadoraToptech() As Boolean
+    Public Function SoyComputadoraRennelor() As Boolean
         If (My.Computer.Name = "EQUIPO-DEV1" Or My.Computer.Name = "EQUIPO-DEV2" Or My.Computer.Name = "EQUIPO-DEV3" Or
             My.Computer.Name = "EQUIPO-DEV4" Or My.Computer.Name = "EQUIPO-DEV5" Or My.Computer.Name = "EQUIPO-OFICINA") And
             Not ConfigToptech.configuration.gStyleBoliches1 = 491 Then Return True
