@@ -8,7 +8,7 @@ Public Class CtlGastos_Facturas
 
     Public Sub Guardar(nit As String, nombre As String, nroFactura As Integer, nroAutorizacion As String, codigo As String, fecha As Date, importe As Double, descuento As Object,
                        gastoID As Integer, ice As Double, exento As Double, montoFacturado As Double)
-        Dim valores = Prm(nit, nombre, nroFactura, nroAutorizacion, codigo, fecha, importe, CDbl(VariableGeneral.NZ(descuento, 0)), gastoID, ice, exento, montoFacturado, Gastos_FacturaID)
+        Dim valores = Prm(nit, nombre, nroFactura.ToString, nroAutorizacion, codigo, fecha, importe, CDbl(VariableGeneral.NZ(descuento, 0)), gastoID, ice, exento, montoFacturado, Gastos_FacturaID)
         If Gastos_FacturaID = 0 Then
             BD.ConsultaInsertar3("@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8,@p9,@p10,@p11", "Gastos_Facturas(Nit,Nombre,NroFactura,NroAutorizacion,Codigo,Fecha,Importe,Descuento,GastoID,ICE,Exento,MontoFacturado)", Gastos_FacturaID, "", valores)
         Else
@@ -18,7 +18,7 @@ Public Class CtlGastos_Facturas
 
     Public Function ExisteFactura(nit As String, nroFactura As Integer, nroAutorizacion As String) As Boolean
         Return BD.ConsultaVer("SELECT count(*) FROM Gastos_Facturas WHERE Nit=@p0 AND NroFactura=@p1 AND NroAutorizacion=@p2 AND Gastos_FacturaID<>@p3",
-                              Prm(nit, nroFactura, nroAutorizacion, Gastos_FacturaID)).Rows(0)(0) > 0
+                              Prm(nit, nroFactura.ToString, nroAutorizacion, Gastos_FacturaID)).Rows(0)(0) > 0
     End Function
     Public Function DevolverFastos_Facturas(gastoID As Integer) As DataTable
         Return BD.ConsultaVer("SELECT * FROM Gastos_Facturas WHERE GastoID=@p0", Prm(gastoID))

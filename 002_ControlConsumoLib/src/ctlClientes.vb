@@ -210,13 +210,12 @@ Public Class ctlClientes
         nombre = If(dt.Rows.Count > 0, Texto(dt.Rows(0), "Nombre"), "")
         apellidos = If(dt.Rows.Count > 0, Texto(dt.Rows(0), "Apellidos"), "")
     End Sub
-    Public Sub getClienteNombreParaFacial1(codigo As String, ByRef nombre As String, ByRef apellidos As String, ByRef esAntigua As Boolean, ByRef direccion As String, ByRef curso As String, ByRef productoID As Integer)
+    Public Sub getClienteNombreParaFacial1(codigo As String, ByRef nombre As String, ByRef apellidos As String, ByRef esAntigua As Boolean, ByRef direccion As String, ByRef curso As String, productoID As Integer)
         getClienteNombreParaHuellaPorCodigo(codigo, nombre, apellidos)
         Dim r As DataRow = Fila(ID)
         esAntigua = r IsNot Nothing AndAlso Texto(r, "Activo") <> "1"
         direccion = Texto(r, "Direccion")
         curso = Texto(r, "Comentarios")
-        productoID = Val(Texto(r, "ProductoID"))
     End Sub
     ' Turnstile: the client's name, its package and when the package expires.
     Public Sub ObtenerDatosClientesMolinete(ByRef fechaExpiracion As Object, ByRef nombre As String, ByRef apellidos As String, ByRef paquete As String, codigo As Object)

@@ -36,8 +36,8 @@ Public Class ctlDetalleCuenta
             debe = Math.Round(debe * (1 - _Desc / 100), 2)
         End If
         Dim obs As String = If(observaciones <> "", observaciones, Comentarios)
-        BD.ConsultaInsertar3("@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,0,@p8,@p9,@p10,@p11,@p12,@p13,@p14,0",
-                             "DetalleCuenta(VisitaID,ProductoID,Cantidad,Hora,PrecioUnit,Pago,Debe,Cerrada,Borrada,MeseroID,TomoPedidoMeseroID,Comentarios,PC,Orden,AlmacenID,Descuento,Terminado)", ID, "",
+        BD.ConsultaInsertar3("@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,0,@p8,@p9,@p10,@p11,@p12,@p13,@p14",
+                             "DetalleCuenta(VisitaID,ProductoID,Cantidad,Hora,PrecioUnit,Pago,Debe,Cerrada,Borrada,MeseroID,TomoPedidoMeseroID,Comentarios,PC,Orden,AlmacenID,Descuento)", ID, "",
                              Prm(visitaID, productoID, cantidad, fecha, precioUnit, pago, debe, Bit(cerrada), VariableGeneral.NZ(meseroID, 0), tomoPedidoMeseroID, obs, My.Computer.Name, nroOrden, CInt(VariableGeneral.NZ(almacenID, 0)), descuento))
         If ID = 0 Then Exit Sub
         If CInt(VariableGeneral.NZ(clienteID, 0)) > 0 Then
@@ -152,7 +152,7 @@ Public Class ctlDetalleCuenta
                                         Prm(acumulado, Math.Max(acumulado - pagado, 0), Bit(acumulado <= pagado), actual.Rows(0)("ID")))
             End If
         ElseIf acumulado > 0 Then
-            BD.ConsultWithOutAlerts("INSERT INTO DetalleCuenta(VisitaID,ProductoID,Cantidad,Hora,PrecioUnit,Pago,Debe,Cerrada,Borrada,PC,Terminado) VALUES (@p0,@p1,1,@p2,@p3,0,@p3,0,0,@p4,1)",
+            BD.ConsultWithOutAlerts("INSERT INTO DetalleCuenta(VisitaID,ProductoID,Cantidad,Hora,PrecioUnit,Pago,Debe,Cerrada,Borrada,PC) VALUES (@p0,@p1,1,@p2,@p3,0,@p3,0,0,@p4)",
                                     Prm(visitaID, ProductoServicio, Now, acumulado, My.Computer.Name))
         End If
     End Sub
@@ -352,7 +352,7 @@ Public Class ctlDetalleCuenta
         End If
         Dim precio As Double = r("PrecioUnit")
         BD.ConsultWithOutAlerts("UPDATE DetalleCuenta SET Cantidad = Cantidad - 1, Debe = Debe - @p0 WHERE ID=@p1", Prm(precio, ID))
-        BD.ConsultWithOutAlerts("INSERT INTO DetalleCuenta(VisitaID,ProductoID,Cantidad,Hora,PrecioUnit,Pago,Debe,Cerrada,Borrada,MeseroID,PC,Orden,Terminado) VALUES (@p0,@p1,1,@p2,@p3,0,@p3,0,0,@p4,@p5,@p6,1)",
+        BD.ConsultWithOutAlerts("INSERT INTO DetalleCuenta(VisitaID,ProductoID,Cantidad,Hora,PrecioUnit,Pago,Debe,Cerrada,Borrada,MeseroID,PC,Orden) VALUES (@p0,@p1,1,@p2,@p3,0,@p3,0,0,@p4,@p5,@p6)",
                                 Prm(visitaDestinoID, r("ProductoID"), r("Hora"), precio, r("MeseroID"), My.Computer.Name, r("Orden")))
     End Sub
     Public Sub traspasarAvisitaId(visitaDestinoID As Integer)
@@ -368,10 +368,9 @@ Public Class ctlDetalleCuenta
         BD.ConsultWithOutAlerts("UPDATE DetalleCuenta SET Cantidad = Cantidad - @p0, Debe = Debe - @p1 WHERE ID=@p2", Prm(cantidad, monto, detalleCuentaID))
     End Sub
 
-    ' Items of the temporary (not yet confirmed) order of this PC: deleted, or kept.
+    ' Deletes the item (ID) for now, or brings it back.
     Public Sub BorrandoTemporal(borrar As Boolean)
-        If borrar Then BD.ConsultWithOutAlerts("UPDATE DetalleCuenta SET Borrada=1 WHERE PC=@p0 AND Terminado=0 AND Cerrada=0 AND Pago=0", Prm(My.Computer.Name)) _
-        Else BD.ConsultWithOutAlerts("UPDATE DetalleCuenta SET Terminado=1 WHERE PC=@p0 AND Terminado=0", Prm(My.Computer.Name))
+        BD.ConsultWithOutAlerts("UPDATE DetalleCuenta SET Borrada=@p0 WHERE ID=@p1", Prm(Bit(borrar), ID))
     End Sub
 
     ' 1 green, 2 yellow, 3 red: today's sales against the amount given.
@@ -402,7 +401,7 @@ Public Class ctlDetalleCuenta
     End Function
 
     ' Stock of the product (its recipe is another class's): down by cantidad.
-    Public Sub reducirStock(ctlp As Object, devolver As Boolean, cantidad As Double, almacenID As Integer, detalleID As Integer, esCombo As Boolean, esPaquete As Boolean,
+    Public Sub reducirStock(ctlp As ctlProductos, devolver As Boolean, cantidad As Double, almacenID As Integer, detalleID As Integer, esCombo As Boolean, esPaquete As Boolean,
                             ByRef costo As Double, precio As Double, productoID As Integer, soloCosto As Boolean, conReceta As Boolean)
         costo = VariableGeneral.NZ(BD.ConsultaVer("SELECT Costo FROM Productos WHERE ID=@p0", Prm(productoID)).Rows(0)(0), 0) * cantidad
         If soloCosto Then Exit Sub

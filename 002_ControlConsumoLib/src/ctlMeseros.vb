@@ -101,7 +101,7 @@ Public Class ctlMeseros
     End Function
     ' Drivers that take the delivery apps' orders (they have an app id).
     Public Function devolverMotociclistasParaApp() As DataTable
-        Return BD.ConsultaVer(Lista & "Activo=1 AND TipoUsuarioID=@p0 AND COALESCE(qtID,'') <> '' ORDER BY Nombre", Prm(CInt(TipoUsuarioLlevarID.Repartidor)))
+        Return BD.ConsultaVer(Lista & "Activo=1 AND TipoUsuarioID=@p0 AND qtID IS NOT NULL ORDER BY Nombre", Prm(CInt(TipoUsuarioLlevarID.Repartidor)))
     End Function
     Private Const Grilla As String = "SELECT Meseros.MeseroID, Meseros.Nombre, Meseros.TipoUsuarioID, Meseros.Telefono, Meseros.CI, Meseros.Codigo, Meseros.Porcentaje, Meseros.email FROM Meseros WHERE "
     Public Function devolverMeserosActivos() As DataTable
