@@ -50,6 +50,11 @@ Public Class ctlClientes
         subirCantidad = VariableGeneral.NZ(dt.Rows(0)("MontoMaximo"), 0)
         aviso = VariableGeneral.NZ(dt.Rows(0)("Aviso"), "")
     End Sub
+    Public Function DevolverDescuento(clienteID As Object) As Double
+        Dim porcentaje As Double
+        DevolverDescuento(clienteID, porcentaje, 0, 0, "")
+        Return porcentaje
+    End Function
     Public Function DevolverFacturaCredito(clienteID As Object) As Boolean
         Return Texto(Fila(clienteID), "FacturaCredito") = "1"
     End Function
@@ -204,12 +209,13 @@ Public Class ctlClientes
     End Sub
 
     ' Fingerprint / face readers: the client behind the reader's code.
-    Public Sub getClienteNombreParaHuellaPorCodigo(codigo As String, ByRef nombre As String, ByRef apellidos As String)
-        Dim dt As DataTable = BD.ConsultaVer("SELECT ID, Nombre, Apellidos FROM Clientes WHERE Codigo=@p0", Prm(codigo))
+    Public Function getClienteNombreParaHuellaPorCodigo(codigo As String, ByRef nombre As String, ByRef apellidos As String) As Integer
+        Dim dt As DataTable = BD.ConsultaVer("SELECT ID, Nombre, Apellidos FROM Clientes WHERE Codigo=@p0 OR CI=@p0 ORDER BY ID", Prm(codigo))
         ID = If(dt.Rows.Count > 0, dt.Rows(0)("ID"), 0)
         nombre = If(dt.Rows.Count > 0, Texto(dt.Rows(0), "Nombre"), "")
         apellidos = If(dt.Rows.Count > 0, Texto(dt.Rows(0), "Apellidos"), "")
-    End Sub
+        Return ID
+    End Function
     Public Sub getClienteNombreParaFacial1(codigo As String, ByRef nombre As String, ByRef apellidos As String, ByRef esAntigua As Boolean, ByRef direccion As String, ByRef curso As String, productoID As Integer)
         getClienteNombreParaHuellaPorCodigo(codigo, nombre, apellidos)
         Dim r As DataRow = Fila(ID)

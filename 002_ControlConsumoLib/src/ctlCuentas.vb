@@ -1,7 +1,7 @@
 ' Cash accounts (Cuentas) a payment can go to: 1 cash bolivianos, 2 dollars, 3 card, 4 advances, others.
 Public Class ctlCuentas
     Public Enum CuentaID
-        CajaChica = 1
+        Bolivianos = 1
         Dolares = 2
         Tarjeta = 3
         Anticipos = 4

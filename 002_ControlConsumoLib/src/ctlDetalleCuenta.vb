@@ -107,7 +107,7 @@ Public Class ctlDetalleCuenta
     End Function
 
     ' Writes what an item has paid and still owes (partial payment).
-    Public Sub PagoParcialCuenta(pago As Double, debe As Double, cerrada As Boolean, comentarios As String)
+    Public Sub PagoParcialCuenta(pago As Double, debe As Double, cerrada As Boolean, Optional comentarios As String = "")
         BD.ConsultWithOutAlerts("UPDATE DetalleCuenta SET Pago=@p0, Debe=@p1, Cerrada=@p2, Comentarios=@p3 WHERE ID=@p4",
                                 Prm(pago, debe, Bit(cerrada OrElse debe = 0), comentarios, ID))
     End Sub

@@ -64,6 +64,16 @@ Public Class ctlMeseros
         Return clsMes._EsAsistente
     End Function
 
+    ' Finds the staff member whose code was typed (of that kind of user, when given).
+    Public Function verificarCodigo(codigo As String, ByRef meseroID As Object, ByRef nombre As String, tipoUsuarioID As Integer) As Boolean
+        Dim dt As DataTable = BD.ConsultaVer("SELECT MeseroID, Nombre FROM Meseros WHERE Codigo=@p0 AND Activo=1 AND (@p1=0 OR TipoUsuarioID=@p1)", Prm(codigo, tipoUsuarioID))
+        If dt.Rows.Count = 0 Then Return False
+        SetMeseroID(dt.Rows(0)("MeseroID"))
+        meseroID = clsMes._MeseroID
+        nombre = clsMes._Nombre
+        Return True
+    End Function
+
     Public Sub GuardarMesero(nombre As String, telefono As String, ci As String, activo As Boolean, codigo As String, contrasenha As String, tipoUsuarioID As Object,
                              esAsistente As Boolean, porcentaje As Object, fechaInicio As Date, email As String)
         clsMes._Nombre = nombre

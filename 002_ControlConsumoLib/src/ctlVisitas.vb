@@ -67,8 +67,8 @@ Public Class ctlVisitas
         End If
     End Sub
 
-    ' True keeps the account open on its table, False closes it.
-    Public Function Ocupar1(enMesa As Boolean) As Boolean
+    ' True (the default) keeps the account open on its table, False closes it.
+    Public Function Ocupar1(Optional enMesa As Boolean = True) As Boolean
         clsVis._EnMesa = enMesa
         Return Actualizar("EnMesa", Bit(enMesa))
     End Function
@@ -148,17 +148,18 @@ Public Class ctlVisitas
     End Function
 
     ' The open account of a table (by its ID or its code).
-    Public Sub ToLoadLastVisitaActivaByMesaID(mesaID As Integer)
-        CargarUltimaActiva("Visitas.MesaID=@p0", mesaID)
-    End Sub
-    Public Sub ToReturnLastVisitaActivaByMesaCodigo1(codigo As String)
-        CargarUltimaActiva("Visitas.MesaID IN (SELECT ID FROM Mesas WHERE Codigo=@p0)", codigo)
-    End Sub
-    Private Sub CargarUltimaActiva(condicion As String, valor As Object)
+    Public Function ToLoadLastVisitaActivaByMesaID(mesaID As Integer) As Boolean
+        Return CargarUltimaActiva("Visitas.MesaID=@p0", mesaID)
+    End Function
+    Public Function ToReturnLastVisitaActivaByMesaCodigo1(codigo As String) As Boolean
+        Return CargarUltimaActiva("Visitas.MesaID IN (SELECT ID FROM Mesas WHERE Codigo=@p0)", codigo)
+    End Function
+    Private Function CargarUltimaActiva(condicion As String, valor As Object) As Boolean
         Dim dt As DataTable = BD.ConsultaVer("SELECT max(Visitas.ID) FROM Visitas WHERE Visitas.EnMesa=1 AND " & condicion, Prm(valor))
         clsVis._ID = VariableGeneral.NZ(dt.Rows(0)(0), 0)
         If clsVis._ID > 0 Then clsVis.llenarclase() Else clsVis._MesaID = 0
-    End Sub
+        Return clsVis._ID > 0
+    End Function
 
     ' The open account of a table opened since the start of the business day (0 if none).
     Public Function yaAbrioHoy(mesaID As Integer) As Integer
