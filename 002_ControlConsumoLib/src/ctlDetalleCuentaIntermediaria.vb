@@ -1,2 +1,40 @@
+' Orders of the delivery platforms (DeliveryApp) turned into accounts of this place.
 Public Class ctlDetalleCuentaIntermediaria
+    ' Opens a take-away account with the order's items (products by code); visitaID gets the
+    ' account, mensaje what went wrong.
+    Public Function MeterEnLaCuentaDeliveryPlataforma(nroOrden As Object, meseroID As Integer, ByRef mensaje As String, ByRef visitaID As Integer, plataforma As Integer, nombrePlataforma As String) As Boolean
+        Dim pedido As DataTable = BD.ConsultaVer("SELECT * FROM DeliveryApp WHERE ORDER_NO=@p0", Prm(nroOrden.ToString))
+        If pedido.Rows.Count = 0 Then
+            mensaje &= "No existe el pedido " & nroOrden.ToString & vbCrLf
+            Return False
+        End If
+        Dim p As DataRow = pedido.Rows(0)
+        If VariableGeneral.NZ(p("VISITA_ID"), 0) > 0 Then
+            visitaID = p("VISITA_ID")
+            Return True
+        End If
+        Dim items As DataTable = BD.ConsultaVer("SELECT DeliveryApp_Detalle.QUANTITY, DeliveryApp_Detalle.ORDER_PRICE, DeliveryApp_Detalle.ORDER_NOTE, DeliveryApp_Detalle.ORDER_SKU, Productos.ID FROM DeliveryApp_Detalle LEFT JOIN Productos ON (Productos.Codigo = DeliveryApp_Detalle.ORDER_SKU OR Productos.CodigoPY = DeliveryApp_Detalle.ORDER_SKU) WHERE DeliveryApp_Detalle.DeliveryAppID=@p0",
+                                                Prm(p("DeliveryID")))
+        For Each r As DataRow In items.Rows
+            If IsDBNull(r("ID")) Then
+                mensaje &= "No existe el producto " & VariableGeneral.NZ(r("ORDER_SKU"), "").ToString & vbCrLf
+                Return False
+            End If
+        Next
+        Dim llevar As New ctlParaLLevar
+        llevar.GuardarParaLlevar(VariableGeneral.NZ(p("DELIVERY_NAME"), nombrePlataforma & " " & nroOrden.ToString), VariableGeneral.NZ(p("BILL_NAME"), ""), VariableGeneral.NZ(p("NIT"), "").ToString,
+                                 Now, VariableGeneral.NZ(p("DELIVERY_PHONE"), "").ToString, VariableGeneral.NZ(p("DELIVERY_ADDRESS_1"), ""), 0, VariableGeneral.NZ(p("DELIVERY_NOTES"), ""),
+                                 p("LATY_NUM"), p("LONX_NUM"), nombrePlataforma, VariableGeneral.NZ(p("ORDER_EMAIL"), ""))
+        Dim vis As New ctlVisitas
+        vis.Save(Now, 0, 0, llevar.GetParaLlevarID, 0, nombrePlataforma & " " & nroOrden.ToString, meseroID)
+        visitaID = vis.GetID
+        For Each r As DataRow In items.Rows
+            Dim det As New ctlDetalleCuenta
+            Dim cantidad As Double = VariableGeneral.NZ(r("QUANTITY"), 1)
+            Dim precio As Double = VariableGeneral.NZ(r("ORDER_PRICE"), 0)
+            det.Save1(cantidad, Now, visitaID, r("ID"), precio, 0, cantidad * precio, False, meseroID, False, "", False, 1, meseroID, VariableGeneral.NZ(r("ORDER_NOTE"), ""), 0, False, 0, 0, 0, 1, True, 0, 0)
+        Next
+        BD.ConsultWithOutAlerts("UPDATE DeliveryApp SET VISITA_ID=@p0 WHERE DeliveryID=@p1", Prm(visitaID, p("DeliveryID")))
+        Return True
+    End Function
 End Class
