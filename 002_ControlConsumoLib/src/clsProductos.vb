@@ -106,9 +106,9 @@ Public Class clsProductos
         Return BD.ConsultaVer("SELECT ID FROM Productos WHERE Codigo=@c AND COALESCE(borrado,0)=0", Parametros("@c", codigo.ToString)).Rows.Count > 0
     End Function
 
-    Public Sub SetProductoID(id As Integer)
-        _ID = id
-    End Sub
+    Public Function ToReturnCodigos() As DataTable
+        Return BD.ConsultaVer("ID, Codigo, Nombre", "Productos", "COALESCE(borrado,0)=0", "Codigo")
+    End Function
 
     Public Function devolverTiposProductosPorDescripcion1() As DataTable
         Return BD.ConsultaVer("TipoProductoID,Descripcion", "TiposProductos", "", "Descripcion")

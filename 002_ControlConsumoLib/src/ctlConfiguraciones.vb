@@ -131,6 +131,9 @@ Public Class ctlConfiguraciones
     Public Function devolverFacturarPropina() As Boolean
         Return clsConf.LeerBoolean("FacturarPropina")
     End Function
+    Public Sub GuardarFacturarPropina(valor As Boolean)
+        clsConf.Guardar("FacturarPropina", valor)
+    End Sub
     Public Function DevolverSoloAdminBorra() As Boolean
         Return clsConf.LeerBoolean("SoloAdminBorra")
     End Function
