@@ -56,8 +56,8 @@ Partial Public Class frmControlCajaTurnoCiego
     'Cuadro de texto
     Friend WithEvents txtAnticiposDol As CuadroDeTexto
     Friend WithEvents Label42 As System.Windows.Forms.Label
-    Friend WithEvents txtOtrasCajasBs As ControlConsumoLib.CuadroDeTexto
-    Friend WithEvents txtOtrasCajasDol As ControlConsumoLib.CuadroDeTexto
+    Friend WithEvents txtOtrasCajasBs As CuadroDeTexto
+    Friend WithEvents txtOtrasCajasDol As CuadroDeTexto
     Friend WithEvents txtPropinasTarjeta As CuadroDeTexto
     Friend WithEvents lblPropinaTarjeta As Label
     Friend WithEvents lblVoucheTarjeta As Label

@@ -1,4 +1,4 @@
-Imports ControlConsumo.ControlConsumoLib
+Imports ControlConsumoLib
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEntObservacionesCocina
     Inherits ControlConsumo.FrmAHeredarEnt2

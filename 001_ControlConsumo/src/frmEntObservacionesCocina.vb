@@ -1,4 +1,4 @@
-Imports ControlConsumo.ControlConsumoLib
+Imports ControlConsumoLib
 Public Class frmEntObservacionesCocina
     Private ReadOnly ctlObs As New ctlObservacionesCocina
     Public Overrides Sub Guardar()

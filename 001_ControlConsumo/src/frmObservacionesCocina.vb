@@ -1,4 +1,4 @@
-Imports ControlConsumo.ControlConsumoLib
+Imports ControlConsumoLib
 Public Class frmObservacionesCocina
 
     Private ReadOnly ctlObs As New ctlObservacionesCocina
