@@ -388,7 +388,7 @@ Public Class ctlProductos
     Public Sub EliminarFamilia()
         If BD.ConsultaEliminar("Familias", "FamiliaID=" & clsFam._FamiliaID) = 0 Then MsgBox("no se puede eliminar la Familia, se encuentra en uso")
     End Sub
-    Public Function devolverFamilia(search As String, field As String) As DataTable
+    Public Function devolverFamilia(Optional search As String = "", Optional field As String = "") As DataTable
         Return BD.ConsultaVer("FamiliaID,Codigo,Descripcion", "Familias", "", "Descripcion")
     End Function
     Public Function devolverFamiliaPorDescripcion() As DataTable
