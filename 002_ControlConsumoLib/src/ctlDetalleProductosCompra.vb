@@ -47,7 +47,7 @@ Public Class ctlDetalleProductosCompra
 
     ' Fills the purchase report table (dtsComprasGastosNew) with the purchase's lines.
     Public Sub DevolverDataSetComproGastos(ByVal ds As DataSet, ByVal tabla As String, ByVal CompraID As Integer)
-        BD.ConsultaVerDataset(ds, "select Productos.Nombre, Productos.Presentacion as Descripcion, DetalleProductosCompra.Cantidad, DetalleProductosCompra.CostoUnitario, DetalleProductosCompra.Cantidad * DetalleProductosCompra.CostoUnitario as MontoTotal, DetalleProductosCompra.CostoBruto as CostoContable, DetalleProductosCompra.Cantidad * DetalleProductosCompra.CostoBruto as CostoTotal " &
+        BD.ConsultaVerDataset(ds, "select Productos.Nombre, Productos.Presentacion as Descripcion, cast(DetalleProductosCompra.Cantidad as float) as Cantidad, cast(DetalleProductosCompra.CostoUnitario as float) as CostoUnitario, cast(DetalleProductosCompra.Cantidad * DetalleProductosCompra.CostoUnitario as float) as MontoTotal, cast(DetalleProductosCompra.CostoBruto as float) as CostoContable, cast(DetalleProductosCompra.Cantidad * DetalleProductosCompra.CostoBruto as float) as CostoTotal " &
             "from DetalleProductosCompra inner join Productos on Productos.ID = DetalleProductosCompra.ProductoID where DetalleProductosCompra.CompraID = " & CompraID & " order by DetalleProductosCompra.DetalleProductoCompraID", tabla)
     End Sub
 

@@ -39,7 +39,7 @@ Public Class ctlDetallesAjustes
     End Function
     ' Fills the report table (dtsReporteAjusteInv) with the adjustment's lines.
     Public Sub DevolverDetalleAjuste(ByVal ds As DataSet, ByVal tabla As String, ByVal AjusteID As Integer)
-        BD.ConsultaVerDataset(ds, "select Almacenes.Nombre as Almacen, cast(Ajustes.AjusteID as varchar(20)) as AjusteID, TiposProductos.Descripcion as Categoria, Productos.Nombre as Producto, cast(DetallesAjustes.CantidadTeorica as varchar(30)) as CantidadTeorica, Productos.Presentacion, cast(DetallesAjustes.Cantidad as varchar(30)) as CantidadAjustada, DetallesAjustes.CantidadFinal as CantidadFinalAjustada, cast(DetallesAjustes.Cantidad * DetallesAjustes.Costo as varchar(30)) as CostoTotal, DetallesAjustes.Observacion " &
+        BD.ConsultaVerDataset(ds, "select Almacenes.Nombre as Almacen, cast(Ajustes.AjusteID as varchar(20)) as AjusteID, TiposProductos.Descripcion as Categoria, Productos.Nombre as Producto, cast(DetallesAjustes.CantidadTeorica as varchar(30)) as CantidadTeorica, Productos.Presentacion, cast(DetallesAjustes.Cantidad as varchar(30)) as CantidadAjustada, cast(DetallesAjustes.CantidadFinal as float) as CantidadFinalAjustada, cast(DetallesAjustes.Cantidad * DetallesAjustes.Costo as varchar(30)) as CostoTotal, DetallesAjustes.Observacion " &
             "from (((DetallesAjustes inner join Ajustes on Ajustes.AjusteID = DetallesAjustes.AjusteID) inner join Productos on Productos.ID = DetallesAjustes.ProductoID) left join TiposProductos on TiposProductos.TipoProductoID = Productos.TipoProductoID) left join Almacenes on Almacenes.AlmacenID = Ajustes.AlmacenID " &
             "where DetallesAjustes.AjusteID = " & AjusteID & " order by TiposProductos.Descripcion, Productos.Nombre", tabla)
     End Sub

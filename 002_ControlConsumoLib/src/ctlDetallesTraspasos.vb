@@ -37,7 +37,7 @@ Public Class ctlDetallesTraspasos
 
     ' Fills the delivery-note table (dtsReporteSalida) with the transfer's lines.
     Public Sub DevolverDetalleTraspaso(ByVal ds As DataSet, ByVal tabla As String, ByVal TraspasoID As Integer, ByVal AlmacenID As Integer)
-        BD.ConsultaVerDataset(ds, "select Productos.ID, TiposProductos.Descripcion as Tipos, Productos.Nombre, cast(DetallesTraspasos.CantidadTeorica as varchar(30)) as enStock, cast(Productos.CantidadML as varchar(30)) as CantidadML, Productos.UnidadContenido, Productos.Presentacion, cast(DetallesTraspasos.Cantidad as varchar(30)) as CantidadAjustada, cast(DetallesTraspasos.CantidadFinal as varchar(30)) as CantidadFinal, DetallesTraspasos.Observacion, DetallesTraspasos.Costo, cast(Productos.Habilitado as varchar(10)) as Habilitado " &
+        BD.ConsultaVerDataset(ds, "select Productos.ID, TiposProductos.Descripcion as Tipos, Productos.Nombre, cast(DetallesTraspasos.CantidadTeorica as varchar(30)) as enStock, cast(Productos.CantidadML as varchar(30)) as CantidadML, cast(Productos.UnidadContenido as varchar(30)) as UnidadContenido, Productos.Presentacion, cast(DetallesTraspasos.Cantidad as varchar(30)) as CantidadAjustada, cast(DetallesTraspasos.CantidadFinal as varchar(30)) as CantidadFinal, DetallesTraspasos.Observacion, cast(DetallesTraspasos.Costo as float) as Costo, cast(Productos.Habilitado as varchar(10)) as Habilitado " &
             "from (DetallesTraspasos inner join Productos on Productos.ID = DetallesTraspasos.ProductoID) left join TiposProductos on TiposProductos.TipoProductoID = Productos.TipoProductoID where DetallesTraspasos.TraspasoID = " & TraspasoID & " order by TiposProductos.Descripcion, Productos.Nombre", tabla)
     End Sub
 End Class
