@@ -28,7 +28,7 @@ Public Class ctlDetalleProduccion
     ' The products that are produced, to fill in a new production (or a kitchen order).
     Public Function DevolverPedidoAcocina() As DataTable
         Return BD.ConsultaVer("select 0 as DetalleProduccionID, " & Columnas & "cast(null as float) as Cantidad, cast(null as float) as Eliminada, cast(null as float) as Reciclada, cast(null as float) as Uso, cast('' as varchar(200)) as Observaciones, " & Extra &
-            " from Productos inner join CategoriasProduccion on CategoriasProduccion.CategoriaProduccionID = Productos.CategoriaProduccionID where Productos.borrado = 0 order by CategoriasProduccion.Nombre, Productos.Nombre")
+            " from Productos inner join CategoriasProduccion on CategoriasProduccion.CategoriaProduccionID = Productos.CategoriaProduccionID where coalesce(Productos.borrado, 0) = 0 order by CategoriasProduccion.Nombre, Productos.Nombre")
     End Function
     Public Function devolverDetallesProduccionXProduccionID(ByVal ProduccionID As Integer) As DataTable
         If ProduccionID = 0 Then Return DevolverPedidoAcocina()

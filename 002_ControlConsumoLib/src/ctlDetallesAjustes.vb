@@ -14,7 +14,7 @@ Public Class ctlDetallesAjustes
         Const campos As String = "select Productos.ID, TiposProductos.Descripcion as Tipos, Productos.Codigo, Productos.Nombre, Productos.Presentacion, Productos.CantidadML, Productos.UnidadContenido, "
         Const resto As String = "TiposProductos.Orden, cast(Productos.Habilitado as bit) as Habilitado from Productos left join TiposProductos on TiposProductos.TipoProductoID = Productos.TipoProductoID"
         If AjusteID = 0 Then
-            Return BD.ConsultaVer(campos & "cast(Productos.Stock" & CInt(AlmacenID) & " as float) as enStock, Productos.Costo, Productos.CostoBruto, cast(null as float) as CantidadAjustada, cast(null as float) as CantidadFinal, cast('' as varchar(500)) as Observacion, " & resto & " where Productos.borrado = 0 order by TiposProductos.Orden, Productos.Nombre")
+            Return BD.ConsultaVer(campos & "cast(Productos.Stock" & CInt(AlmacenID) & " as float) as enStock, Productos.Costo, Productos.CostoBruto, cast(null as float) as CantidadAjustada, cast(null as float) as CantidadFinal, cast('' as varchar(500)) as Observacion, " & resto & " where coalesce(Productos.borrado, 0) = 0 order by TiposProductos.Orden, Productos.Nombre")
         End If
         Return BD.ConsultaVer(campos & "DetallesAjustes.CantidadTeorica as enStock, DetallesAjustes.Costo, DetallesAjustes.CostoBruto, DetallesAjustes.Cantidad as CantidadAjustada, DetallesAjustes.CantidadFinal, DetallesAjustes.Observacion, " & resto & " inner join DetallesAjustes on DetallesAjustes.ProductoID = Productos.ID where DetallesAjustes.AjusteID = @a order by TiposProductos.Orden, Productos.Nombre", New Dictionary(Of String, Object) From {{"a", AjusteID}})
     End Function

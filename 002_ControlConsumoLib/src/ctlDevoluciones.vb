@@ -4,7 +4,7 @@ Public Class ctlDevoluciones
     Public Function DevolverUltimasCuentas(ByVal ClienteID As Integer) As DataTable
         Return BD.ConsultaVer("select DetalleCuenta.ID, DetalleCuenta.ProductoID, Productos.Nombre, DetalleCuenta.Hora, DetalleCuenta.Cantidad, DetalleCuenta.Pago, DetalleCuenta.Debe, cast(Devoluciones.Cantidad as float) as Devolucion, Devoluciones.Observacion " &
             "from ((DetalleCuenta inner join Visitas on Visitas.ID = DetalleCuenta.VisitaID) inner join Productos on Productos.ID = DetalleCuenta.ProductoID) left join Devoluciones on Devoluciones.DetalleCuentaID = DetalleCuenta.ID " &
-            "where Visitas.ClienteID = @c and DetalleCuenta.Borrada = 0 and DetalleCuenta.Hora >= @f order by DetalleCuenta.Hora desc", New Dictionary(Of String, Object) From {{"c", ClienteID}, {"f", Today.AddMonths(-3)}})
+            "where Visitas.ClienteID = @c and coalesce(DetalleCuenta.Borrada, 0) = 0 and DetalleCuenta.Hora >= @f order by DetalleCuenta.Hora desc", New Dictionary(Of String, Object) From {{"c", ClienteID}, {"f", Today.AddMonths(-3)}})
     End Function
     Public Function devolverCantidadAnterior(ByVal DetalleCuentaID As Integer) As Double
         Dim tbl As DataTable = BD.ConsultaVer("select Cantidad from Devoluciones where DetalleCuentaID = @d", New Dictionary(Of String, Object) From {{"d", DetalleCuentaID}})
