@@ -87,6 +87,20 @@ Partial Public Class AlmacenTests
         Assert.Equal(0.0, Stock(prod, externo))
     End Sub
 
+    ' A new production puts what was made, less what was thrown away, into the warehouse.
+    <Fact>
+    Public Sub ProduccionSumaLoProducidoMenosLoEliminado()
+        Dim prod As Integer = NuevoProducto()
+        Contar(prod, 1, 1)
+        Dim ctlPro As New ctlProduccion
+        ctlPro.GuardarProduccion(Now, "produccion", 1)
+        Assert.True(ctlPro.GetProduccionID > 0)
+        Dim ctlDet As New ctlDetalleProduccion
+        ctlDet.SetDetalleProduccionID(0)
+        ctlDet.GuardarDetalleProduccion(5, "", ctlPro.GetProduccionID, prod, 2, 0, True, False, 1)
+        Assert.Equal(4.0, Stock(prod, 1))
+    End Sub
+
     <Fact>
     Public Sub CompraAProveedorSubeElStock()
         Dim prod As Integer = NuevoProducto()
