@@ -1,1 +1,0 @@
-' Stand-ins for outside libraries that no registry serves (see README).
