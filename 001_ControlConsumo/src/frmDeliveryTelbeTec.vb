@@ -1,5 +1,4 @@
 Imports ControlConsumoLib
-Imports System.Configuration
 Imports ConfigRennelor
 Imports System.Xml
 Imports System.IO

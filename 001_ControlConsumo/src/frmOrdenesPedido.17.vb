@@ -5,7 +5,6 @@ Imports ControlConsumoLib.ImprimiendoComandas
 Imports ControlConsumoLib.VariableGeneral
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
-Imports System.Configuration
 Imports ControlConsumoLib
 Imports ConfigRennelor
 Imports System.Management

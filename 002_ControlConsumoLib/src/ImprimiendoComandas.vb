@@ -471,7 +471,7 @@ Partial Public Module ImprimiendoComandas
                 End If
 
 
-                If configuration.gStyleBoliches1 = 261 Then
+                If gStyleBoliches1 = 261 Then
                     Dim clsDMM As New clsDeliveryApp
                     Dim nroDMM As String = clsDMM.getOrderNroByVisitaId(VisitaID, 3, 0)
                     If nroDMM.Length > 1 Then
