@@ -5,18 +5,19 @@ Namespace SqlServer
     ''' Stand-in for SQL Server: PostgreSQL runs the program's T-SQL. Functions and operators live in
     ''' stubs/sqlserver.sql; this rewrite carries only what a function can't: TOP n, [names], 'text' aliases, CHAR(n), @@VERSION,
     ''' 'True'/'False' for bit columns, the unit word of DATEADD/DATEDIFF/DATEPART/DATENAME, the type word of
-    ''' CONVERT, IDENTITY(1,1), UPDATE/DELETE ... FROM joins, a batch of UPDATE and SELECT, and LIKE without case (SQL Server's collation).
+    ''' CONVERT, PIVOT, IDENTITY(1,1), UPDATE/DELETE ... FROM joins, a batch of UPDATE and SELECT, and LIKE without case (SQL Server's collation).
     ''' </summary>
     Public Class Reescritura
         Private Const Marca As Char = ChrW(1)
 
         Public Shared Function Reescribir(sql As String) As String
             Dim textos As New List(Of String)
-            ' String literals are set aside so that nothing below touches them.
+            ' String literals are set aside so that nothing below touches them; comments go.
             Dim s As String = Regex.Replace(sql, "'(?:[^']|'')*'", Function(m)
                                                                      textos.Add(m.Value)
                                                                      Return Marca & (textos.Count - 1) & Marca
                                                                  End Function)
+            s = Regex.Replace(s, "--[^\n]*", "")
             s = Regex.Replace(s, "\[([^\]]*)\]", Function(m) If(Regex.IsMatch(m.Groups(1).Value, "^[A-Za-z_]\w*$"), m.Groups(1).Value, """" & m.Groups(1).Value & """"))
             s = Regex.Replace(s, "\bas\s*" & Marca & "(\d+)" & Marca, Function(m) "as """ & textos(CInt(m.Groups(1).Value)).Trim("'"c) & """", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "\b(dateadd|datediff|datepart|datename)\s*\(\s*([A-Za-z]+)\s*,", "$1('$2',", RegexOptions.IgnoreCase)
@@ -25,6 +26,7 @@ Namespace SqlServer
             s = Regex.Replace(s, "@@version\b", "version()", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "(?<!\b(as|convert)\s*\(?\s*)\bchar\s*\(\s*(\d+)\s*\)", "chr($2)", RegexOptions.IgnoreCase)
             s = Convertir(s)
+            s = Pivot(s)
             s = Top(s)
             ' A SELECT after an UPDATE or DELETE starts a second statement of the batch.
             Dim segunda As Integer = If(Regex.IsMatch(s, "^\s*(update|delete)\b", RegexOptions.IgnoreCase), EnNivel0(s, "select", 0), -1)
@@ -86,6 +88,59 @@ Namespace SqlServer
                 Dim valor As String = If(p.Count > 2, "convertir(" & p(1) & "," & p(2) & ")", p(1))
                 s = s.Substring(0, m.Index) & "CAST(" & valor & " AS " & p(0).Trim & ")" & s.Substring(Math.Min(fin + 1, s.Length))
                 m = Regex.Match(s.Substring(0, m.Index), "\bconvert\s*\(", RegexOptions.IgnoreCase Or RegexOptions.RightToLeft)
+            End While
+            Return s
+        End Function
+
+        ' The names of the columns a SELECT gives (its alias, else its last name); Nothing for * or an unnamed expression.
+        Private Shared Function Columnas(consulta As String) As List(Of String)
+            Dim m As Match = Regex.Match(consulta, "^\s*\(?\s*select\s+(distinct\s+)?", RegexOptions.IgnoreCase)
+            Dim finLista As Integer = EnNivel0(consulta, "from", m.Index + m.Length)
+            If Not m.Success OrElse finLista < 0 Then Return Nothing
+            Dim nombres As New List(Of String)
+            For Each parte As String In Partes(consulta.Substring(m.Index + m.Length, finLista - m.Index - m.Length))
+                Dim n As Match = Regex.Match(parte, "(?:\bas\s+|^\s*(?:\w+\.)?)(\w+|""[^""]+"")\s*$", RegexOptions.IgnoreCase)
+                If Not n.Success Then Return Nothing
+                nombres.Add(n.Groups(1).Value)
+            Next
+            Return nombres
+        End Function
+
+        ' src PIVOT (AGG(v) FOR c IN (a, b)) AS p -> (SELECT <other columns of src>, AGG(CASE WHEN c = 'a' THEN v END) AS a, ...
+        ' FROM src GROUP BY <other columns>) AS p; src is a sub-query with its alias or the name of a WITH query.
+        Private Shared Function Pivot(s As String) As String
+            Dim m As Match = Regex.Match(s, "\bpivot\s*\(", RegexOptions.IgnoreCase Or RegexOptions.RightToLeft)
+            While m.Success
+                Dim fin As Integer = FinDeNivel(s, m.Index + m.Length)
+                Dim e As Match = Regex.Match(s.Substring(m.Index + m.Length, fin - m.Index - m.Length), "^\s*(\w+)\s*\(\s*(?:\w+\.)?(\w+)\s*\)\s*for\s+(?:\w+\.)?(\w+)\s+in\s*\((.*)\)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+                Dim antes As String = s.Substring(0, m.Index).TrimEnd
+                Dim inicio As Integer, fuente As String, columnasFuente As List(Of String) = Nothing
+                Dim subconsulta As Match = Regex.Match(antes, "\)\s*(?:as\s+)?\w+$", RegexOptions.IgnoreCase)
+                If subconsulta.Success Then
+                    Dim nivel As Integer = 0
+                    inicio = subconsulta.Index
+                    Do
+                        If antes(inicio) = ")"c Then nivel += 1
+                        If antes(inicio) = "("c Then nivel -= 1
+                        inicio -= 1
+                    Loop Until nivel = 0 OrElse inicio < 0
+                    inicio += 1
+                    fuente = antes.Substring(inicio)
+                    columnasFuente = Columnas(fuente.Substring(1))
+                Else
+                    Dim nombre As Match = Regex.Match(antes, "\w+$")
+                    inicio = nombre.Index
+                    fuente = nombre.Value
+                    Dim cte As Match = Regex.Match(s, "\b" & fuente & "\s+as\s*\(", RegexOptions.IgnoreCase)
+                    If cte.Success Then columnasFuente = Columnas(s.Substring(cte.Index + cte.Length))
+                End If
+                If e.Success AndAlso columnasFuente IsNot Nothing Then
+                    Dim grupo = columnasFuente.Where(Function(c) Not {e.Groups(2).Value.ToLower, e.Groups(3).Value.ToLower}.Contains(c.ToLower)).ToList
+                    Dim valores = Partes(e.Groups(4).Value).Select(Function(v) e.Groups(1).Value & "(CASE WHEN " & e.Groups(3).Value & " = '" & v.Trim.Trim(""""c) & "' THEN " & e.Groups(2).Value & " END) AS " & v.Trim)
+                    s = s.Substring(0, inicio) & "(SELECT " & String.Join(", ", grupo.Concat(valores)) & " FROM " & fuente &
+                        If(grupo.Count = 0, "", " GROUP BY " & String.Join(", ", grupo)) & ")" & s.Substring(fin + 1)
+                End If
+                m = Regex.Match(s.Substring(0, Math.Min(inicio, m.Index)), "\bpivot\s*\(", RegexOptions.IgnoreCase Or RegexOptions.RightToLeft)
             End While
             Return s
         End Function
