@@ -32,14 +32,13 @@ Public Module BD
     Private Function Consolidar(sql As String, consolidado As Boolean, nombrarSuc As Boolean) As DataTable
         Dim dt As DataTable = local.ConsultaVer(sql)
         If Not consolidado Then Return dt
-        For Each suc As DataRow In Sucursales().Rows
-            Dim db As BD_SQL = Sucursal(suc)
-            If Not db.testConectar() Then Continue For
-            Dim dtSuc As DataTable = db.ConsultaVer(sql)
+        For Each suc In Sucursales()
+            If Not suc.Value.testConectar() Then Continue For
+            Dim dtSuc As DataTable = suc.Value.ConsultaVer(sql)
             If nombrarSuc AndAlso dtSuc.Columns.Contains("Suc") Then
                 dtSuc.Columns("Suc").ReadOnly = False
                 For Each fila As DataRow In dtSuc.Rows
-                    fila("Suc") = suc("Nombre")
+                    fila("Suc") = suc.Key
                 Next
             End If
             dt.Merge(dtSuc, False, MissingSchemaAction.Ignore)
@@ -47,16 +46,17 @@ Public Module BD
         Return dt
     End Function
 
-    ' The other branches: warehouses kept in another database, with its connection.
-    Private Function Sucursales() As DataTable
-        Return local.ConsultaVer("Nombre, IP, Instancia, Usuario, Pass", "Almacenes", "Interno = 0 AND IP <> ''")
-    End Function
-
-    Private Function Sucursal(suc As DataRow) As BD_SQL
-        Dim db As New BD_SQL
-        db.setSQLs(New Npgsql.NpgsqlConnectionStringBuilder With {.Host = suc("IP").ToString, .Database = suc("Instancia").ToString,
-            .Username = suc("Usuario").ToString, .Password = suc("Pass").ToString}.ConnectionString)
-        Return db
+    ' The other branches, by name: the warehouses kept in another database, with its connection.
+    Private Function Sucursales() As List(Of KeyValuePair(Of String, BD_SQL))
+        Dim alm As New ctlAlmacenes
+        Dim lista As New List(Of KeyValuePair(Of String, BD_SQL))
+        For Each fila As DataRow In alm.DevolverTodosAlmacenesExternosConConexion().Rows
+            alm.SetAlmacenID(fila("AlmacenID"))
+            Dim db As New BD_SQL
+            db.setSQLs(alm.devolverSQLs())
+            lista.Add(New KeyValuePair(Of String, BD_SQL)(fila("Nombre").ToString, db))
+        Next
+        Return lista
     End Function
 
     Public Sub ConsultaVerDataset(ds As DataSet, sql As String, nombreTabla As String)
@@ -86,8 +86,8 @@ Public Module BD
     ' Runs the statement here and on each branch database that answers.
     Public Sub ConsultWithOutAlertsConsolidado(sql As String)
         local.ConsultWithOutAlerts(sql)
-        For Each suc As DataRow In Sucursales().Rows
-            Sucursal(suc).ConsultWithOutAlerts(sql)
+        For Each suc In Sucursales()
+            suc.Value.ConsultWithOutAlerts(sql)
         Next
     End Sub
 
