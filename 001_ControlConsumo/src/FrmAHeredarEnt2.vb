@@ -1,15 +1,11 @@
 ''' <summary>
-''' Base of the newer entry windows: the same toolbar, with the save named Guardar.
+''' Base of the newer entry windows: FrmAHeredarEnt, whose windows override Guardar.
 ''' </summary>
 Public Class FrmAHeredarEnt2
     Inherits FrmAHeredarEnt
 
-    Public Overridable Sub Guardar()
-
-    End Sub
-
-    Public Overrides Sub Save()
-        Guardar()
+    Public Sub ModificarBindingNavigator()
+        ModifyBindingNavigator()
     End Sub
 
 End Class

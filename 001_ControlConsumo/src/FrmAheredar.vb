@@ -1,9 +1,12 @@
 ''' <summary>
-''' Base of the older list windows: the toolbar of FrmAheredar2, with its actions named Insert,
-''' Modify, View and Delete.
+''' Base of the older list windows: the toolbar and grid of FrmAheredar2, with its actions named
+''' Insert, Modify, View and Delete, and the binding source (and its position) the windows bind to.
 ''' </summary>
 Public Class FrmAheredar
     Inherits FrmAheredar2
+
+    Friend WithEvents GeneralBindingSource As New BindingSource
+    Public Property Posicion As Integer
 
     Public Overridable Sub Insert()
 

@@ -964,7 +964,7 @@ Public Module PropiedadesGenerales
                     End If
                 Else
                     Dim frm As New frmControlCajaTurno
-                    frm.ini_(_MeseroID, True, , _TipoUsuarioID)
+                    frm.ini_(_MeseroID, True, False, _TipoUsuarioID)
                     frm.ShowDialog()
                     If frm.DialogResult = Windows.Forms.DialogResult.Abort Then
 
