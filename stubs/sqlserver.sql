@@ -2,7 +2,6 @@
 -- What a function can't carry (TOP n, [names], unit and type words) is rewritten by stubs/SqlServer/Reescritura.vb.
 
 CREATE DOMAIN datetime AS timestamp;
-CREATE DOMAIN smalldatetime AS timestamp;
 
 CREATE OPERATOR + (LEFTARG = text, RIGHTARG = text, FUNCTION = textcat);
 
