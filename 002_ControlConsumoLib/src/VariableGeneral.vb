@@ -22,7 +22,7 @@ Public Module VariableGeneral
     ' Default NIT and name of an invoice without customer.
     Public _sinNit2 As String = "0"
     Public _SinNombre2 As String = "Sin Nombre"
-    ' 0 = no rounding, 1 = to the lower, 2 = to the upper ten cents.
+    ' Rounding of amounts: 0 none, 1 to half a unit, 2 to the unit.
     Public gRedonderCentavosGlocal As Integer = 0
     Public gProductoServicioPorcentaje As Double = 0
     Public gConCantidadPersonas As Boolean = False
