@@ -48,7 +48,7 @@ Partial Public Class CatalogoTests
         ctlImp.GuardarImpresoras(nombre, fisica, False, False, False, 0, False)
         Dim ctlPro As New ctlProductos
         ctlPro.GuardarTipoProducto(Unico("Platos"), ctlImp.getImpresoraID, False, "", 0, 0, 0, 0, 0, Nothing, 0, False, 0)
-        Return BD.ConsultaVer("SELECT MAX(TipoProductoID) FROM TiposProductos").Rows(0)(0)
+        Return ctlPro.GetTipoProductoID
     End Function
 
     ' An order line as the order window builds it: the product looked up by name fills price, printer and stock data.
