@@ -40,6 +40,7 @@ Partial Public Class CatalogoTests
         ' The ingredient now lists the pizza among the products that use it.
         Assert.Equal(pizza, CInt(New ctlPreparaciones().DevolverSiSoyUsadoComoPreparacion(insumo).Rows(0)("ID")))
     End Sub
+
     ' A kitchen printer (logical name, physical name) and a category that prints on it.
     Private Shared Function NuevaCategoriaConImpresora(ByRef fisica As String) As Integer
         Dim nombre As String = Unico("COCINA")
