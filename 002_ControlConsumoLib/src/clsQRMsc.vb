@@ -29,10 +29,10 @@ Public Class clsQRmsc
             Dim Client As New Net.WebClient
             Client.Headers("apiKey") = ApiKey
             Client.Headers("content-type") = "application/json"
-            Dim jsonBytes = Text.Encoding.Default.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(credenciales))
+            Dim jsonBytes = System.Text.Encoding.Default.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(credenciales))
 
             Dim response = Client.UploadData("https://sip.mc4.com.bo:8443/autenticacion/v1/generarToken", "post", jsonBytes)
-            Dim repString As String = Text.Encoding.Default.GetString(response)
+            Dim repString As String = System.Text.Encoding.Default.GetString(response)
 
             Dim jsonResponse As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(repString)
 
@@ -180,9 +180,9 @@ Public Class clsQRmsc
                 Client.Headers("apiKeyServicio") = ApiKeyCuenta
                 Client.Headers("Authorization") = "Bearer " + Token
                 Client.Headers("content-type") = "application/json"
-                Dim jsonBytes = Text.Encoding.Default.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(objJSON))
+                Dim jsonBytes = System.Text.Encoding.Default.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(objJSON))
                 Dim response = Client.UploadData("https://sip.mc4.com.bo:8443/api/v1/generaQr", "post", jsonBytes)
-                Dim repString As String = Text.Encoding.Default.GetString(response)
+                Dim repString As String = System.Text.Encoding.Default.GetString(response)
                 Dim jsonResponse As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(repString)
                 Dim jsonProperties = jsonResponse.Children().ToList()
                 Dim exito As Boolean = False
@@ -335,9 +335,9 @@ Public Class clsQRmsc
                 Client.Headers("apiKeyServicio") = ApiKeyCuenta
                 Client.Headers("Authorization") = "Bearer " + Token
                 Client.Headers("content-type") = "application/json"
-                Dim jsonBytes = Text.Encoding.Default.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(objJSON))
+                Dim jsonBytes = System.Text.Encoding.Default.GetBytes(Newtonsoft.Json.JsonConvert.SerializeObject(objJSON))
                 Dim response = Client.UploadData("https://sip.mc4.com.bo:8443/api/v1/estadoTransaccion", "post", jsonBytes)
-                Dim repString As String = Text.Encoding.Default.GetString(response)
+                Dim repString As String = System.Text.Encoding.Default.GetString(response)
                 Dim exito As Boolean = False
                 Dim mensaje As String = ""
                 Dim respuestaExito As RespuestaStatusExito = Newtonsoft.Json.JsonConvert.DeserializeObject(Of RespuestaStatusExito)(repString)
