@@ -642,7 +642,7 @@ Public Module PropiedadesGenerales
     ''' no columns leaves the combo unchanged. A table with a single column fails on Columns(1) and
     ''' shows the message.
     ''' </summary>
-    Public Sub RellenarComboBox(ByRef Combo As System.Windows.Forms.ComboBox, tb As DataTable, FirstEmpty As Boolean, Optional Text As String = "")
+    Public Sub RellenarComboBox(ByRef Combo As System.Windows.Forms.ComboBox, tb As DataTable, Optional FirstEmpty As Boolean = True, Optional Text As String = "")
         Try
             If tb.Columns.Count = 0 Then Exit Sub
             If Combo.DataSource Is Nothing Then
@@ -677,7 +677,8 @@ Public Module PropiedadesGenerales
     ''' <summary>
     ''' Same as the ComboBox overload, for ComboSYBEMEX.
     ''' </summary>
-    Public Sub RellenarComboBox(ByRef Combo As ComboSYBEMEX, tb As DataTable, FirstEmpty As Boolean, Optional Text As String = "")
+    <Runtime.CompilerServices.Extension>
+    Public Sub RellenarComboBox(ByRef Combo As ComboSYBEMEX, tb As DataTable, Optional FirstEmpty As Boolean = True, Optional Text As String = "")
         Try
             If tb.Columns.Count = 0 Then Exit Sub
             If Combo.DataSource Is Nothing Then

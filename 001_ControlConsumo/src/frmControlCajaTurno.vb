@@ -1,3 +1,4 @@
+Imports TipoPag = ControlConsumoLib.ctlCuentas.CuentaID
 Imports ControlConsumoLib
 Imports ControlConsumoLib.VariableGeneral
 Imports ControlConsumoLib.BD

@@ -425,14 +425,14 @@ Partial Public Class frmOrdenesPedidoIndependiente
         Dim mw As Integer
         If fcl.DialogResult = DialogResult.OK Then
             ' The combo is refilled on both outcomes so a customer added in the dialog shows up.
-            RellenarComboBox(cboCliente, c.DevolverCliente(), 1, "")
+            RellenarComboBox(cboCliente, c.DevolverCliente(), True, "")
             mw = 0
             ' llenarclase fills in the customer ID and observations of the visit. The customer is
             ' then selected from them.
             ctlVis.llenarclase(0, mw, cos1)
             cboCliente.SelectedValue = mw
         Else
-            RellenarComboBox(cboCliente, c.DevolverCliente(), 1, "")
+            RellenarComboBox(cboCliente, c.DevolverCliente(), True, "")
         End If
         ' On Cancel cos1 is still empty, so the observations box is cleared.
         Me.txtObs.Text = cos1

@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Imports ControlConsumoLib.ctlCuentas
 Imports ControlConsumoLib
+Imports TipoSistema = ConfigRennelor.configuration.styleBolichesId
 
 Partial Public Class frmPagoParcial
     Inherits System.Windows.Forms.Form

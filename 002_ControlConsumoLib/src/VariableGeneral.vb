@@ -50,6 +50,11 @@ Public Module VariableGeneral
         Return valor
     End Function
 
+    ''' <summary>True when the text is a number.</summary>
+    Public Function EsNumero(texto As String) As Boolean
+        Return IsNumeric(texto)
+    End Function
+
     ''' <summary>Date part for SQL text, without delimiters: 2024-03-15.</summary>
     Public Function armarSoloLaFecha(fecha As Date) As String
         Return fecha.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)

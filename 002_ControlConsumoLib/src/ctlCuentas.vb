@@ -5,6 +5,8 @@ Public Class ctlCuentas
         Dolares = 2
         Tarjeta = 3
         Anticipos = 4
+        Pagos = Bolivianos
+        Pagar = Dolares
     End Enum
 
     Private _CuentaID As Integer

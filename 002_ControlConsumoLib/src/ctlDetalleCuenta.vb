@@ -246,9 +246,8 @@ Public Class ctlDetalleCuenta
     Public Function getNroOrden(visitaID As Integer) As Integer
         Return VariableGeneral.NZ(BD.ConsultaVer("SELECT max(Orden) FROM DetalleCuenta WHERE VisitaID=@p0", Prm(visitaID)).Rows(0)(0), 0)
     End Function
-    Public Function DevolverObservacionesXvisitaID(visitaID As Integer) As String
-        Dim dt As DataTable = BD.ConsultaVer("SELECT Comentarios FROM DetalleCuenta WHERE VisitaID=@p0 AND Borrada=0 AND COALESCE(Comentarios,'') <> ''", Prm(visitaID))
-        Return String.Join(vbCrLf, dt.AsEnumerable().Select(Function(r) r(0).ToString))
+    Public Function DevolverObservacionesXvisitaID(visitaID As Integer) As DataTable
+        Return BD.ConsultaVer("SELECT ProductoID, Comentarios FROM DetalleCuenta WHERE VisitaID=@p0 AND Borrada=0 AND COALESCE(Comentarios,'') <> ''", Prm(visitaID))
     End Function
     Public Function ToReturnCombosVisita(visitaID As Integer) As DataTable
         Return BD.ConsultaVer("SELECT ProductosCombos.DetalleCuentaID, ProductosCombos.ProductoID, Productos.Nombre AS Producto, ProductosCombos.Cant, ProductosCombos.PrecioUni FROM (ProductosCombos INNER JOIN DetalleCuenta ON DetalleCuenta.ID = ProductosCombos.DetalleCuentaID) INNER JOIN Productos ON Productos.ID = ProductosCombos.ProductoID WHERE DetalleCuenta.VisitaID=@p0 AND DetalleCuenta.Borrada=0",

@@ -46,7 +46,11 @@ CREATE TABLE Arqueo (
   D20 numeric,
   D10 numeric,
   D5 numeric,
-  D1 numeric
+  D1 numeric,
+  Voucher numeric,
+  OtrasCajas numeric,
+  MeseroID integer,
+  Fecha timestamp
 );
 
 CREATE TABLE BlackList (

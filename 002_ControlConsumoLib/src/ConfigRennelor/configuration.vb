@@ -35,7 +35,7 @@ Namespace Global.ConfigRennelor
         Public gVersionLite As Boolean = False
         ' Working switches.
         Public gModo_Remoto As Boolean = False
-        Public gVentaExpressTeclado As Boolean = False
+        Public Property gVentaExpressTeclado As Boolean = False
         Public gManejaTurnos As Boolean = False
         Public gManejaComidaKilo As Boolean = False
         Public gManejaElServicio As Boolean = False
