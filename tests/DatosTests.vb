@@ -30,6 +30,18 @@ Public Class DatosTests
         BD.ConsultaInsertar("'" & zona & "D', 0", "Zonas(Nombre, Activo)")
         Dim dt As DataTable = BD.ConsultaVer("Nombre", "Zonas", "Nombre like '" & zona & "%' and Activo = 1", "Nombre desc")
         Assert.Equal({zona & "C", zona & "B", zona & "A"}, dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Nombre"))).ToArray)
+        ' SELECT * gives the columns as the schema spells them (grids look them up by that name).
+        Assert.Equal({"ZonaID", "Activo", "Nombre", "RepartidorID"}, BD.ConsultaVer("*", "Zonas", "1=0").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub ZonaConClientesNoSeElimina()
+        Dim zona As Integer = Insertar("'" & Unico("Zona ") & "', 1", "Zonas(Nombre, Activo)")
+        Dim cliente As Integer = Insertar("'Ana', " & zona, "Clientes_NT(Nombre, ZonaID)")
+        Assert.Equal(0, BD.ConsultaEliminar("Zonas", "ZonaId = " & zona))
+        BD.ConsultaEliminar("Clientes_NT", "ID = " & cliente)
+        Assert.Equal(1, BD.ConsultaEliminar("Zonas", "ZonaId = " & zona))
+        Assert.Equal(0, CInt(BD.ConsultaVer("count(*)", "Zonas", "ZonaId = " & zona).Rows(0)(0)))
     End Sub
 
     ' The floor plan of a salon: ctlSimbolos.devolver's SQL Server query (ctlSimbolos.vb:46), as written
@@ -39,8 +51,8 @@ Public Class DatosTests
     Public Sub PlanoDelSalonMuestraMesaOcupadaConClienteYPrimerMesero()
         Dim salonId As Integer = New Random().Next(100000, Integer.MaxValue)
         Dim apellido As String = Unico("Apellido")
-        Dim simboloLibre As Integer = Insertar(salonId & ", 10, 10, 50, 50, 0, 1, 'libre'", "Simbolo(salonId, posicionX, posicionY, tamanoX, tamanoY, rotacion, tipo, descripcion)")
-        Dim simbolo As Integer = Insertar(salonId & ", 80, 10, 50, 50, 0, 1, 'mesa'", "Simbolo(salonId, posicionX, posicionY, tamanoX, tamanoY, rotacion, tipo, descripcion)")
+        Dim simboloLibre As Integer = Insertar(salonId & ", 10, 10, 50, 50, 0, 'mesa', 'libre'", "Simbolo(salonId, posicionX, posicionY, tamanoX, tamanoY, rotacion, tipo, descripcion)")
+        Dim simbolo As Integer = Insertar(salonId & ", 80, 10, 50, 50, 0, 'mesa', 'mesa 1'", "Simbolo(salonId, posicionX, posicionY, tamanoX, tamanoY, rotacion, tipo, descripcion)")
         Dim mesa As Integer = Insertar("'Mesa 1', '1', " & simbolo & ", " & salonId, "Mesas(Nombre, Codigo, SimboloId, SalonID)")
         Dim cliente As Integer = Insertar("'Ana', '" & apellido & "'", "Clientes(Nombre, Apellidos)")
         Dim visita As Integer = Insertar(mesa & ", getdate(), 1, " & cliente, "Visitas(MesaID, Fecha, EnMesa, ClienteID)")
