@@ -16,6 +16,11 @@ Namespace Syncfusion.Windows.Forms.Tools
 
     Public Class CheckBoxAdv
         Inherits CheckBox
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
         Public Property Style As CheckBoxAdvStyle
         Public Property ThemesEnabled As Boolean
         Public Property BeforeTouchSize As Size
@@ -26,6 +31,11 @@ Namespace Syncfusion.Windows.Forms.Tools
 
     Public Class RadioButtonAdv
         Inherits RadioButton
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
         Public Property ThemesEnabled As Boolean
         Public Property BeforeTouchSize As Size
         Public Event CheckChanged As EventHandler
@@ -55,6 +65,11 @@ Namespace Syncfusion.Windows.Forms.Tools
 
     Public Class GradientPanelExt
         Inherits Panel
+        Implements System.ComponentModel.ISupportInitialize
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
         Public Property Border As Padding
         Public Property BorderGap As Integer
     End Class
