@@ -122,6 +122,10 @@ Partial Public Class frmOrdenesPedido
 
         RawPrinterHelper1.SendStringToPrinter(nombreImpresora, s)
     End Sub
+    Private Sub butAbrirCaja_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butAbrirCaja.Click
+        abrirCajaDinero()
+    End Sub
+
     Sub abrirCajaDinero()
 
         Dim printed As Boolean = False
@@ -437,6 +441,10 @@ Partial Public Class frmOrdenesPedido
         End Try
     End Sub
 
+    Private Sub butEnviarMensajeMoto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butEnviarMensajeMoto.Click
+        intentarEnviarMensajeRepartidor()
+    End Sub
+
     Public Sub intentarEnviarMensajeRepartidor()
         Dim data As DataTable = BD.ConsultaVer("PIN_SKIPPED", "DeliveryApp", "Visita_ID=" & ctlVis.GetID)
         Dim skippedPin As Boolean
@@ -462,8 +470,14 @@ Partial Public Class frmOrdenesPedido
         guardarDetalles()
     End Sub
 
-    Private Sub butCuentas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub butCuentas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butVerCuentas.Click
         verCuentas()
+    End Sub
+
+    Private Sub butReporteFacturas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butReporteFacturas.Click
+        Dim frm As New frmReporteFacturas2022
+        frm._PersonalID = _meseroIDlogged
+        frm.Show()
     End Sub
 
     Sub verCuentas()

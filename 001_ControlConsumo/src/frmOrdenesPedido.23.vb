@@ -141,7 +141,7 @@ Partial Public Class frmOrdenesPedido
         txtNotas.Focus()
     End Sub
 
-    Private Sub butCambiarMontoDelivery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCambiarMontoDelivery.Click
+    Private Sub butCambiarMontoDelivery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butCambiarMontoDelivery.Click, txtMontoDelivery2.Click
         Dim frm As New frmTecladoNumerico1
         frm.txtCodigo.Text = ""
         frm.txtCodigo.Numerico_EsNumerico = True
@@ -161,6 +161,17 @@ Partial Public Class frmOrdenesPedido
         txtMontoDelivery2.Text = txtMontoDelivery.Text
     End Sub
 
+
+    Private Sub lblTipoEnvio_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTipoEnvio.DoubleClick
+        Dim framen As New frmSeleccionarTipoEnvios1
+        framen._VisitaID = ctlVis.GetID()
+        framen.Owner = Me
+        framen.ShowDialog()
+        Me.Focus()
+        If framen.DialogResult <> Windows.Forms.DialogResult.OK Then Exit Sub
+        _TipoEnvio = framen._TipoEnvioID
+        lblTipoEnvio.Text = ctlVis.DevolverTipoEnvioxTipoID(_TipoEnvio)
+    End Sub
 
     Private Sub dgvFamilia_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvFamilia.CellClick
 

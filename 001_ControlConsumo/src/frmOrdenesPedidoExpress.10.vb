@@ -96,6 +96,99 @@ Partial Public Class frmOrdenesPedidoExpress
         End If
     End Sub
 
+    Private Sub txtPagandoCon_TextChanged(
+            sender As Object, e As EventArgs) Handles txtPagandoCon.TextChanged
+        Try
+            calcularCambio()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub txtMontoPedido_TextChanged(
+            sender As Object, e As EventArgs) Handles txtMontoPedido.TextChanged
+        Try
+            calcularCambio()
+            refreshPoleScreen()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Sub calcularCambio()
+        If txtPagandoCon.Text.Length > 0 Then
+            Dim temp As Double = Math.Round(Convert.ToDouble(txtPagandoCon.Text) - Convert.ToDouble(txtMontoPedido.Text), 2)
+            If temp >= 0 Then
+                txtCambio.Text = temp.ToString("#0.##")
+            Else
+                txtCambio.Text = "0"
+            End If
+        Else
+            txtCambio.Text = "0"
+        End If
+    End Sub
+
+    Private Sub chbEnMesa_CheckedChanged(
+            sender As Object, e As EventArgs) Handles chbEnMesa.CheckedChanged
+        Dim filaDetPed As Integer = 0
+        Dim maxFilaDetPed As Integer = dgvPedido.RowCount - 1
+        If configuration.gVentaExpressTeclado Then
+            maxFilaDetPed -= 1
+        End If
+        Do While filaDetPed <= maxFilaDetPed
+            If dgvPedido.Rows(filaDetPed).Cells("ProductoID").Value = 2 Then
+                dgvPedido.Rows.RemoveAt(filaDetPed)
+                maxFilaDetPed -= 1
+            Else
+                filaDetPed += 1
+            End If
+        Loop
+        If ctlVis.GetParaLlevarID() <= 1 Then
+            If chbEnMesa.Checked = False Then
+                ctlVis.setParaLlevarID(1)
+            Else
+                ctlVis.setParaLlevarID(0)
+            End If
+        End If
+        CalcularRecipienteLlevar()
+    End Sub
+
+    Private Sub TabControl1_Selected(
+            sender As Object, e As TabControlEventArgs) Handles TabControl1.Selected
+        If TabControl1.SelectedIndex = 0 Then
+            If configuration.gComidaRapida = False Or _PedidoComidaRapida = True Then
+                butEnviar.Visible = True
+            End If
+            butAddOne.Visible = True
+            butRemoveAll.Visible = True
+            butRemoveOne.Visible = True
+            txtProducto.Visible = True
+        Else
+            txtProducto.Visible = False
+            butEnviar.Visible = False
+            butAddOne.Visible = False
+            butRemoveAll.Visible = False
+            butRemoveOne.Visible = False
+        End If
+    End Sub
+
+    Private Sub butCuentas_Click(
+            sender As Object, e As EventArgs) Handles butCuentas.Click
+        If configuration.gStyleBoliches1 = 12 Or configuration.gStyleBoliches1 = 117 Then
+            Dim f1 As New frmCuentasVisitas
+            f1.ini_(ctlMese.GetMeseroID, _tipoUsuarioID)
+            f1.ShowDialog(Me)
+        Else
+            Dim oitem As New frmInputBoxPassword
+            oitem._soloClave = True
+            oitem.ShowDialog(Me)
+            If oitem._TipoUsuarioID = 1 Or oitem._TipoUsuarioID = 7 Then
+                Dim f As New frmCuentasVisitas
+                f.ini_(oitem._MeseroID, oitem._TipoUsuarioID)
+                f.ShowDialog(Me)
+            End If
+        End If
+    End Sub
+
     ''' <summary>
     ''' Runs on the serial port's worker thread, not the UI thread, so the weight reaches the form
     ''' only through SetText. Any exception here is swallowed and that reading is lost.

@@ -152,7 +152,7 @@ Partial Public Class frmOrdenesPedidoExpress
                 Dim ctlPara As New ctlParaLLevar
                 ctlPara.SetParaLlevarID(ctlVis.GetParaLlevarID)
                 ctlPara.GuardarParaLlevar(txtPedidoNombre.Text, txtPedidoNombreFactura.Text, txtPedidoNIT.Text, dtpFechaEntrega.Value,
-                                          txtPedidoTelefono.Text, txtDireccion.Text, 0, txtNotas.Text, _laty_num, _lonx_num, _metodoPago, "")
+                                          txtPedidoTelefono.Text, txtDireccion.Text, cboMotociclista.SelectedValue, txtNotas.Text, _laty_num, _lonx_num, _metodoPago, "")
             End If
 
 
@@ -181,7 +181,7 @@ Partial Public Class frmOrdenesPedidoExpress
             Dim ctlPara As New ctlParaLLevar
             ctlPara.SetParaLlevarID(ctlVis.GetParaLlevarID)
             ctlPara.GuardarParaLlevar(txtPedidoNombre.Text, txtPedidoNombreFactura.Text, txtPedidoNIT.Text, dtpFechaEntrega.Value,
-                                      txtPedidoTelefono.Text, txtDireccion.Text, 0, txtNotas.Text, _laty_num, _lonx_num, _metodoPago, "")
+                                      txtPedidoTelefono.Text, txtDireccion.Text, cboMotociclista.SelectedValue, txtNotas.Text, _laty_num, _lonx_num, _metodoPago, "")
 
         ElseIf ctlVis.GetPersonaSinMesaID > 0 Then
             Dim ctlEsp As New ctlPersonasSinMesa
@@ -189,7 +189,23 @@ Partial Public Class frmOrdenesPedidoExpress
             ctlEsp.GuardarPersonaSinMesa(txtEsperandoNombre.Text, CInt(txtEsperandoCantidad.Text))
         End If
     End Sub
-    Private Sub txtEsperandoNombre_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtEsperandoNombre_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtEsperandoNombre.TextChanged, txtEsperandoCantidad.TextChanged
+        guardarDetalles()
+    End Sub
+
+    Private Sub txtPedidoNombre_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtDireccion.TextChanged, txtMin.TextChanged, txtHrs.TextChanged, txtPedidoTelefono.TextChanged, txtPedidoNIT.TextChanged, txtPedidoNombreFactura.TextChanged, txtPedidoNombre.TextChanged
+        guardarDetalles2()
+    End Sub
+
+    Private Sub cboMotociclista_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboMotociclista.SelectedValueChanged
+        Try
+            guardarDetalles()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub Button1_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
         guardarDetalles()
     End Sub
 
