@@ -127,4 +127,171 @@ Partial Public Class frmEntProductos
             lblCosto.Visible = True
         End If
     End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
+        txtCodigo.Text = ctlPro.proximoCodigo
+    End Sub
+
+    Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PictureBox1.Click
+        OpenFileDialog1.Filter = "Image Files|*.gif;*.jpg;*.png;*.bmp"
+        OpenFileDialog1.ShowDialog()
+        ' The designer presets FileName to "OpenFileDialog1", so an unchanged name means no file
+        ' was chosen.
+        If Not OpenFileDialog1.FileName = "OpenFileDialog1" Then
+            PictureBox1.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' txtNombre is a plain TextBox, so it takes the focus colours the CuadroDeTexto boxes give
+    ''' themselves.
+    ''' </summary>
+    Private Sub txtNombre_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtNombre.GotFocus
+        txtNombre.BackColor = Color.Yellow
+    End Sub
+
+    Private Sub txtNombre_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtNombre.LostFocus
+        txtNombre.BackColor = Color.White
+    End Sub
+
+#Region "Preparaciones"
+    Public Sub HabilitarNiveles(ByVal habilitar As Boolean)
+        dgvPreparaciones.Enabled = habilitar
+        tsPreparaciones.Enabled = habilitar
+    End Sub
+
+    Public Sub HabilitarBotonesNivel1()
+        If Text.Substring(0, 3) <> "Ver" Then
+            If dgvPreparaciones.RowCount > 0 Then
+                tsbPreparacionesEliminar.Enabled = True
+                tsbPreparacionesModificar.Enabled = True
+                tsbPreparacionesVer.Enabled = True
+            Else
+                tsbPreparacionesInsertar.Enabled = True
+                tsbPreparacionesEliminar.Enabled = False
+                tsbPreparacionesModificar.Enabled = False
+                tsbPreparacionesVer.Enabled = False
+            End If
+        Else
+            If dgvPreparaciones.RowCount > 0 Then
+                tsPreparaciones.Enabled = True
+                tsbPreparacionesInsertar.Enabled = False
+                tsbPreparacionesEliminar.Enabled = False
+                tsbPreparacionesModificar.Enabled = False
+                tsbPreparacionesVer.Enabled = True
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' PreparacionID is hidden, but Modificar, Ver and Eliminar read it by name.
+    ''' </summary>
+    Sub CargarPreparaciones()
+        dgvPreparaciones.DataSource = ctlPre.devolverPreparacionesParaProducto(ctlPro.GetProductoID, 0)
+        dgvPreparaciones.Columns("PreparacionID").Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' The detail window is titled for a combo or a recipe, as chbEsCombo says.
+    ''' </summary>
+    Function TituloPreparacion(ByVal accion As String) As String
+        Return accion & If(chbEsCombo.Checked, " posibilidades del Combo", " Preparacion")
+    End Function
+
+    Private Sub tsbPreparacionesInsertar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPreparacionesInsertar.Click
+        ' A new product has no ID yet, so it is saved first without closing.
+        If ctlPro.GetProductoID = 0 Then
+            guardarBoton(False)
+        End If
+        If ctlPro.GetProductoID = 0 Then
+            MsgBox("Guarde primero")
+            Exit Sub
+        End If
+        Dim frEntPrep As New frmEntPreparaciones
+        frEntPrep._tipoUsuarioId = _tipoUsuarioId
+        frEntPrep.Text = TituloPreparacion("Insertar")
+        frEntPrep.CargarDatos(0, ctlPro.GetProductoID, 0, chbEsCombo.Checked)
+        frEntPrep.ShowDialog()
+        _modificoPreparacionItems = True
+        CargarPreparaciones()
+        If dgvPreparaciones.RowCount > 0 Then
+            ' Column 0 is the hidden PreparacionID, which cannot be the current cell.
+            dgvPreparaciones.CurrentCell = dgvPreparaciones.Rows(dgvPreparaciones.RowCount - 1).Cells(1)
+        End If
+    End Sub
+
+    Private Sub tsbPreparacionesModificar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPreparacionesModificar.Click
+        ModificarPreparaciones()
+    End Sub
+
+    Public Sub ModificarPreparaciones()
+        If dgvPreparaciones.CurrentRow Is Nothing Then
+            MsgBox("Seleccione alguna celda")
+            Exit Sub
+        End If
+        Dim intCurrRow As Integer = dgvPreparaciones.CurrentRow.Index
+        Dim intCurrColum As Integer = dgvPreparaciones.CurrentCell.ColumnIndex
+        Dim frEntPrep As New frmEntPreparaciones
+        frEntPrep._tipoUsuarioId = _tipoUsuarioId
+        frEntPrep.Text = TituloPreparacion("Modificar")
+        frEntPrep.CargarDatos(VariableGeneral.NZ(dgvPreparaciones.Rows(intCurrRow).Cells("PreparacionID").Value, 0), ctlPro.GetProductoID, 0, chbEsCombo.Checked)
+        frEntPrep.ShowDialog()
+        _modificoPreparacionItems = True
+        CargarPreparaciones()
+        If intCurrRow < dgvPreparaciones.RowCount Then
+            dgvPreparaciones.CurrentCell = dgvPreparaciones.Rows(intCurrRow).Cells(intCurrColum)
+        End If
+    End Sub
+
+    Private Sub tsbPreparacionesVer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPreparacionesVer.Click
+        VerPreparaciones()
+    End Sub
+
+    Public Sub VerPreparaciones()
+        If dgvPreparaciones.CurrentRow Is Nothing Then
+            MsgBox("Seleccione alguna celda")
+            Exit Sub
+        End If
+        Dim frEntPrep As New frmEntPreparaciones
+        frEntPrep.Text = TituloPreparacion("Ver")
+        frEntPrep.CargarDatos(VariableGeneral.NZ(dgvPreparaciones.CurrentRow.Cells("PreparacionID").Value, 0), ctlPro.GetProductoID, 0, chbEsCombo.Checked)
+        frEntPrep.ShowDialog()
+    End Sub
+
+    Private Sub tsbPreparacionesEliminar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tsbPreparacionesEliminar.Click
+        If dgvPreparaciones.CurrentRow Is Nothing Then
+            MsgBox("Seleccione alguna celda")
+            Exit Sub
+        End If
+        Dim intCurrRow As Integer = dgvPreparaciones.CurrentRow.Index
+        Dim intCurrColum As Integer = dgvPreparaciones.CurrentCell.ColumnIndex
+        If MsgBox(" Realmente desea eliminar este registro ? ", MsgBoxStyle.YesNo, " Eliminar ") = MsgBoxResult.Yes Then
+            ctlPre.SetPreparacionID(dgvPreparaciones.Rows(intCurrRow).Cells("PreparacionID").Value)
+            ctlPre.EliminarPreparacion()
+            _modificoPreparacionItems = True
+            CargarPreparaciones()
+            ' Moves to the row above the deleted one.
+            If intCurrRow > 0 Then
+                dgvPreparaciones.CurrentCell = dgvPreparaciones.Rows(intCurrRow - 1).Cells(intCurrColum)
+            End If
+        End If
+    End Sub
+
+    Private Sub dgvPreparaciones_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles dgvPreparaciones.MouseDoubleClick
+        ' In view mode a double click opens the preparation read-only instead of editing it.
+        If Text.Substring(0, 3) = "Ver" Then
+            VerPreparaciones()
+        Else
+            ModificarPreparaciones()
+        End If
+    End Sub
+
+    Private Sub dgvPreparaciones_RowsAdded(ByVal sender As Object, ByVal e As DataGridViewRowsAddedEventArgs) Handles dgvPreparaciones.RowsAdded
+        HabilitarBotonesNivel1()
+    End Sub
+
+    Private Sub dgvPreparaciones_RowsRemoved(ByVal sender As Object, ByVal e As DataGridViewRowsRemovedEventArgs) Handles dgvPreparaciones.RowsRemoved
+        HabilitarBotonesNivel1()
+    End Sub
+#End Region
 End Class

@@ -300,6 +300,37 @@ Partial Public Class frmOrdenesPedido
     End Sub
 
     ''' <summary>
+    ''' Cancels every line of the order as "Pedido Cancelado" (with its payments), prints the
+    ''' cancelled-order slip, frees the visit and closes the form.
+    ''' </summary>
+    Private Sub butCancelarPedido_Click(ByVal sender As Object, ByVal e As EventArgs) Handles butCancelarPedido.Click
+        If MsgBox("Desea cancelar este pedido?", MsgBoxStyle.YesNo, " Pedido Cancelado ") <> MsgBoxResult.Yes Then Exit Sub
+        Dim cuentasCan As New ControlConsumoLib.ctlDetalleCuenta
+        Dim dtdetallesAnular As DataTable = cuentasCan.ToReturnDetalleCuentaFromVisitaIDparaBorrar1(ctlVis.GetID, "")
+        For pos As Integer = 0 To dtdetallesAnular.Rows.Count - 1
+            cuentasCan.SetID(dtdetallesAnular.Rows(pos)("ID"))
+            cuentasCan.Eliminar1(dtdetallesAnular.Rows(pos)("Cantidad"), dtdetallesAnular.Rows(pos)("ProductoID"), "Pedido Cancelado", ctlVis.GetParaLlevarID > 0)
+            Dim objborrados As New ControlConsumoLib.ctlBorrados
+            objborrados.SetBorradoID(0)
+            objborrados.GuardarBorrados(Now, dtdetallesAnular.Rows(pos)("ID"), dtdetallesAnular.Rows(pos)("Precio"), dtdetallesAnular.Rows(pos)("Cantidad"), "Pedido Cancelado")
+            Dim objAnticipoCancel As New ControlConsumoLib.ctlAnticipos
+            objAnticipoCancel.DevolverAnticipoPagado(dtdetallesAnular.Rows(pos)("ID"))
+            Dim objClspagos As New ControlConsumoLib.clsPagos
+            objClspagos._DetalleCuentaID = cuentasCan.GetID
+            objClspagos.EliminarXDetalleCuentaID1("Pedido Cancelado", _meseroIDlogged)
+            Borrando(dtdetallesAnular.Rows(pos)("Cantidad"), dtdetallesAnular.Rows(pos)("ProductoID"), "Pedido Cancelado")
+        Next
+        ' The order number of these delivery kinds is the visit's observation (see the send).
+        Dim nroPedido As String = ""
+        If configuration.gStyleBoliches1 = 172 And (lblTipoEnvio.Text = "VE-ENTREGAS" Or lblTipoEnvio.Text = "PEDIDOS YA") Then
+            nroPedido = ctlVis.DevolverObservacion()
+        End If
+        ImprimirTicketPedidoCancelado(nroPedido)
+        ctlVis.Ocupar1(False)
+        Me.Close()
+    End Sub
+
+    ''' <summary>
     ''' Prints a cancelled-order slip on the invoice printer, or on the account printer if no
     ''' invoice printer is set. nroOrdenPeYa must not be Nothing.
     ''' </summary>

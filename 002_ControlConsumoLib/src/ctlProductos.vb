@@ -333,6 +333,15 @@ Public Class ctlProductos
             If(soloConStock, " AND " & stock & "<>0", "") & " ORDER BY Productos.Nombre")
     End Function
 
+    ''' <summary>The loaded product's extra price (column PrecioExtraTipoEnvio{id}) for each active delivery type.</summary>
+    Public Function devolverPreciosExtraTipoEnvio() As DataTable
+        Dim dt As DataTable = BD.ConsultaVer("SELECT TipoEnvioID, Nombre AS TipoEnvio, CAST(0 AS FLOAT) AS PrecioExtra FROM TipoEnvios WHERE Activo=1 ORDER BY Orden")
+        For Each r As DataRow In dt.Rows
+            Dim p As DataTable = BD.ConsultaVer("SELECT PrecioExtraTipoEnvio" & CInt(r("TipoEnvioID")) & " FROM Productos WHERE ID=@id", Parametros("@id", clsProd._ID))
+            If p.Rows.Count > 0 Then r("PrecioExtra") = VariableGeneral.NZ(p.Rows(0)(0), 0)
+        Next
+        Return dt
+    End Function
     Public Function devolverTipoProductosPorDescripcion() As DataTable
         Return clsProd.devolverTiposProductosPorDescripcion1()
     End Function
