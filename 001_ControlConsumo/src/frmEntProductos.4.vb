@@ -184,10 +184,11 @@ Partial Public Class frmEntProductos
     End Sub
 
     ''' <summary>
-    ''' PreparacionID is hidden, but Modificar, Ver and Eliminar read it by name.
+    ''' PreparacionID is hidden, but Modificar, Ver and Eliminar read it by name. A product not yet
+    ''' saved asks for category -1, so it lists nothing.
     ''' </summary>
     Sub CargarPreparaciones()
-        dgvPreparaciones.DataSource = ctlPre.devolverPreparacionesParaProducto(ctlPro.GetProductoID, 0)
+        dgvPreparaciones.DataSource = ctlPre.devolverPreparacionesParaProducto(ctlPro.GetProductoID, -1)
         dgvPreparaciones.Columns("PreparacionID").Visible = False
     End Sub
 

@@ -1242,3 +1242,6 @@ CREATE TABLE IF NOT EXISTS Seguimiento (
   Observacion varchar,
   PacienteID integer
 );
+ALTER TABLE FactElectActividades ADD COLUMN IF NOT EXISTS Descripcion varchar, ADD COLUMN IF NOT EXISTS ConfiguracionID integer;
+CREATE TABLE IF NOT EXISTS FactElectUnidadesMedidas (Codigo integer, Descripcion varchar, ConfiguracionID integer);
+CREATE TABLE IF NOT EXISTS FactElectProductosServicios (CodigoActividad varchar, CodigoProducto varchar, Descripcion varchar, ConfiguracionID integer);
