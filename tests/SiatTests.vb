@@ -80,6 +80,42 @@ Public Class SiatTests
     End Sub
 
     <Fact>
+    Public Sub NotaDeCreditoSeEnviaAnulaYRevierte()
+        Dim visita As Integer = Preparar()
+        Dim cfg As New clsFactElecConfig
+        Dim cod As New clsFactElecObtencionCodigos(cfg.CodigoAmbiente)
+        Dim cuis As String = "", cufd As String = "", control As String = "", cufdID As Integer, err As String = ""
+        cod.ObtenerCUIS(cuis, cfg.CodigoPuntoVenta)
+        Assert.True(cod.ObtenerCUFD(cufd, control, Now, cufdID))
+        Dim linea As Integer = BD.ConsultaVer("select min(ID) from DetalleCuenta where VisitaID = @v", P("v", visita)).Rows(0)(0)
+        BD.ConsultWithOutAlerts("insert into DebitoCreditoDetalle (DebitoCreditoID, DetalleCuentaID, Cantidad, SubTotal, Descuento) values (@n, @d, 1, 12.5, 0)", P("n", configuracionID, "d", linea))
+
+        Dim ahora As Date = Now
+        Dim nro As Integer = cfg.obtenerSgteNroNotaDebito()
+        Dim alg As New ctlFacturaElectronicaAlgoritmo
+        Dim cuf As String = alg.GenerarCUF(cfg.NIT, ahora, 0, cfg.CodigoModalidad, 1, 3, 24, nro, 0, control)
+        Dim xml As New clsCreateXMLFactura
+        Dim ms As MemoryStream = Nothing, archivo As String = ""
+        Assert.True(xml.crearXMLnotaDebitoCredito(1, cfg.CodigoModalidad, ms, archivo, cuf, "CUFFACTURA" & visita, cufd, 0, cfg.NIT, ahora.AddDays(-1), ahora, "Perez", "4189179", "",
+            33, 12.5, 7, nro, 0, visita, Nothing, 0, 0, "", 0, 1, False, "Ley 453", True, configuracionID, err), err)
+        Assert.True(xml.validarXML(archivo, err, 24, cfg.CodigoModalidad, False), err)
+        Dim comprimido() As Byte = Nothing
+        alg.CompressGZIPmemory(ms.ToArray, comprimido)
+
+        Dim nota As New clsFactElecSectorDoctoAjuste(cfg.CodigoAmbiente)
+        Dim codigoEstado As Integer, recepcion As String = "", estado As Integer, hecho As Boolean
+        Assert.True(nota.RecepcionDocumentoAjuste(1, cufd, cuis, 3, comprimido, alg.getAlgoritmoHashSHA256(comprimido), 24, ahora, codigoEstado, err, recepcion), err)
+        Assert.NotEmpty(recepcion)
+        Assert.True(nota.AnularDocumentoAjuste(1, 1, cufd, cuis, 3, 24, cuf, hecho))
+        Assert.True(hecho)
+        nota.ValidacionDocumentoAjuste(1, cufd, cuis, 3, 24, cuf, estado, err)
+        Assert.Equal(2, estado)
+        Assert.True(nota.revertirAnulacionDocumentoAjuste(1, cufd, cuis, 3, 24, cuf, hecho))
+        nota.ValidacionDocumentoAjuste(1, cufd, cuis, 3, 24, cuf, estado, err)
+        Assert.Equal(1, estado)
+    End Sub
+
+    <Fact>
     Public Sub ContingenciaSeRegistraYSusFacturasSeEnvian()
         Dim visita As Integer = Preparar()
         Dim cfg As New clsFactElecConfig
