@@ -23,6 +23,7 @@ Public Class BD_SQL
             End Select
         Next
         cadena = destino.ConnectionString
+        nombresEscritos = Nothing
     End Sub
 
     Public Function getSQLs() As String
@@ -55,7 +56,7 @@ Public Class BD_SQL
     End Function
 
     ' Runs a query; errors are thrown to the caller.
-    Public Function Leer(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As DataTable
+    Private Function Leer(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing) As DataTable
         Dim dt As New DataTable
         Using cn As New NpgsqlConnection(getSQLs())
             cn.Open()
@@ -68,7 +69,7 @@ Public Class BD_SQL
     End Function
 
     ' Runs a statement and returns the rows it touched; with conId, nuevoId gets the id the insert generated (0 if none).
-    Public Function Ejecutar(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing, Optional conId As Boolean = False, Optional ByRef nuevoId As Integer = 0) As Integer
+    Private Function Ejecutar(sql As String, Optional parametros As Dictionary(Of String, Object) = Nothing, Optional conId As Boolean = False, Optional ByRef nuevoId As Integer = 0) As Integer
         Using cn As New NpgsqlConnection(getSQLs())
             cn.Open()
             Dim filas As Integer = Comando(cn, sql, parametros).ExecuteNonQuery()
@@ -83,12 +84,45 @@ Public Class BD_SQL
         End Using
     End Function
 
-    ' PostgreSQL folds unquoted names to lower case: the columns take back the spelling the SQL gives them.
-    Private Shared Sub NombresComoEnSql(dt As DataTable, sql As String)
+    ' PostgreSQL folds unquoted names to lower case: the columns take back the spelling the SQL gives
+    ' them, else the one of the schema (table NombresColumnas).
+    Private Sub NombresComoEnSql(dt As DataTable, sql As String)
         For Each c As DataColumn In dt.Columns
             Dim m = Text.RegularExpressions.Regex.Match(sql, "(?<![\w@])" & Text.RegularExpressions.Regex.Escape(c.ColumnName) & "(?!\w)", Text.RegularExpressions.RegexOptions.IgnoreCase)
-            If m.Success AndAlso Not dt.Columns.Contains(m.Value) OrElse m.Success AndAlso dt.Columns(m.Value) Is c Then c.ColumnName = m.Value
+            Dim nombre As String = Nothing
+            If m.Success Then
+                nombre = m.Value
+            ElseIf c.ColumnName = c.ColumnName.ToLower Then
+                Escritos().TryGetValue(c.ColumnName, nombre)
+            End If
+            If nombre IsNot Nothing AndAlso (Not dt.Columns.Contains(nombre) OrElse dt.Columns(nombre) Is c) Then c.ColumnName = nombre
         Next
+    End Sub
+
+    Private nombresEscritos As Dictionary(Of String, String)
+
+    Private Function Escritos() As Dictionary(Of String, String)
+        If nombresEscritos Is Nothing Then
+            Dim d As New Dictionary(Of String, String)
+            Try
+                Using cn As New NpgsqlConnection(getSQLs())
+                    cn.Open()
+                    Using lector = New NpgsqlCommand("SELECT Nombre FROM NombresColumnas", cn).ExecuteReader()
+                        While lector.Read()
+                            d(lector.GetString(0).ToLower) = lector.GetString(0)
+                        End While
+                    End Using
+                End Using
+            Catch ex As Exception
+            End Try
+            nombresEscritos = d
+        End If
+        Return nombresEscritos
+    End Function
+
+    ' The error of a query, shown to the user; with no window open (tests) it goes to the error output.
+    Private Shared Sub Avisar(mensaje As String)
+        If Application.OpenForms.Count > 0 Then MsgBox(mensaje, MsgBoxStyle.Critical) Else Console.Error.WriteLine(mensaje)
     End Sub
 
     ' parametros: values for the @name placeholders of sql (as Npgsql takes them), for new code.
@@ -96,7 +130,7 @@ Public Class BD_SQL
         Try
             Return Leer(sql, parametros)
         Catch ex As Exception
-            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+            Avisar(ex.Message & vbCrLf & sql)
             Return New DataTable
         End Try
     End Function
@@ -129,7 +163,7 @@ Public Class BD_SQL
         Try
             Return Ejecutar(sql)
         Catch ex As Exception
-            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+            Avisar(ex.Message & vbCrLf & sql)
             Return -1
         End Try
     End Function
@@ -143,10 +177,22 @@ Public Class BD_SQL
         End Try
     End Function
 
-    ' Fills table nombreTabla of ds (a typed DataSet of a report).
+    ' Fills table nombreTabla of ds (a typed DataSet of a report), its values converted to the table's types.
     Public Sub ConsultaVerDataset(ds As DataSet, sql As String, nombreTabla As String)
         Dim dt As DataTable = ConsultaVer(sql)
-        If ds.Tables.Contains(nombreTabla) Then ds.Tables(nombreTabla).Merge(dt, False, MissingSchemaAction.Ignore) Else dt.TableName = nombreTabla : ds.Tables.Add(dt)
+        If Not ds.Tables.Contains(nombreTabla) Then dt.TableName = nombreTabla : ds.Tables.Add(dt) : Return
+        Dim destino As DataTable = ds.Tables(nombreTabla)
+        Try
+            For Each fila As DataRow In dt.Rows
+                Dim nueva As DataRow = destino.NewRow()
+                For Each c As DataColumn In dt.Columns
+                    If destino.Columns.Contains(c.ColumnName) AndAlso Not IsDBNull(fila(c)) Then nueva(c.ColumnName) = Convert.ChangeType(fila(c), destino.Columns(c.ColumnName).DataType)
+                Next
+                destino.Rows.Add(nueva)
+            Next
+        Catch ex As Exception
+            Avisar(ex.Message & vbCrLf & sql)
+        End Try
     End Sub
 
     Public Sub ConsultaInsertar(valores As String, tabla As String)
@@ -161,7 +207,7 @@ Public Class BD_SQL
             Return 1
         Catch ex As Exception
             err = ex.Message
-            MsgBox(ex.Message & vbCrLf & sql, MsgBoxStyle.Critical)
+            Avisar(ex.Message & vbCrLf & sql)
             Return 0
         End Try
     End Function
