@@ -11,24 +11,23 @@ Public Class clsFacElecOperaciones
 
     ''' <summary>
     ''' Registers the event (motive, the CUFD it was issued under, its start and end) while cufd is
-    ''' the current one; codigoRecepcion returns the tax office's number of the event.
+    ''' the current one; codigoEvento returns the tax office's number of the event, also stored with
+    ''' its end in the contingency contingenciaID.
     ''' </summary>
-    Public Function RegistroEventoSignificativo(ByRef mensaje As String, codigoMotivo As Integer, cuis As String, cufd As String, cufdEvento As String,
-                                                inicio As Date, fin As Date, descripcion As String, ByRef codigoRecepcion As Long) As Boolean
+    Public Function RegistroEventoSignificativo(ByRef codigoEvento As String, codigoMotivo As Integer, cuis As String, cufd As String, cufdEvento As String,
+                                                inicio As Date, fin As Date, descripcion As String, contingenciaID As Integer) As Boolean
         Try
             Dim sol As New solicitudEventoSignificativo With {.codigoAmbiente = codigoAmbiente, .codigoMotivoEvento = codigoMotivo, .codigoPuntoVenta = cfg.CodigoPuntoVenta,
                 .codigoPuntoVentaSpecified = True, .codigoSistema = cfg.CodigoSistema, .codigoSucursal = cfg.codigoSucursal, .cufd = cufd, .cufdEvento = cufdEvento, .cuis = cuis,
                 .descripcion = descripcion, .fechaHoraInicioEvento = inicio, .fechaHoraFinEvento = fin, .nit = cfg.NIT}
             Dim cli As New ServicioFacturacionOperacionesClient(cfg.Enlace, cfg.Direccion("FacturacionOperaciones"))
             Dim resp As respuestaListaEventos = cfg.Llamar(cli.InnerChannel, Function() cli.registroEventoSignificativo(sol))
-            If resp.transaccion Then
-                codigoRecepcion = resp.codigoRecepcionEventoSignificativo
-                Return True
-            End If
-            If resp.mensajesList IsNot Nothing Then mensaje = String.Join(vbCrLf, resp.mensajesList.Select(Function(m) m.descripcion))
-            Return False
+            If Not resp.transaccion Then Return False
+            codigoEvento = resp.codigoRecepcionEventoSignificativo.ToString
+            BD.ConsultWithOutAlerts("update FactElectFueraLinea set Final = @fin, CodigoRecepcionEvento = @codigo where FactElectFueraLineaID = @id",
+                                    New Dictionary(Of String, Object) From {{"fin", fin}, {"codigo", codigoEvento}, {"id", contingenciaID}})
+            Return True
         Catch ex As Exception
-            mensaje = ex.Message
             Return False
         End Try
     End Function

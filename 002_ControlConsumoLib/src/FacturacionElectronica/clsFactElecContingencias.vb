@@ -79,15 +79,13 @@ Public Class clsFactElecContingencias
             Return False
         End If
 
-        Dim codigoEvento As Long = Val(VariableGeneral.NZ(ev("CodigoRecepcionEvento"), ""))
-        If codigoEvento = 0 Then
+        Dim codigoEvento As String = VariableGeneral.NZ(ev("CodigoRecepcionEvento"), "")
+        If codigoEvento.Length = 0 Then
             Dim fin As Date = If(IsDBNull(ev("Final")), Now, ev("Final"))
-            Dim mensaje As String = ""
-            If Not New clsFacElecOperaciones(cfg.CodigoAmbiente).RegistroEventoSignificativo(mensaje, VariableGeneral.NZ(ev("Motivo"), 1), cuis, cufd, ev("CodigoCUFD"), ev("inicio"), fin, "Contingencia " & contingenciaID, codigoEvento) Then
-                err &= mensaje & vbCrLf
+            If Not New clsFacElecOperaciones(cfg.CodigoAmbiente).RegistroEventoSignificativo(codigoEvento, VariableGeneral.NZ(ev("Motivo"), 1), cuis, cufd, ev("CodigoCUFD"), ev("inicio"), fin, "Contingencia " & contingenciaID, contingenciaID) Then
+                err &= "Impuestos no registro el evento de la contingencia " & contingenciaID & vbCrLf
                 Return False
             End If
-            BD.ConsultWithOutAlerts("update FactElectFueraLinea set Final = @fin, CodigoRecepcionEvento = @codigo where FactElectFueraLineaID = @id", P("fin", fin, "codigo", codigoEvento.ToString, "id", contingenciaID))
         End If
 
         Dim facturas As DataTable = BD.ConsultaVer("select FacturaID, NroFactura, DocumentoSector from Facturas where fueraLineaid = @id and coalesce(EstadoSiat, 0) <> 1 and coalesce(Anulada, 0) = 0", P("id", contingenciaID))
@@ -98,9 +96,11 @@ Public Class clsFactElecContingencias
             Dim enviadas = grupo.Where(Function(f) File.Exists(Archivo(contingenciaID, f("NroFactura")))).ToList
             If enviadas.Count = 0 Then Continue For
             Dim compraVenta As New clsFactElecSectorCompraVenta(cfg.CodigoAmbiente, sector, cfg.CodigoModalidad)
-            Dim recepcion As String = "", mensaje As String = ""
-            If compraVenta.RecepcionPaquete(cufd, cuis, tipoFacturaDocumento, sector, Paquete(contingenciaID, enviadas), VariableGeneral.NZ(ev("CAFC"), ""), enviadas.Count, codigoEvento, recepcion, mensaje) AndAlso
-               compraVenta.ValidacionPaquete(cufd, cuis, tipoFacturaDocumento, sector, recepcion, mensaje) Then
+            Dim recepcion As String = "", mensaje As String = "", estado As String = ""
+            Dim paquete() As Byte = Me.Paquete(contingenciaID, enviadas)
+            Dim hash As String = New ctlFacturaElectronicaAlgoritmo().getAlgoritmoHashSHA256(paquete)
+            If compraVenta.RecepcionFacturaPaqueteFueraLinea(2, cufd, cuis, tipoFacturaDocumento, sector, paquete, hash, VariableGeneral.NZ(ev("CAFC"), ""), enviadas.Count, codigoEvento, recepcion, mensaje, Now, estado) AndAlso
+               compraVenta.ValidacionFacturaPaqueteFueraLinea(2, cufd, cuis, tipoFacturaDocumento, sector, recepcion, codigoEvento, mensaje, estado) Then
                 BD.ConsultWithOutAlerts("update FactElectFueraLinea set CodigoEventoRespuesta = @rec where FactElectFueraLineaID = @id", P("rec", recepcion, "id", contingenciaID))
                 For Each f In enviadas
                     BD.ConsultWithOutAlerts("update Facturas set EstadoSiat = 1 where FacturaID = @id", P("id", f("FacturaID")))
@@ -135,7 +135,7 @@ Public Class clsFactElecContingencias
         Return Path.Combine("Xml", contingenciaID.ToString, "Factura" & nroFactura.ToString & ".xml")
     End Function
 
-    Private Shared Function Paquete(contingenciaID As Integer, facturas As IEnumerable(Of DataRow)) As Byte()
+    Private Function Paquete(contingenciaID As Integer, facturas As IEnumerable(Of DataRow)) As Byte()
         Using ms As New MemoryStream
             Using gz As New GZipStream(ms, CompressionMode.Compress), tar As New TarOutputStream(gz, Text.Encoding.UTF8)
                 For Each f In facturas

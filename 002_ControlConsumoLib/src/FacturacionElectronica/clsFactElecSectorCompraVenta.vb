@@ -108,21 +108,25 @@ Public Class clsFactElecSectorCompraVenta
         End Try
     End Function
 
-    ''' <summary>Sends a contingency package (tar.gz of invoice XMLs) of the registered event codigoEvento.</summary>
-    Public Function RecepcionPaquete(cufd As String, cuis As String, tipoFacturaDocumento As Integer, docSector As Integer, archivo() As Byte, cafc As String,
-                                     cantidadFacturas As Integer, codigoEvento As Long, ByRef codigoRecepcion As String, ByRef err As String) As Boolean
+    ''' <summary>
+    ''' Sends a contingency package (tar.gz of invoice XMLs, with its hash) of the registered event
+    ''' codigoEvento; codigoRecepcion and mensajeRecepcion return the tax office's answer.
+    ''' </summary>
+    Public Function RecepcionFacturaPaqueteFueraLinea(codigoEmision As Integer, cufd As String, cuis As String, tipoFacturaDocumento As Integer, docSector As Integer,
+            archivo() As Byte, hashArchivo As String, cafc As String, cantidadFacturas As Integer, codigoEvento As String, ByRef codigoRecepcion As String,
+            ByRef err As String, fechaEnvio As Date, ByRef mensajeRecepcion As String) As Boolean
         Try
-            Dim sol = Solicitud(Of solicitudRecepcionPaquete)(2, cufd, cuis, tipoFacturaDocumento, docSector)
+            Dim sol = Solicitud(Of solicitudRecepcionPaquete)(codigoEmision, cufd, cuis, tipoFacturaDocumento, docSector)
             sol.archivo = archivo
-            sol.hashArchivo = New ctlFacturaElectronicaAlgoritmo().getAlgoritmoHashSHA256(archivo)
-            sol.fechaEnvio = Now.ToString("yyyy-MM-ddTHH:mm:ss.fff")
+            sol.hashArchivo = hashArchivo
+            sol.fechaEnvio = fechaEnvio.ToString("yyyy-MM-ddTHH:mm:ss.fff")
             sol.cafc = If(String.IsNullOrEmpty(cafc), Nothing, cafc)
             sol.cantidadFacturas = cantidadFacturas
-            sol.codigoEvento = codigoEvento
+            sol.codigoEvento = CLng(codigoEvento)
             Dim cli = Cliente()
             Dim resp As respuestaRecepcion = cfg.Llamar(cli.InnerChannel, Function() cli.recepcionPaqueteFactura(sol))
-            err = Mensajes(resp)
-            If Not resp.transaccion Then Return False
+            mensajeRecepcion = resp.codigoDescripcion
+            If Not resp.transaccion Then err = Mensajes(resp) : Return False
             codigoRecepcion = resp.codigoRecepcion
             Return True
         Catch ex As Exception
@@ -132,13 +136,15 @@ Public Class clsFactElecSectorCompraVenta
     End Function
 
     ''' <summary>True when the tax office has validated every invoice of the package codigoRecepcion.</summary>
-    Public Function ValidacionPaquete(cufd As String, cuis As String, tipoFacturaDocumento As Integer, docSector As Integer, codigoRecepcion As String, ByRef err As String) As Boolean
+    Public Function ValidacionFacturaPaqueteFueraLinea(codigoEmision As Integer, cufd As String, cuis As String, tipoFacturaDocumento As Integer, docSector As Integer,
+            codigoRecepcion As String, codigoEvento As String, ByRef err As String, ByRef mensajeRecepcion As String) As Boolean
         Try
-            Dim sol = Solicitud(Of solicitudValidacionRecepcion)(2, cufd, cuis, tipoFacturaDocumento, docSector)
+            Dim sol = Solicitud(Of solicitudValidacionRecepcion)(codigoEmision, cufd, cuis, tipoFacturaDocumento, docSector)
             sol.codigoRecepcion = codigoRecepcion
             Dim cli = Cliente()
             Dim resp As respuestaRecepcion = cfg.Llamar(cli.InnerChannel, Function() cli.validacionRecepcionPaqueteFactura(sol))
-            err = Mensajes(resp)
+            mensajeRecepcion = resp.codigoDescripcion
+            If Not resp.transaccion Then err = Mensajes(resp)
             Return resp.transaccion AndAlso resp.codigoEstado = 908
         Catch ex As Exception
             err = ex.Message
