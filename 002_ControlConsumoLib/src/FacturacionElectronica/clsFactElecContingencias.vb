@@ -25,15 +25,16 @@ Public Class clsFactElecContingencias
 
     ''' <summary>
     ''' The open contingency of this configuration (contingenciaID when above 0): its ID, or 0 when
-    ''' there is none; codigoCUFD, cafc and motivo return its CUFD, CAFC and motive.
+    ''' there is none; codigoCUFD, inicio, cafc and motivo return its CUFD, start, CAFC and motive.
     ''' </summary>
-    Public Function checkearContingenciaFueraDeLinea(ByRef codigoCUFD As String, fecha As Date, ByRef cafc As String, ByRef motivo As Integer, descripcion As String, contingenciaID As Integer) As Integer
-        Dim dt As DataTable = BD.ConsultaVer("select FactElectFueraLineaID, CodigoCUFD, CAFC, Motivo from FactElectFueraLinea where ConfiguracionID = @conf and Final is null and (@id = 0 or FactElectFueraLineaID = @id) order by inicio desc limit 1",
+    Public Function checkearContingenciaFueraDeLinea(ByRef codigoCUFD As String, ByRef inicio As Date, ByRef cafc As String, ByRef motivo As Integer, descripcion As String, contingenciaID As Integer) As Integer
+        Dim dt As DataTable = BD.ConsultaVer("select FactElectFueraLineaID, CodigoCUFD, CAFC, Motivo, inicio from FactElectFueraLinea where ConfiguracionID = @conf and Final is null and (@id = 0 or FactElectFueraLineaID = @id) order by inicio desc limit 1",
                                              P("id", contingenciaID))
         If dt.Rows.Count = 0 Then Return 0
         codigoCUFD = VariableGeneral.NZ(dt.Rows(0)("CodigoCUFD"), "")
         cafc = VariableGeneral.NZ(dt.Rows(0)("CAFC"), "")
         motivo = VariableGeneral.NZ(dt.Rows(0)("Motivo"), 1)
+        inicio = dt.Rows(0)("inicio")
         Return dt.Rows(0)(0)
     End Function
 

@@ -43,7 +43,7 @@ Public Class clsFactElecObtencionCodigos
     ''' The CUFD valid at fecha: the stored one, or (for the present time, or when forzarNuevo) a new
     ''' one asked of the tax office and stored from now until its validity ends.
     ''' </summary>
-    Public Function ObtenerCUFD(ByRef codigoCUFD As String, ByRef codigoControl As String, fecha As Date, ByRef cufdID As Integer, Optional forzarNuevo As Boolean = False, Optional sinMensaje As Boolean = False) As Boolean
+    Public Function ObtenerCUFD(ByRef codigoCUFD As String, ByRef codigoControl As String, fecha As Date, Optional ByRef cufdID As Integer = 0, Optional forzarNuevo As Boolean = False, Optional sinMensaje As Boolean = False) As Boolean
         If Not forzarNuevo Then
             Dim dt As DataTable = Vigente(fecha)
             If dt.Rows.Count > 0 Then
