@@ -39,9 +39,9 @@ Public Class clsFactElectConfiguracion
 
     ''' <summary>Saves the setup, creating the configuration's row the first time.</summary>
     Public Sub Guardar()
-        Dim p As New Dictionary(Of String, Object) From {{"conf", VariableGeneral.gConfiguracionID}, {"Nit", _Nit}, {"RazonSocial", _RazonSocial}, {"Municipio", _Municipio},
-            {"Telefono", _Telefono}, {"Direccion", _Direccion}, {"CodigoAmbiente", _CodigoAmbiente.ToString}, {"CodigoModalidad", _CodigoModalidad}, {"CodigoSucursal", _CodigoSucursal},
-            {"codigoPuntoVenta", _CodigoPuntoVenta.ToString}, {"CodigoSistema", _CodigoSistema}, {"Token", _Token}, {"TokenVigencia", _TokenVigencia}, {"UrlServicios", _UrlServicios},
+        Dim p As New Dictionary(Of String, Object) From {{"conf", VariableGeneral.gConfiguracionID}, {"Nit", CLng(_Nit)}, {"RazonSocial", _RazonSocial}, {"Municipio", _Municipio},
+            {"Telefono", _Telefono}, {"Direccion", _Direccion}, {"CodigoAmbiente", _CodigoAmbiente}, {"CodigoModalidad", _CodigoModalidad}, {"CodigoSucursal", _CodigoSucursal},
+            {"codigoPuntoVenta", _CodigoPuntoVenta}, {"CodigoSistema", _CodigoSistema}, {"Token", _Token}, {"TokenVigencia", _TokenVigencia}, {"UrlServicios", _UrlServicios},
             {"RutaCertificado", _RutaCertificado}, {"ClaveCertificado", _ClaveCertificado}, {"NotaDebitoCredito", If(_NotaDebitoCredito, 1, 0)},
             {"SectorCompraVenta", If(_SectorCompraVenta, 1, 0)}, {"SectorCompraVentaBon", If(_SectorCompraVentaBon, 1, 0)}, {"SectorTasaCero", If(_SectorTasaCEro, 1, 0)}, {"SectorICE", If(_SectorICE, 1, 0)}}
         Dim nombres As String() = Columnas.Split(","c).Select(Function(c) c.Trim).ToArray
