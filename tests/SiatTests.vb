@@ -149,6 +149,7 @@ Public Class SiatTests
         Dim sync As New clsFacElecSyncDatos(2)
         Assert.True(sync.SyncActividades())
         Assert.True(sync.SyncLeyes())
+        Assert.True(sync.SyncEventos())
         Assert.NotEqual(0, New ctlFactElectSyncActividades().Devolver().Rows.Count)
         Dim ley As Integer, texto As String = ""
         Call New ctlFactElectLeyes().DevolverRandomLey("561000", ley, texto, 2)

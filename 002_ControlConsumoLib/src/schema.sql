@@ -1327,3 +1327,17 @@ ALTER TABLE FactElectFueraLinea
   ADD COLUMN IF NOT EXISTS CAFC varchar,
   ADD COLUMN IF NOT EXISTS CodigoRecepcionEvento varchar,
   ADD COLUMN IF NOT EXISTS CodigoEventoRespuesta varchar;
+
+CREATE TABLE IF NOT EXISTS FactElectParametricas (
+  ConfiguracionID integer,
+  Tipo varchar,
+  Codigo varchar,
+  Descripcion varchar
+);
+
+CREATE TABLE IF NOT EXISTS FactElectActividadesDocumentoSector (
+  ConfiguracionID integer,
+  CodigoActividad varchar,
+  CodigoDocumentoSector integer,
+  TipoDocumentoSector varchar
+);

@@ -22,6 +22,7 @@ Namespace Siat
         Private Shared ReadOnly eventos As New Dictionary(Of Long, String)
         Private Shared ReadOnly detalleEventos As New Dictionary(Of Long, String)
         Private Shared ReadOnly paquetes As New HashSet(Of String)
+        Private Shared puntosVenta As Integer
 
         ''' <summary>Starts listening on http://127.0.0.1:puerto/ (every path); a second call does nothing.</summary>
         Public Shared Sub Iniciar(puerto As Integer)
@@ -126,6 +127,14 @@ Namespace Siat
                     Return Respuesta(op, "RespuestaFechaHora", "<transaccion>true</transaccion><fechaHora>" & Fecha(Now) & "</fechaHora>")
                 Case "registroEventoSignificativo"
                     Return Respuesta(op, "RespuestaListaEventos", Evento(sol))
+                Case "registroPuntoVenta"
+                    SyncLock bloqueo
+                        puntosVenta += 1
+                        Return Respuesta(op, "RespuestaRegistroPuntoVenta", "<codigoPuntoVenta>" & puntosVenta & "</codigoPuntoVenta><transaccion>true</transaccion>")
+                    End SyncLock
+                Case "cierreOperacionesSistema"
+                    Dim valido = Valor(sol, "cuis") = Huella("CUIS|" & sistema, 8)
+                    Return Respuesta(op, "RespuestaCierreSistemas", "<codigoSistema>" & Escapar(Valor(sol, "codigoSistema")) & "</codigoSistema>" & If(valido, "", Mensaje(989, "CUIS INVALIDO")) & "<transaccion>" & valido.ToString.ToLower & "</transaccion>")
                 Case "consultaEventoSignificativo"
                     Dim dia = Date.Parse(Valor(sol, "fechaEvento")).Date
                     SyncLock bloqueo
@@ -157,7 +166,7 @@ Namespace Siat
                         documentos(cuf) = False
                         Return Respuesta(op, "RespuestaServicioFacturacion", "<codigoDescripcion>ANULACION CONFIRMADA</codigoDescripcion><codigoEstado>905</codigoEstado><transaccion>true</transaccion>")
                     End SyncLock
-                Case "reversionAnulacionDocumentoAjuste"
+                Case "reversionAnulacionFactura", "reversionAnulacionDocumentoAjuste"
                     SyncLock bloqueo
                         Dim cuf = Valor(sol, "cuf")
                         If Not documentos.ContainsKey(cuf) OrElse documentos(cuf) Then Return Respuesta(op, "RespuestaServicioFacturacion", "<codigoDescripcion>REVERSION RECHAZADA</codigoDescripcion><codigoEstado>906</codigoEstado>" & Mensaje(906, "EL DOCUMENTO NO ESTA ANULADO") & "<transaccion>false</transaccion>")
@@ -169,6 +178,8 @@ Namespace Siat
                 Case "sincronizarListaLeyendasFactura"
                     Return Respuesta(op, "RespuestaListaParametricasLeyendas", "<transaccion>true</transaccion>" & Lista("listaLeyendas", {"codigoActividad", "descripcionLeyenda"},
                         {"561000|Ley N° 453: Tienes derecho a recibir información sobre las características y contenidos de los servicios que utilices.", "561000|Ley N° 453: El proveedor debe brindar atención sin discriminación, con respeto, calidez y cordialidad a los usuarios y consumidores.", "563000|Ley N° 453: Está prohibido importar, distribuir o comercializar productos prohibidos o retirados en el país de origen por atentar a la integridad física y a la salud."}))
+                Case "sincronizarListaActividadesDocumentoSector"
+                    Return Respuesta(op, "RespuestaListaActividadesDocumentoSector", "<transaccion>true</transaccion>" & Lista("listaActividadesDocumentoSector", {"codigoActividad", "codigoDocumentoSector", "tipoDocumentoSector"}, {"561000|1|FACTURA COMPRA VENTA", "563000|1|FACTURA COMPRA VENTA"}))
                 Case "sincronizarListaProductosServicios"
                     Return Respuesta(op, "RespuestaListaProductos", "<transaccion>true</transaccion>" & Lista("listaCodigos", {"codigoActividad", "codigoProducto", "descripcionProducto"}, {"561000|99100|SERVICIO DE COMIDAS", "563000|99200|SERVICIO DE BEBIDAS"}))
                 Case Else
@@ -298,6 +309,7 @@ Namespace Siat
                 Case "sincronizarParametricaTipoMetodoPago" : filas = {"1|EFECTIVO", "2|TARJETA", "7|TRANSFERENCIA BANCARIA"}
                 Case "sincronizarParametricaUnidadMedida" : filas = {"57|BOTELLAS", "58|UNIDAD (SERVICIOS)", "62|OTRO"}
                 Case "sincronizarParametricaMotivoAnulacion" : filas = {"1|FACTURA MAL EMITIDA", "3|DATOS DE EMISION INCORRECTOS", "4|FACTURA O NOTA DE CREDITO-DEBITO DEVUELTA"}
+                Case "sincronizarParametricaEventosSignificativos" : filas = {"1|CORTE DEL SERVICIO DE INTERNET", "2|INACCESIBILIDAD AL SERVICIO WEB DE LA ADMINISTRACION TRIBUTARIA", "5|VENTA EN LUGARES SIN INTERNET"}
                 Case "sincronizarParametricaTipoDocumentoIdentidad" : filas = {"1|CI - CEDULA DE IDENTIDAD", "5|NIT - NUMERO DE IDENTIFICACION TRIBUTARIA"}
                 Case Else : filas = {}
             End Select

@@ -85,4 +85,70 @@ Namespace FactElectCodigos
         Public Property transaccion As Boolean
     End Class
 
+    <Serializable, DesignerCategory("code"), XmlType([Namespace]:="https://siat.impuestos.gob.bo/")>
+    Public Partial Class solicitudRegistroPuntoVenta
+        <XmlElement("codigoAmbiente", Form:=XmlSchemaForm.Unqualified, Order:=0)>
+        Public Property codigoAmbiente As Integer
+        <XmlElement("codigoModalidad", Form:=XmlSchemaForm.Unqualified, Order:=1)>
+        Public Property codigoModalidad As Integer
+        <XmlElement("codigoSistema", Form:=XmlSchemaForm.Unqualified, Order:=2)>
+        Public Property codigoSistema As String
+        <XmlElement("codigoSucursal", Form:=XmlSchemaForm.Unqualified, Order:=3)>
+        Public Property codigoSucursal As Integer
+        <XmlElement("codigoTipoPuntoVenta", Form:=XmlSchemaForm.Unqualified, Order:=4)>
+        Public Property codigoTipoPuntoVenta As Integer
+        <XmlElement("cuis", Form:=XmlSchemaForm.Unqualified, Order:=5)>
+        Public Property cuis As String
+        <XmlElement("descripcion", Form:=XmlSchemaForm.Unqualified, Order:=6)>
+        Public Property descripcion As String
+        <XmlElement("nit", Form:=XmlSchemaForm.Unqualified, Order:=7)>
+        Public Property nit As Long
+        <XmlElement("nombrePuntoVenta", Form:=XmlSchemaForm.Unqualified, Order:=8)>
+        Public Property nombrePuntoVenta As String
+    End Class
+
+    <Serializable, DesignerCategory("code"), XmlType([Namespace]:="https://siat.impuestos.gob.bo/")>
+    Public Partial Class respuestaRegistroPuntoVenta
+        Inherits modelDto
+        <XmlElement("codigoPuntoVenta", Form:=XmlSchemaForm.Unqualified, Order:=0)>
+        Public Property codigoPuntoVenta As Integer
+        <XmlIgnore>
+        Public Property codigoPuntoVentaSpecified As Boolean
+        <XmlElement("mensajesList", Form:=XmlSchemaForm.Unqualified, IsNullable:=True, Order:=1)>
+        Public Property mensajesList As mensajeServicio()
+        <XmlElement("transaccion", Form:=XmlSchemaForm.Unqualified, Order:=2)>
+        Public Property transaccion As Boolean
+    End Class
+
+    <Serializable, DesignerCategory("code"), XmlType([Namespace]:="https://siat.impuestos.gob.bo/")>
+    Public Partial Class solicitudOperaciones
+        <XmlElement("codigoAmbiente", Form:=XmlSchemaForm.Unqualified, Order:=0)>
+        Public Property codigoAmbiente As Integer
+        <XmlElement("codigoModalidad", Form:=XmlSchemaForm.Unqualified, Order:=1)>
+        Public Property codigoModalidad As Integer
+        <XmlElement("codigoPuntoVenta", Form:=XmlSchemaForm.Unqualified, Order:=2)>
+        Public Property codigoPuntoVenta As Integer
+        <XmlIgnore>
+        Public Property codigoPuntoVentaSpecified As Boolean
+        <XmlElement("codigoSistema", Form:=XmlSchemaForm.Unqualified, Order:=3)>
+        Public Property codigoSistema As String
+        <XmlElement("codigoSucursal", Form:=XmlSchemaForm.Unqualified, Order:=4)>
+        Public Property codigoSucursal As Integer
+        <XmlElement("cuis", Form:=XmlSchemaForm.Unqualified, Order:=5)>
+        Public Property cuis As String
+        <XmlElement("nit", Form:=XmlSchemaForm.Unqualified, Order:=6)>
+        Public Property nit As Long
+    End Class
+
+    <Serializable, DesignerCategory("code"), XmlType([Namespace]:="https://siat.impuestos.gob.bo/")>
+    Public Partial Class respuestaCierreSistemas
+        Inherits modelDto
+        <XmlElement("codigoSistema", Form:=XmlSchemaForm.Unqualified, Order:=0)>
+        Public Property codigoSistema As String
+        <XmlElement("mensajesList", Form:=XmlSchemaForm.Unqualified, IsNullable:=True, Order:=1)>
+        Public Property mensajesList As mensajeServicio()
+        <XmlElement("transaccion", Form:=XmlSchemaForm.Unqualified, Order:=2)>
+        Public Property transaccion As Boolean
+    End Class
+
 End Namespace

@@ -17,6 +17,9 @@ Namespace FactElectCompraVenta
         Function anulacionFactura(request As anulacionFactura) As anulacionFacturaResponse
 
         <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
+        Function reversionAnulacionFactura(request As reversionAnulacionFactura) As reversionAnulacionFacturaResponse
+
+        <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
         Function recepcionPaqueteFactura(request As recepcionPaqueteFactura) As recepcionPaqueteFacturaResponse
 
         <OperationContract(Action:="", ReplyAction:="*"), XmlSerializerFormat(SupportFaults:=True), ServiceKnownType(GetType(model))>
@@ -59,6 +62,18 @@ Namespace FactElectCompraVenta
 
     <MessageContract(WrapperName:="anulacionFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
     Public Class anulacionFacturaResponse
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
+        Public RespuestaServicioFacturacion As respuestaRecepcion
+    End Class
+
+    <MessageContract(WrapperName:="reversionAnulacionFactura", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class reversionAnulacionFactura
+        <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("SolicitudServicioReversionAnulacionFactura", Form:=XmlSchemaForm.Unqualified)>
+        Public SolicitudServicioReversionAnulacionFactura As solicitudReversionAnulacion
+    End Class
+
+    <MessageContract(WrapperName:="reversionAnulacionFacturaResponse", WrapperNamespace:="https://siat.impuestos.gob.bo/", IsWrapped:=True)>
+    Public Class reversionAnulacionFacturaResponse
         <MessageBodyMember([Namespace]:="https://siat.impuestos.gob.bo/", Order:=0), XmlElement("RespuestaServicioFacturacion", Form:=XmlSchemaForm.Unqualified)>
         Public RespuestaServicioFacturacion As respuestaRecepcion
     End Class
@@ -133,6 +148,16 @@ Namespace FactElectCompraVenta
             Dim inValue As New anulacionFactura()
             inValue.SolicitudServicioAnulacionFactura = SolicitudServicioAnulacionFactura
             Return CType(Me, ServicioFacturacion).anulacionFactura(inValue).RespuestaServicioFacturacion
+        End Function
+
+        Private Function ServicioFacturacion_reversionAnulacionFactura(request As reversionAnulacionFactura) As reversionAnulacionFacturaResponse Implements ServicioFacturacion.reversionAnulacionFactura
+            Return MyBase.Channel.reversionAnulacionFactura(request)
+        End Function
+
+        Public Function reversionAnulacionFactura(SolicitudServicioReversionAnulacionFactura As solicitudReversionAnulacion) As respuestaRecepcion
+            Dim inValue As New reversionAnulacionFactura()
+            inValue.SolicitudServicioReversionAnulacionFactura = SolicitudServicioReversionAnulacionFactura
+            Return CType(Me, ServicioFacturacion).reversionAnulacionFactura(inValue).RespuestaServicioFacturacion
         End Function
 
         Private Function ServicioFacturacion_recepcionPaqueteFactura(request As recepcionPaqueteFactura) As recepcionPaqueteFacturaResponse Implements ServicioFacturacion.recepcionPaqueteFactura

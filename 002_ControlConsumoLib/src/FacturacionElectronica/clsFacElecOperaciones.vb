@@ -55,4 +55,34 @@ Public Class clsFacElecOperaciones
             Return False
         End Try
     End Function
+
+    ''' <summary>Registers a new point of sale of the branch; mensaje returns its code, or the tax office's messages.</summary>
+    Public Function RegistroPuntoVenta(ByRef mensaje As String, cuis As String, nombre As String, descripcion As String, codigoTipoPuntoVenta As Integer) As Boolean
+        Try
+            Dim sol As New solicitudRegistroPuntoVenta With {.codigoAmbiente = codigoAmbiente, .codigoModalidad = cfg.CodigoModalidad, .codigoSistema = cfg.CodigoSistema,
+                .codigoSucursal = cfg.codigoSucursal, .codigoTipoPuntoVenta = codigoTipoPuntoVenta, .cuis = cuis, .descripcion = descripcion, .nit = cfg.NIT, .nombrePuntoVenta = nombre}
+            Dim cli As New ServicioFacturacionOperacionesClient(cfg.Enlace, cfg.Direccion("FacturacionOperaciones"))
+            Dim resp As respuestaRegistroPuntoVenta = cfg.Llamar(cli.InnerChannel, Function() cli.registroPuntoVenta(sol))
+            mensaje = If(resp.transaccion, resp.codigoPuntoVenta.ToString, String.Join(vbCrLf, If(resp.mensajesList, {}).Select(Function(m) m.descripcion)))
+            Return resp.transaccion
+        Catch ex As Exception
+            mensaje = ex.Message
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Closes the system's operations at this point of sale (after suspending activities).</summary>
+    Public Function CierreOperaciones(ByRef mensaje As String, cuis As String) As Boolean
+        Try
+            Dim sol As New solicitudOperaciones With {.codigoAmbiente = codigoAmbiente, .codigoModalidad = cfg.CodigoModalidad, .codigoPuntoVenta = cfg.CodigoPuntoVenta,
+                .codigoPuntoVentaSpecified = True, .codigoSistema = cfg.CodigoSistema, .codigoSucursal = cfg.codigoSucursal, .cuis = cuis, .nit = cfg.NIT}
+            Dim cli As New ServicioFacturacionOperacionesClient(cfg.Enlace, cfg.Direccion("FacturacionOperaciones"))
+            Dim resp As respuestaCierreSistemas = cfg.Llamar(cli.InnerChannel, Function() cli.cierreOperacionesSistema(sol))
+            mensaje = String.Join(vbCrLf, If(resp.mensajesList, {}).Select(Function(m) m.descripcion))
+            Return resp.transaccion
+        Catch ex As Exception
+            mensaje = ex.Message
+            Return False
+        End Try
+    End Function
 End Class

@@ -28,16 +28,16 @@ Public Class clsFacElecSyncDatos
         Return Nothing
     End Function
 
-    ' Replaces this configuration's rows of the table with the ones received.
-    Private Shared Sub Reemplazar(tabla As String, columnas As String, filas As IEnumerable(Of Object()))
-        Dim p As New Dictionary(Of String, Object) From {{"conf", VariableGeneral.gConfiguracionID}}
-        BD.ConsultWithOutAlerts("delete from " & tabla & " where ConfiguracionID = @conf", p)
+    ' Replaces this configuration's rows of the table (of the kind tipo, in FactElectParametricas) with the ones received.
+    Private Shared Sub Reemplazar(tabla As String, columnas As String, filas As IEnumerable(Of Object()), Optional tipo As String = Nothing)
+        Dim p As New Dictionary(Of String, Object) From {{"conf", VariableGeneral.gConfiguracionID}, {"Tipo", tipo}}
+        BD.ConsultWithOutAlerts("delete from " & tabla & " where ConfiguracionID = @conf" & If(tipo Is Nothing, "", " and Tipo = @Tipo"), p)
         Dim nombres As String() = columnas.Split(","c)
         For Each fila In filas
             For i As Integer = 0 To nombres.Length - 1
                 p(nombres(i)) = fila(i)
             Next
-            BD.ConsultWithOutAlerts("insert into " & tabla & " (ConfiguracionID, " & columnas & ") values (@conf, @" & String.Join(", @", nombres) & ")", p)
+            BD.ConsultWithOutAlerts("insert into " & tabla & " (ConfiguracionID, " & If(tipo Is Nothing, "", "Tipo, ") & columnas & ") values (@conf, " & If(tipo Is Nothing, "", "@Tipo, ") & "@" & String.Join(", @", nombres) & ")", p)
         Next
     End Sub
 
@@ -90,5 +90,65 @@ Public Class clsFacElecSyncDatos
         If Math.Abs((siat - Now).TotalMinutes) <= 5 Then Return 1
         sMsgReturn = "Impuestos: " & siat.ToString("dd/MM/yyyy HH:mm:ss") & ", esta computadora: " & Now.ToString("dd/MM/yyyy HH:mm:ss")
         Return 0
+    End Function
+
+    ' One of the tax office's parametric lists, kept in FactElectParametricas under its kind.
+    Private Function Parametrica(tipo As String, operacion As Func(Of ServicioFacturacionSincronizacionClient, solicitudSincronizacion, respuestaListaParametricas)) As Boolean
+        Dim resp = Pedir(operacion, False)
+        If resp Is Nothing Then Return False
+        Reemplazar("FactElectParametricas", "Codigo,Descripcion", resp.listaCodigos.Select(Function(c) New Object() {c.codigoClasificador, c.descripcion}), tipo)
+        Return True
+    End Function
+
+    Public Function SyncEventos() As Boolean
+        Return Parametrica("EventosSignificativos", Function(c, s) c.sincronizarParametricaEventosSignificativos(s))
+    End Function
+
+    Public Function SyncMensajesServicio() As Boolean
+        Return Parametrica("MensajesServicios", Function(c, s) c.sincronizarListaMensajesServicios(s))
+    End Function
+
+    Public Function SyncMotivosAnulacion() As Boolean
+        Return Parametrica("MotivoAnulacion", Function(c, s) c.sincronizarParametricaMotivoAnulacion(s))
+    End Function
+
+    Public Function SyncPaises() As Boolean
+        Return Parametrica("PaisOrigen", Function(c, s) c.sincronizarParametricaPaisOrigen(s))
+    End Function
+
+    Public Function SyncTipoDocumentoSector() As Boolean
+        Return Parametrica("TipoDocumentoSector", Function(c, s) c.sincronizarParametricaTipoDocumentoSector(s))
+    End Function
+
+    Public Function SyncTipoHabitacion() As Boolean
+        Return Parametrica("TipoHabitacion", Function(c, s) c.sincronizarParametricaTipoHabitacion(s))
+    End Function
+
+    Public Function SyncTipoMoneda() As Boolean
+        Return Parametrica("TipoMoneda", Function(c, s) c.sincronizarParametricaTipoMoneda(s))
+    End Function
+
+    Public Function SyncTipoPuntoVenta() As Boolean
+        Return Parametrica("TipoPuntoVenta", Function(c, s) c.sincronizarParametricaTipoPuntoVenta(s))
+    End Function
+
+    Public Function SyncTiposDocumentosIdentidad() As Boolean
+        Return Parametrica("TipoDocumentoIdentidad", Function(c, s) c.sincronizarParametricaTipoDocumentoIdentidad(s))
+    End Function
+
+    Public Function SyncTiposEmision() As Boolean
+        Return Parametrica("TipoEmision", Function(c, s) c.sincronizarParametricaTipoEmision(s))
+    End Function
+
+    Public Function SyncTiposFactura() As Boolean
+        Return Parametrica("TiposFactura", Function(c, s) c.sincronizarParametricaTiposFactura(s))
+    End Function
+
+    Public Function SyncActvividadDocumentoSectores() As Boolean
+        Dim resp = Pedir(Function(c, s) c.sincronizarListaActividadesDocumentoSector(s), False)
+        If resp Is Nothing Then Return False
+        Reemplazar("FactElectActividadesDocumentoSector", "CodigoActividad,CodigoDocumentoSector,TipoDocumentoSector",
+                   resp.listaActividadesDocumentoSector.Select(Function(a) New Object() {a.codigoActividad, a.codigoDocumentoSector, a.tipoDocumentoSector}))
+        Return True
     End Function
 End Class

@@ -151,4 +151,21 @@ Public Class clsFactElecSectorCompraVenta
             Return False
         End Try
     End Function
+
+    ''' <summary>Reverts the voiding of the invoice cuf; revertida tells whether the tax office confirmed it.</summary>
+    Public Function reversionAnulacionFactura(codigoEmision As Integer, cufd As String, cuis As String, tipoFacturaDocumento As Integer, docSector As Integer,
+                                              cuf As String, ByRef revertida As Boolean, ByRef err As String) As Boolean
+        Try
+            Dim sol = Solicitud(Of solicitudReversionAnulacion)(codigoEmision, cufd, cuis, tipoFacturaDocumento, docSector)
+            sol.cuf = cuf
+            Dim cli = Cliente()
+            Dim resp As respuestaRecepcion = cfg.Llamar(cli.InnerChannel, Function() cli.reversionAnulacionFactura(sol))
+            revertida = resp.transaccion AndAlso resp.codigoEstado = 907
+            err = Mensajes(resp)
+            Return resp.transaccion
+        Catch ex As Exception
+            err = ex.Message
+            Return False
+        End Try
+    End Function
 End Class

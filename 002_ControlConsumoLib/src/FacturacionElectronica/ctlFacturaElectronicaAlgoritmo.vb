@@ -84,4 +84,30 @@ Public Class ctlFacturaElectronicaAlgoritmo
             Return False
         End Try
     End Function
+
+    ''' <summary>Writes the file compressed with gzip beside it, as (name).zip.</summary>
+    Public Function CompressGZIP(archivo As FileInfo) As Boolean
+        Try
+            Dim comprimido() As Byte = Nothing
+            If Not CompressGZIPmemory(File.ReadAllBytes(archivo.FullName), comprimido) Then Return False
+            File.WriteAllBytes(archivo.FullName & ".zip", comprimido)
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Writes the files of the folder into the tar archive archivoTar.</summary>
+    Public Sub TARcompress(carpeta As String, archivoTar As String)
+        Using salida As New ICSharpCode.SharpZipLib.Tar.TarOutputStream(File.Create(archivoTar), Text.Encoding.UTF8)
+            For Each f In Directory.GetFiles(carpeta)
+                Dim datos() As Byte = File.ReadAllBytes(f)
+                Dim entrada = ICSharpCode.SharpZipLib.Tar.TarEntry.CreateTarEntry(Path.GetFileName(f))
+                entrada.Size = datos.Length
+                salida.PutNextEntry(entrada)
+                salida.Write(datos, 0, datos.Length)
+                salida.CloseEntry()
+            Next
+        End Using
+    End Sub
 End Class
