@@ -167,6 +167,14 @@ Public Class PrinterClass
         If imagen IsNot Nothing Then AgregarFila(New Fila With {.Imagen = imagen}, "[QR]")
     End Sub
 
+    Public Sub PrintQR(imagen As Image)
+        PrintQRfactura1(imagen)
+    End Sub
+
+    Public Sub PrintQR(archivo As String)
+        If File.Exists(archivo) Then PrintQRfactura1(Image.FromFile(archivo))
+    End Sub
+
     ''' <summary>The QR, then a blank line below it.</summary>
     Public Sub PrintQRfactura2(imagen As Image)
         PrintQRfactura1(imagen)

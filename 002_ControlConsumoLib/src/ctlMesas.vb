@@ -81,6 +81,10 @@ Public Class ctlMesas
     Public Sub Delete()
         If BD.ConsultaEliminar("Mesas", "ID=" & ID) = 0 Then MsgBox("no se puede eliminar la Mesa, se encuentra en uso")
     End Sub
+    Public Sub setDescripcion(desc As String)
+        Descripcion = desc
+        BD.ConsultWithOutAlerts("UPDATE Mesas SET Descripcion=@d WHERE ID=@id", Parametros("@d", desc, "@id", ID))
+    End Sub
     Public Sub cambiarMesero(meseroID As Integer)
         ResponsableID = meseroID
         BD.ConsultWithOutAlerts("UPDATE Mesas SET ResponsableID=@r WHERE ID=@id", Parametros("@r", meseroID, "@id", ID))

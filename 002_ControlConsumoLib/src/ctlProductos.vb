@@ -132,8 +132,15 @@ Public Class ctlProductos
     Public Sub DeleteLogico()
         BD.ConsultWithOutAlerts("UPDATE Productos SET borrado=1, Habilitado=0 WHERE ID=@id", Parametros("@id", clsProd._ID))
     End Sub
+    ''' <summary>Takes the product off sale for now; it is listed among the temporarily disabled ones until re-enabled.</summary>
     Public Sub DeshabilitarTemp(productoID As Integer, meseroID As Integer)
-        BD.ConsultWithOutAlerts("UPDATE Productos SET Habilitado=0 WHERE ID=@id", Parametros("@id", productoID))
+        BD.ConsultWithOutAlerts("UPDATE Productos SET Habilitado=0, DeshabilitadoTemp=1 WHERE ID=@id", Parametros("@id", productoID))
+    End Sub
+    Public Function devolverPRoductosDeshabilitados() As DataTable
+        Return BD.ConsultaVer("ID AS ProductoID, Codigo, Nombre, CodigoPY", "Productos", "DeshabilitadoTemp=1 AND COALESCE(borrado,0)=0", "Nombre")
+    End Function
+    Public Sub reHabilitar(meseroID As Integer, productoID As Integer)
+        BD.ConsultWithOutAlerts("UPDATE Productos SET Habilitado=1, DeshabilitadoTemp=0 WHERE ID=@id", Parametros("@id", productoID))
     End Sub
     Private Sub Modificar(campo As String, valor As Object)
         BD.ConsultWithOutAlerts("UPDATE Productos SET " & campo & "=@v WHERE ID=@id", Parametros("@v", valor, "@id", clsProd._ID))
@@ -561,18 +568,6 @@ Public Class ctlProductos
         Return BD.ConsultaVer("SELECT Productos.Codigo, Productos.Nombre, TiposProductos.Descripcion AS Categoria, DetallesAjustes.CantidadFinal AS Cantidad, Productos.Costo, DetallesAjustes.CantidadFinal*COALESCE(Productos.Costo,0) AS Total" &
             " FROM (DetallesAjustes INNER JOIN Productos ON Productos.ID=DetallesAjustes.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID=Productos.TipoProductoID" &
             " WHERE DetallesAjustes.AjusteID=@a ORDER BY Productos.Nombre", Parametros("@a", ajusteID))
-    End Function
-    ''' <summary>The recipe of every product: product, price, line, possible ingredient and its cost (only those for sale when soloHabilitados; combos when combos).</summary>
-    Public Function devolverPreparacionesParTodosProductos(combos As Boolean, soloHabilitados As Boolean) As DataTable
-        Return BD.ConsultaVer("SELECT P.ID, P.Nombre AS Producto, P.Precio, Preparaciones.Concepto, Preparaciones.Cantidad, I.Nombre AS PosibleInsumo, I.Costo, I.TienePreparacion" &
-            " FROM ((Productos P INNER JOIN Preparaciones ON Preparaciones.ParaProductoID=P.ID) INNER JOIN PreparacionesComodines ON PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID) INNER JOIN Productos I ON I.ID=PreparacionesComodines.DeProductoID" &
-            " WHERE COALESCE(P.borrado,0)=0 AND COALESCE(P.esCombo,0)=@c" & If(soloHabilitados, " AND P.Habilitado=1", "") & " ORDER BY P.Nombre, Preparaciones.PreparacionID", Parametros("@c", If(combos, 1, 0)))
-    End Function
-    ''' <summary>As devolverPreparacionesParTodosProductos, only the lines whose ingredient has a recipe of its own.</summary>
-    Public Function devolverpreparacionesParaTodosProductosSubReceta() As DataTable
-        Return BD.ConsultaVer("SELECT P.ID, P.Nombre AS Producto, P.Precio, Preparaciones.Concepto, Preparaciones.Cantidad, I.Nombre AS PosibleInsumo, I.Costo, I.TienePreparacion" &
-            " FROM ((Productos P INNER JOIN Preparaciones ON Preparaciones.ParaProductoID=P.ID) INNER JOIN PreparacionesComodines ON PreparacionesComodines.PreparacionID=Preparaciones.PreparacionID) INNER JOIN Productos I ON I.ID=PreparacionesComodines.DeProductoID" &
-            " WHERE COALESCE(P.borrado,0)=0 AND I.TienePreparacion=1 ORDER BY P.Nombre, Preparaciones.PreparacionID")
     End Function
     ''' <summary>Recomputes the cost of the products whose recipe uses this product: the sum of their ingredients' cost by quantity.</summary>
     Public Sub modificarCostoProductosYPreparacionesByProductoNOseUSAmas()

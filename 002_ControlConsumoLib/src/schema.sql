@@ -1069,6 +1069,8 @@ ALTER TABLE CredencialesRestomenu
 CREATE TABLE IF NOT EXISTS CredencialesPagaTodo (IdEmpresa integer, ApiUser varchar, ApiPassword varchar, IncluirDelivery integer);
 CREATE TABLE IF NOT EXISTS CredencialesFidelizacion (ClientID varchar, SecretKey varchar, ApiKey varchar);
 CREATE TABLE IF NOT EXISTS CredencialesTapeke (KeyRestaurant varchar, AuthHead varchar);
+ALTER TABLE Productos ADD COLUMN IF NOT EXISTS DeshabilitadoTemp integer;
+
 -- ventas
 -- Accounts, items, payments, shifts and cash: what the sales classes keep besides the above.
 ALTER TABLE Visitas ADD COLUMN IF NOT EXISTS PersonaSinMesaID integer, ADD COLUMN IF NOT EXISTS MeseroID integer,
