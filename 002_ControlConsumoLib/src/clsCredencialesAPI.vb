@@ -17,18 +17,19 @@ Public Class clsCredencialesAPI
         Return CInt(VariableGeneral.NZ(r(columna), 0)) <> 0
     End Function
 
-    Public Sub DevolverDataQRbnb(ByRef companyID As Integer, ByRef accountId As String, ByRef authorizationId As String, ByRef incluirDelivery As Boolean, ByRef destinationAccountId As Integer)
+    Public Function DevolverDataQRbnb(ByRef companyID As Integer, ByRef accountId As String, ByRef authorizationId As String, ByRef incluirDelivery As Boolean, ByRef destinationAccountId As Integer) As Boolean
         Dim r As DataRow = Fila("CredencialesQR")
-        If r Is Nothing Then Exit Sub
+        If r Is Nothing Then Return False
         companyID = VariableGeneral.NZ(r("CompanyID"), 0)
         accountId = Texto(r, "AccountID")
         authorizationId = Texto(r, "AuthorizationID")
         incluirDelivery = Bool(r, "IncluirDelivery")
         destinationAccountId = VariableGeneral.NZ(r("DestinationAccountID"), 0)
-    End Sub
-    Public Sub DevolverDataQRMSC(ByRef usuario As String, ByRef pwd As String, ByRef apiKey As String, ByRef tokenExpiracion As Date, ByRef token As String, ByRef apiKeyCuenta As String, ByRef incluirDelivery As Boolean, ByRef companyID As Integer)
+        Return True
+    End Function
+    Public Function DevolverDataQRMSC(ByRef usuario As String, ByRef pwd As String, ByRef apiKey As String, ByRef tokenExpiracion As Date, ByRef token As String, ByRef apiKeyCuenta As String, ByRef incluirDelivery As Boolean, ByRef companyID As Integer) As Boolean
         Dim r As DataRow = Fila("CredencialesMSC")
-        If r Is Nothing Then Exit Sub
+        If r Is Nothing Then Return False
         usuario = Texto(r, "Username")
         pwd = Texto(r, "Pwd")
         apiKey = Texto(r, "ApiKey")
@@ -37,24 +38,27 @@ Public Class clsCredencialesAPI
         apiKeyCuenta = Texto(r, "ApiKeyCuenta")
         incluirDelivery = Bool(r, "IncluirDelivery")
         companyID = VariableGeneral.NZ(r("CompanyID"), 0)
-    End Sub
-    Public Sub DevolverDataEconomico(ByRef companyID As Integer, ByRef usuario As String, ByRef pwd As String, ByRef cuenta As String, ByRef incluirDelivery As Boolean)
+        Return True
+    End Function
+    Public Function DevolverDataEconomico(ByRef companyID As Integer, ByRef usuario As String, ByRef pwd As String, ByRef cuenta As String, ByRef incluirDelivery As Boolean) As Boolean
         Dim r As DataRow = Fila("CredencialesEconomico")
-        If r Is Nothing Then Exit Sub
+        If r Is Nothing Then Return False
         companyID = VariableGeneral.NZ(r("CompanyID"), 0)
         usuario = Texto(r, "Username")
         pwd = Texto(r, "Pwd")
         cuenta = Texto(r, "Cuenta")
         incluirDelivery = Bool(r, "IncluirDelivery")
-    End Sub
-    Public Sub DevolverDataPagotodo(ByRef idEmpresa As Integer, ByRef apiUser As String, ByRef apiPassword As String, ByRef incluirDelivery As Boolean)
+        Return True
+    End Function
+    Public Function DevolverDataPagotodo(ByRef idEmpresa As Integer, ByRef apiUser As String, ByRef apiPassword As String, ByRef incluirDelivery As Boolean) As Boolean
         Dim r As DataRow = Fila("CredencialesPagaTodo")
-        If r Is Nothing Then Exit Sub
+        If r Is Nothing Then Return False
         idEmpresa = VariableGeneral.NZ(r("IdEmpresa"), 0)
         apiUser = Texto(r, "ApiUser")
         apiPassword = Texto(r, "ApiPassword")
         incluirDelivery = Bool(r, "IncluirDelivery")
-    End Sub
+        Return True
+    End Function
     Public Sub DevolverDataQRupones(ByRef sucursalID As Integer, ByRef clienteSecret As String, ByRef clientUser As String, ByRef password As String, ByRef marcasID As String)
         Dim r As DataRow = Fila("CredencialesQRupones", "Activo=1")
         If r Is Nothing Then Exit Sub

@@ -52,9 +52,9 @@ Public Class ctlMesas
         SimboloID = VariableGeneral.NZ(r("SimboloId"), 0)
         Return True
     End Function
-    Public Sub loadMesaPorID()
-        Cargar(BD.ConsultaVer("SELECT * FROM Mesas WHERE ID=@id", Parametros("@id", ID)))
-    End Sub
+    Public Function loadMesaPorID() As Boolean
+        Return Cargar(BD.ConsultaVer("SELECT * FROM Mesas WHERE ID=@id", Parametros("@id", ID)))
+    End Function
     ''' <summary>Loads the table with the code set by SetCodigo; False when there is none.</summary>
     Public Function ToreturnMesasPorCodigo() As Boolean
         Return Cargar(BD.ConsultaVer("SELECT * FROM Mesas WHERE Codigo=@c AND COALESCE(Activo,1)=1", Parametros("@c", Codigo)))
