@@ -100,4 +100,29 @@ Partial Public Class CatalogoTests
         Assert.Contains(lineasBarra, Function(l) l.StartsWith("1") AndAlso l.EndsWith(jugo))
         Assert.DoesNotContain(lineasBarra, Function(l) l.Contains(pizza))
     End Sub
+
+    <Fact>
+    Public Sub LaImpresoraDelSalonMandaSobreLaDeLaCategoria()
+        Dim cocina As String = ""
+        Dim platos As Integer = NuevaCategoriaConImpresora(cocina)
+        Dim pizza As String = Unico("Pizza")
+        NuevoProducto(pizza, 45, False, platos)
+        Dim terraza As New ctlImpresoras
+        Dim nombreTerraza As String = Unico("TERRAZA")
+        terraza.GuardarImpresoras(nombreTerraza, Unico("T"), False, False, False, 0, False)
+        Dim ctlSal As New ctlSalones
+        ctlSal.GuardarSalon(Unico("Salon"), "", "")
+        Dim ctlMes As New ctlMesas
+        ctlMes.Save(Unico("M"), "Mesa 1", "", 0, ctlSal.GetSalonId, 0, True)
+        Dim ctlCatImp As New ctlCategorias_Impresoras
+        ctlCatImp.GuardarCategorias_Impresoras(ctlSal.GetSalonId, platos, terraza.getImpresoraID)
+
+        Dim impresora As String = ""
+        Dim ctlPro As New ctlProductos
+        ctlPro.ToReturnProductosPriceImpresoraByName1(ctlMes.GetID, pizza, 0, impresora, 0, False, False, False, False, 0, 0, 0)
+        Assert.Equal(nombreTerraza, impresora)
+        ' Without a table (takeaway) the category's own printer prints it.
+        ctlPro.ToReturnProductosPriceImpresoraByName1(0, pizza, 0, impresora, 0, False, False, False, False, 0, 0, 0)
+        Assert.StartsWith("COCINA", impresora)
+    End Sub
 End Class
