@@ -98,7 +98,7 @@ Public Class frmHuellaDigitalGymRabbit
             ' unacknowledged on this channel.
             AddHandler consumer.Received, Sub(model, ea)
                                               Try
-                                                  Dim body() As Byte = ea.Body
+                                                  Dim body() As Byte = ea.Body.ToArray()
                                                   Dim message = System.Text.Encoding.UTF8.GetString(body)
 
                                                   Console.WriteLine($"Mensaje recibido: {message}")
