@@ -52,9 +52,9 @@ Public Class ctlMesas
         SimboloID = VariableGeneral.NZ(r("SimboloId"), 0)
         Return True
     End Function
-    Public Sub loadMesaPorID()
-        Cargar(BD.ConsultaVer("SELECT * FROM Mesas WHERE ID=@id", Parametros("@id", ID)))
-    End Sub
+    Public Function loadMesaPorID() As Boolean
+        Return Cargar(BD.ConsultaVer("SELECT * FROM Mesas WHERE ID=@id", Parametros("@id", ID)))
+    End Function
     ''' <summary>Loads the table with the code set by SetCodigo; False when there is none.</summary>
     Public Function ToreturnMesasPorCodigo() As Boolean
         Return Cargar(BD.ConsultaVer("SELECT * FROM Mesas WHERE Codigo=@c AND COALESCE(Activo,1)=1", Parametros("@c", Codigo)))
@@ -80,6 +80,10 @@ Public Class ctlMesas
     End Sub
     Public Sub Delete()
         If BD.ConsultaEliminar("Mesas", "ID=" & ID) = 0 Then MsgBox("no se puede eliminar la Mesa, se encuentra en uso")
+    End Sub
+    Public Sub setDescripcion(desc As String)
+        Descripcion = desc
+        BD.ConsultWithOutAlerts("UPDATE Mesas SET Descripcion=@d WHERE ID=@id", Parametros("@d", desc, "@id", ID))
     End Sub
     Public Sub cambiarMesero(meseroID As Integer)
         ResponsableID = meseroID
