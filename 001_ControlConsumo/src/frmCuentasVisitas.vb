@@ -1,5 +1,4 @@
 Imports ConfigRennelor
-Imports TipoUsuario = ControlConsumoLib.ctlMeseros.TipoUsuarioID
 
 ''' <summary>
 ''' Lists the visits between the two pickers, optionally only orders, and runs the row actions from

@@ -109,7 +109,7 @@ Partial Public Class frmOrdenesPedido
             ' calling thread to the thread ID of the creating thread.
             ' If these threads are different, it returns true.
             If Me.CuadroDeTexto1.InvokeRequired Then
-                Dim d As New SetTextCallback(AddressOf SetText)
+                Dim d As New frmOrdenesPedidoExpress.SetTextCallback(AddressOf SetText)
                 ' Invoke blocks the serial thread until the UI thread has set the text, so
                 ' TextChanged always runs on the UI thread.
                 Me.Invoke(d, New Object() {[text].ToString})

@@ -641,7 +641,7 @@ Public Class frmPensionados
             timer1.Enabled = True
             timer1.Start()
 
-            Dim detcp As New ControlConsumoLib.ctlDetalleCuentas_Paquetes
+            Dim detcp As New ctlDetalleCuentas_Paquetes
             If detcp.ClienteTienePaqueteVigente(_clienteID) Then
                 If detcp.GetDetalleCuenta_PaqueteID > 0 Then
                     ' A quantity of 0 makes the loop below run zero times. The visit and receipt
