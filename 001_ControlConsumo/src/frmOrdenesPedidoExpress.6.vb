@@ -287,4 +287,11 @@ Partial Public Class frmOrdenesPedidoExpress
 #End Region
 
 
+    ' The drawer opens through the printer it is wired to (ESC p, the ESC/POS drawer pulse).
+    Sub abrirCajaDinero()
+        Dim oimp As New ctlImpresoras
+        Dim nombreImpresora As String = oimp.DevolverAbrirCaja
+        If nombreImpresora.Length = 0 OrElse Not VariableGeneral.ExisteImpresora(nombreImpresora) Then Exit Sub
+        RawPrinterHelper1.SendStringToPrinter(nombreImpresora, Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250))
+    End Sub
 End Class
