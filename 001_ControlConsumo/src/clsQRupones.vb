@@ -51,7 +51,7 @@ Public Class clsQRupones
                     If resp.errors Is Nothing Then
                         Return (True, String.Empty)
                     Else
-                        For Each item As QRuponesResponse._Error In resp.errors
+                        For Each item As _Error In resp.errors
                             ' Messages are joined with no separator, unlike the "; " used by
                             ' Canjear and Validar.
                             errormensaje &= item.msg
@@ -73,7 +73,7 @@ Public Class clsQRupones
         End Using
     End Function
 
-    Function Canjear(CuponID As String) As (OK As Boolean, Msg As String, MsgError As String, QRuponCanje As QRponCanjeData)
+    Function Canjear(CuponID As String) As (OK As Boolean, mensaje As String, detalleError As String, QRuponCanje As QRponCanjeData)
         Dim request = New With {.SucursalID = SucursalID}
         Using client As New HttpClient()
             client.DefaultRequestHeaders.Add("X-QRAPI-USER", ClientUser)
@@ -202,7 +202,7 @@ Public Class clsQRupones
         Public Property EstadoCupon As String
     End Class
 
-    Async Function Validar(QR As String) As Task(Of (OK As Boolean, Respuesta As String, MsgError As String, CuponID As Integer, QRuponData As QRuponData))
+    Async Function Validar(QR As String) As Task(Of (OK As Boolean, mensaje As String, detalleError As String, CuponID As Integer, QRuponData As QRuponData))
         ' The check sends branchId, while Canjear sends SucursalID. Each key follows its own
         ' endpoint.
         Dim request = New With {.code = QR, .branchId = SucursalID}
