@@ -1,4 +1,5 @@
 Imports ControlConsumoLib
+Imports EstiloRefactor = ConfigRennelor.configuration.styleBolichesId
 Public Class frmDeliveryPedidosYaEntrante
     Public _rechazoId As Integer
 

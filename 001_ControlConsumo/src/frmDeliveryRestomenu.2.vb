@@ -26,6 +26,26 @@ Partial Public Class frmDeliveryRestomenu
     Private keyRestaurantTapeke As String
     Private PatioRemoteID1 As String
     Private keyRestaurantPatio As String
+    ' Slots 2 and 3 of PedidosYa; slot 1 is in frmDeliveryRestomenu.2.vb.
+    Dim PedidosYaNombre1, PedidosYaNombre2, PedidosYaNombre3 As String
+    Dim PeYaClienteID2 As String = ""
+    Dim PeYaClienteID3 As String = ""
+    Dim PeYaRemoteID1 As String = ""
+    Dim PeYaRemoteID2 As String = ""
+    Dim PeYaRemoteID3 As String = ""
+    Dim StoreID2, StoreID3 As Long
+    Dim peYaId1, peYaId2, peYaId3 As Integer
+    Dim UserName, Password, Environment As String
+
+    Dim PatioRemoteID2 As String = ""
+    Dim PatioRemoteID3 As String = ""
+    Dim PatioRemoteID4 As String = ""
+    Dim Patio1nombre, Patio2nombre, Patio3nombre, Patio4nombre As String
+    Dim _PatioAPI As Boolean
+
+    Dim descripcion As String = ""
+    ReadOnly plataformaRestomenu As Integer
+
     Dim filterManager As DgvFilterPopup.DgvFilterManager
     Public _soloImprimir As Boolean
     Dim TamanoEsProd As Boolean

@@ -595,7 +595,7 @@ siguientePedido:
                         Try
 
                             If replyText.Length > 0 Then
-                                Me.Invoke(New MethodInvoker(Sub() txtLog.Text = replyText))
+                                Me.Invoke(New MethodInvoker(Sub() txtPedido.Text = replyText))
                             End If
                         Catch ex As Exception
 

@@ -1321,4 +1321,43 @@ Public Class frmHuellaDigitalCatering1
         Me.cboProductoID.Enabled = Me.chbModificarPro.Checked
 
     End Sub
+
+    ''' <summary>
+    ''' Fills the product combo with the product this station last served and connects the reader
+    ''' set in SettingPuertoBalanza. Without a reader the manual ticket stays available.
+    ''' </summary>
+    Private Sub frmHuellaDigital_Load(sender As Object, e As EventArgs)
+        Me.BackColor = PropiedadesGenerales.ColorFondo
+        RellenarComboBox(cboProductoID, New ControlConsumoLib.ctlProductos().ToReturnProductos(), False)
+        cboProductoID.SelectedValue = My.Settings.SettingProductoLector
+        loading = False
+        conectar()
+    End Sub
+
+    Private Sub frmHuellaDigital_FormClosing(sender As Object, e As FormClosingEventArgs)
+        If bIsConnected Then axCZKEM1.Disconnect()
+        bIsConnected = False
+    End Sub
+
+    ''' <summary>
+    ''' Every five minutes a lost reader is connected again.
+    ''' </summary>
+    Private Sub TimerConnect_Tick(sender As Object, e As EventArgs)
+        If Not bIsConnected Then conectar()
+    End Sub
+
+    Sub conectar()
+        Label3.Text = "Desconectado"
+        If My.Settings.SettingPuertoBalanza.Length < 5 Then Exit Sub
+        iMachineNumber = 1
+        If axCZKEM1.Connect_Net(My.Settings.SettingPuertoBalanza.Split(";"c)(0).Trim, 4370) Then
+            bIsConnected = True
+            AddHandler axCZKEM1.OnVerify, AddressOf AxCZKEM1_OnVerify
+            AddHandler axCZKEM1.OnAttTransactionEx, AddressOf AxCZKEM1_OnAttTransactionEx
+            ' 65535 asks the device for every kind of event.
+            axCZKEM1.RegEvent(iMachineNumber, 65535)
+            Label3.Text = "Conectado"
+        End If
+    End Sub
+
 End Class
