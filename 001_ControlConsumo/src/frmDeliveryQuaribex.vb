@@ -7,10 +7,6 @@ Imports ControlConsumo.frmDeliveryRestomenu
 Partial Public Class frmDeliveryQuaribex
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Its checked state picks the secondary base URL for fetching, reporting and deleting orders.
-    ''' </summary>
-    Friend WithEvents butServidorSecundario As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
     ''' Slots 1 to 3 go together: StoreIDn is matched against the order's platformRestaurant.id,

@@ -299,7 +299,7 @@ Partial Public Class frmDeliveryRestomenu
     Private Delegate Sub LblActualizar()
     Public Sub SetErrorLabel(ByVal error1 As String)
         Me.Invoke(New LblActualizar(Sub()
-
+                                        lblErrors.Text = "Errores: " & error1
                                     End Sub))
 
 
