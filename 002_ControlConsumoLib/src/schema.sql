@@ -1069,6 +1069,8 @@ ALTER TABLE CredencialesRestomenu
 CREATE TABLE IF NOT EXISTS CredencialesPagaTodo (IdEmpresa integer, ApiUser varchar, ApiPassword varchar, IncluirDelivery integer);
 CREATE TABLE IF NOT EXISTS CredencialesFidelizacion (ClientID varchar, SecretKey varchar, ApiKey varchar);
 CREATE TABLE IF NOT EXISTS CredencialesTapeke (KeyRestaurant varchar, AuthHead varchar);
+ALTER TABLE Productos ADD COLUMN IF NOT EXISTS DeshabilitadoTemp integer;
+
 -- ventas
 -- Accounts, items, payments, shifts and cash: what the sales classes keep besides the above.
 ALTER TABLE Visitas ADD COLUMN IF NOT EXISTS PersonaSinMesaID integer, ADD COLUMN IF NOT EXISTS MeseroID integer,
@@ -1242,6 +1244,9 @@ CREATE TABLE IF NOT EXISTS Seguimiento (
   Observacion varchar,
   PacienteID integer
 );
+ALTER TABLE FactElectActividades ADD COLUMN IF NOT EXISTS Descripcion varchar, ADD COLUMN IF NOT EXISTS ConfiguracionID integer;
+CREATE TABLE IF NOT EXISTS FactElectUnidadesMedidas (Codigo integer, Descripcion varchar, ConfiguracionID integer);
+CREATE TABLE IF NOT EXISTS FactElectProductosServicios (CodigoActividad varchar, CodigoProducto varchar, Descripcion varchar, ConfiguracionID integer);
 
 -- SIAT
 SET client_min_messages = warning;
