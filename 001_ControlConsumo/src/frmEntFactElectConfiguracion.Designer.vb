@@ -62,78 +62,78 @@ Partial Class frmEntFactElectConfiguracion
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(12, 43)
+        Me.Label1.Location = New System.Drawing.Point(12, 17)
         Me.Label1.Name = "Label1"
         Me.Label1.Text = "NIT"
         '
         'txtNit
         '
-        Me.txtNit.Location = New System.Drawing.Point(130, 40)
+        Me.txtNit.Location = New System.Drawing.Point(130, 14)
         Me.txtNit.Name = "txtNit"
         Me.txtNit.Size = New System.Drawing.Size(320, 20)
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(12, 69)
+        Me.Label2.Location = New System.Drawing.Point(12, 43)
         Me.Label2.Name = "Label2"
         Me.Label2.Text = "Razon social"
         '
         'txtRazonSocial
         '
-        Me.txtRazonSocial.Location = New System.Drawing.Point(130, 66)
+        Me.txtRazonSocial.Location = New System.Drawing.Point(130, 40)
         Me.txtRazonSocial.Name = "txtRazonSocial"
         Me.txtRazonSocial.Size = New System.Drawing.Size(320, 20)
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Location = New System.Drawing.Point(12, 95)
+        Me.Label3.Location = New System.Drawing.Point(12, 69)
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "Municipio"
         '
         'txtMunicipio
         '
-        Me.txtMunicipio.Location = New System.Drawing.Point(130, 92)
+        Me.txtMunicipio.Location = New System.Drawing.Point(130, 66)
         Me.txtMunicipio.Name = "txtMunicipio"
         Me.txtMunicipio.Size = New System.Drawing.Size(320, 20)
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(12, 121)
+        Me.Label4.Location = New System.Drawing.Point(12, 95)
         Me.Label4.Name = "Label4"
         Me.Label4.Text = "Telefono"
         '
         'txtTelefono
         '
-        Me.txtTelefono.Location = New System.Drawing.Point(130, 118)
+        Me.txtTelefono.Location = New System.Drawing.Point(130, 92)
         Me.txtTelefono.Name = "txtTelefono"
         Me.txtTelefono.Size = New System.Drawing.Size(320, 20)
         '
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Location = New System.Drawing.Point(12, 147)
+        Me.Label5.Location = New System.Drawing.Point(12, 121)
         Me.Label5.Name = "Label5"
         Me.Label5.Text = "Direccion"
         '
         'txtDireccion
         '
-        Me.txtDireccion.Location = New System.Drawing.Point(130, 144)
+        Me.txtDireccion.Location = New System.Drawing.Point(130, 118)
         Me.txtDireccion.Name = "txtDireccion"
         Me.txtDireccion.Size = New System.Drawing.Size(320, 20)
         '
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Location = New System.Drawing.Point(12, 173)
+        Me.Label6.Location = New System.Drawing.Point(12, 147)
         Me.Label6.Name = "Label6"
         Me.Label6.Text = "Ambiente"
         '
         'cboAmbiente
         '
-        Me.cboAmbiente.Location = New System.Drawing.Point(130, 170)
+        Me.cboAmbiente.Location = New System.Drawing.Point(130, 144)
         Me.cboAmbiente.Name = "cboAmbiente"
         Me.cboAmbiente.Size = New System.Drawing.Size(320, 20)
         Me.cboAmbiente.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
@@ -141,13 +141,13 @@ Partial Class frmEntFactElectConfiguracion
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Location = New System.Drawing.Point(12, 199)
+        Me.Label7.Location = New System.Drawing.Point(12, 173)
         Me.Label7.Name = "Label7"
         Me.Label7.Text = "Modalidad"
         '
         'cboModalidad
         '
-        Me.cboModalidad.Location = New System.Drawing.Point(130, 196)
+        Me.cboModalidad.Location = New System.Drawing.Point(130, 170)
         Me.cboModalidad.Name = "cboModalidad"
         Me.cboModalidad.Size = New System.Drawing.Size(320, 20)
         Me.cboModalidad.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
@@ -155,104 +155,104 @@ Partial Class frmEntFactElectConfiguracion
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Location = New System.Drawing.Point(12, 225)
+        Me.Label8.Location = New System.Drawing.Point(12, 199)
         Me.Label8.Name = "Label8"
         Me.Label8.Text = "Codigo sucursal"
         '
         'txtSucursal
         '
-        Me.txtSucursal.Location = New System.Drawing.Point(130, 222)
+        Me.txtSucursal.Location = New System.Drawing.Point(130, 196)
         Me.txtSucursal.Name = "txtSucursal"
         Me.txtSucursal.Size = New System.Drawing.Size(320, 20)
         '
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(12, 251)
+        Me.Label9.Location = New System.Drawing.Point(12, 225)
         Me.Label9.Name = "Label9"
         Me.Label9.Text = "Punto de venta"
         '
         'txtPuntoVenta
         '
-        Me.txtPuntoVenta.Location = New System.Drawing.Point(130, 248)
+        Me.txtPuntoVenta.Location = New System.Drawing.Point(130, 222)
         Me.txtPuntoVenta.Name = "txtPuntoVenta"
         Me.txtPuntoVenta.Size = New System.Drawing.Size(320, 20)
         '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(12, 277)
+        Me.Label10.Location = New System.Drawing.Point(12, 251)
         Me.Label10.Name = "Label10"
         Me.Label10.Text = "Codigo sistema"
         '
         'txtCodigoSistema
         '
-        Me.txtCodigoSistema.Location = New System.Drawing.Point(130, 274)
+        Me.txtCodigoSistema.Location = New System.Drawing.Point(130, 248)
         Me.txtCodigoSistema.Name = "txtCodigoSistema"
         Me.txtCodigoSistema.Size = New System.Drawing.Size(320, 20)
         '
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(12, 303)
+        Me.Label11.Location = New System.Drawing.Point(12, 277)
         Me.Label11.Name = "Label11"
         Me.Label11.Text = "Token delegado"
         '
         'txtToken
         '
-        Me.txtToken.Location = New System.Drawing.Point(130, 300)
+        Me.txtToken.Location = New System.Drawing.Point(130, 274)
         Me.txtToken.Name = "txtToken"
         Me.txtToken.Size = New System.Drawing.Size(320, 20)
         '
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(12, 329)
+        Me.Label12.Location = New System.Drawing.Point(12, 303)
         Me.Label12.Name = "Label12"
         Me.Label12.Text = "Vigencia token"
         '
         'dtpTokenVigencia
         '
-        Me.dtpTokenVigencia.Location = New System.Drawing.Point(130, 326)
+        Me.dtpTokenVigencia.Location = New System.Drawing.Point(130, 300)
         Me.dtpTokenVigencia.Name = "dtpTokenVigencia"
         Me.dtpTokenVigencia.Size = New System.Drawing.Size(320, 20)
         '
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Location = New System.Drawing.Point(12, 355)
+        Me.Label13.Location = New System.Drawing.Point(12, 329)
         Me.Label13.Name = "Label13"
         Me.Label13.Text = "Servicios SIAT"
         '
         'txtUrlServicios
         '
-        Me.txtUrlServicios.Location = New System.Drawing.Point(130, 352)
+        Me.txtUrlServicios.Location = New System.Drawing.Point(130, 326)
         Me.txtUrlServicios.Name = "txtUrlServicios"
         Me.txtUrlServicios.Size = New System.Drawing.Size(320, 20)
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Location = New System.Drawing.Point(12, 381)
+        Me.Label14.Location = New System.Drawing.Point(12, 355)
         Me.Label14.Name = "Label14"
         Me.Label14.Text = "Certificado (.p12)"
         '
         'txtRutaCertificado
         '
-        Me.txtRutaCertificado.Location = New System.Drawing.Point(130, 378)
+        Me.txtRutaCertificado.Location = New System.Drawing.Point(130, 352)
         Me.txtRutaCertificado.Name = "txtRutaCertificado"
         Me.txtRutaCertificado.Size = New System.Drawing.Size(320, 20)
         '
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(12, 407)
+        Me.Label15.Location = New System.Drawing.Point(12, 381)
         Me.Label15.Name = "Label15"
         Me.Label15.Text = "Clave certificado"
         '
         'txtClaveCertificado
         '
-        Me.txtClaveCertificado.Location = New System.Drawing.Point(130, 404)
+        Me.txtClaveCertificado.Location = New System.Drawing.Point(130, 378)
         Me.txtClaveCertificado.Name = "txtClaveCertificado"
         Me.txtClaveCertificado.Size = New System.Drawing.Size(320, 20)
         Me.txtClaveCertificado.UseSystemPasswordChar = True
@@ -260,48 +260,48 @@ Partial Class frmEntFactElectConfiguracion
         'chbCompraVenta
         '
         Me.chbCompraVenta.AutoSize = True
-        Me.chbCompraVenta.Location = New System.Drawing.Point(130, 430)
+        Me.chbCompraVenta.Location = New System.Drawing.Point(130, 404)
         Me.chbCompraVenta.Name = "chbCompraVenta"
         Me.chbCompraVenta.Text = "Compra Venta"
         '
         'chbCompraVentaBon
         '
         Me.chbCompraVentaBon.AutoSize = True
-        Me.chbCompraVentaBon.Location = New System.Drawing.Point(300, 430)
+        Me.chbCompraVentaBon.Location = New System.Drawing.Point(300, 404)
         Me.chbCompraVentaBon.Name = "chbCompraVentaBon"
         Me.chbCompraVentaBon.Text = "Compra Venta Bonificacion"
         '
         'chbTasaCero
         '
         Me.chbTasaCero.AutoSize = True
-        Me.chbTasaCero.Location = New System.Drawing.Point(130, 454)
+        Me.chbTasaCero.Location = New System.Drawing.Point(130, 428)
         Me.chbTasaCero.Name = "chbTasaCero"
         Me.chbTasaCero.Text = "Tasa Cero"
         '
         'chbICE
         '
         Me.chbICE.AutoSize = True
-        Me.chbICE.Location = New System.Drawing.Point(300, 454)
+        Me.chbICE.Location = New System.Drawing.Point(300, 428)
         Me.chbICE.Name = "chbICE"
         Me.chbICE.Text = "ICE"
         '
         'chbNotaDebitoCredito
         '
         Me.chbNotaDebitoCredito.AutoSize = True
-        Me.chbNotaDebitoCredito.Location = New System.Drawing.Point(130, 478)
+        Me.chbNotaDebitoCredito.Location = New System.Drawing.Point(130, 452)
         Me.chbNotaDebitoCredito.Name = "chbNotaDebitoCredito"
         Me.chbNotaDebitoCredito.Text = "Notas debito/credito"
         '
         'butSincronizar
         '
-        Me.butSincronizar.Location = New System.Drawing.Point(130, 508)
+        Me.butSincronizar.Location = New System.Drawing.Point(130, 482)
         Me.butSincronizar.Name = "butSincronizar"
         Me.butSincronizar.Size = New System.Drawing.Size(160, 28)
         Me.butSincronizar.Text = "Sincronizar catalogos"
         '
         'butGuardar
         '
-        Me.butGuardar.Location = New System.Drawing.Point(262, 548)
+        Me.butGuardar.Location = New System.Drawing.Point(262, 522)
         Me.butGuardar.Name = "butGuardar"
         Me.butGuardar.Size = New System.Drawing.Size(92, 40)
         Me.butGuardar.Text = "&Guardar"
@@ -309,7 +309,7 @@ Partial Class frmEntFactElectConfiguracion
         '
         'butCerrar
         '
-        Me.butCerrar.Location = New System.Drawing.Point(360, 548)
+        Me.butCerrar.Location = New System.Drawing.Point(360, 522)
         Me.butCerrar.Name = "butCerrar"
         Me.butCerrar.Size = New System.Drawing.Size(92, 40)
         Me.butCerrar.Text = "&Cerrar"
@@ -319,7 +319,7 @@ Partial Class frmEntFactElectConfiguracion
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(470, 603)
+        Me.ClientSize = New System.Drawing.Size(470, 577)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txtNit)
         Me.Controls.Add(Me.Label2)
