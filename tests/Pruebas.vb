@@ -2,6 +2,8 @@ Imports System.Windows.Forms
 Imports ControlConsumo
 Imports ControlConsumoLib
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' The start's gates: the licence check and the login that the selling and admin jobs begin with.
 Public Class Pruebas
 
