@@ -26,7 +26,7 @@ Partial Public Class frmDeliveryRestomenu
     Private keyRestaurantTapeke As String
     Private PatioRemoteID1 As String
     Private keyRestaurantPatio As String
-    ' Slots 2 and 3 of PedidosYa; slot 1 is in frmDeliveryRestomenu.2.vb.
+    ' The other PedidosYa (up to 3) and Patio (up to 4) slots beside slot 1 above.
     Dim PedidosYaNombre1, PedidosYaNombre2, PedidosYaNombre3 As String
     Dim PeYaClienteID2 As String = ""
     Dim PeYaClienteID3 As String = ""
