@@ -25,7 +25,7 @@ Public Class clsAlmacenes
         _Interno = Not IsDBNull(r("Interno")) AndAlso CInt(r("Interno")) <> 0
     End Sub
 
-    ' 0 when the warehouse has no movement yet.
+    ' True when adjustments, purchases or transfers name the warehouse.
     Public Function EnUso() As Boolean
         Dim tbl As DataTable = BD.ConsultaVer("select (select count(*) from Ajustes where AlmacenID = @id) + (select count(*) from Compras where AlmacenID = @id) + (select count(*) from Traspasos where AlmacenID = @id or AlmacenID2 = @id)", New Dictionary(Of String, Object) From {{"id", _AlmacenID}})
         Return tbl.Rows.Count > 0 AndAlso CInt(tbl.Rows(0)(0)) > 0
