@@ -294,4 +294,20 @@ Partial Public Class frmOrdenesPedidoExpress
         If nombreImpresora.Length = 0 OrElse Not VariableGeneral.ExisteImpresora(nombreImpresora) Then Exit Sub
         RawPrinterHelper1.SendStringToPrinter(nombreImpresora, Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250))
     End Sub
+
+    ' The order goes on the chosen customer's account unpaid; its kitchen tickets print as usual.
+    Sub pagarAlCredito()
+        If VariableGeneral.NZ(cboCliente.SelectedValue, 0) = 0 Then
+            MsgBox("Por favor seleccione el cliente")
+            Exit Sub
+        End If
+        If ctlVis.GetID = 0 Then ctlVis.Save(Now, ctlMes.GetID, 0, 0, 0, txtObs.Text, ctlMese.GetMeseroID)
+        ctlVis.responsabilizar(cboCliente.SelectedValue)
+        Dim ctlConf As New ctlConfiguraciones
+        Dim nroOrden As Integer = ctlConf.devolverNroOrden()
+        ctlConf.GuardarNroOrden(nroOrden + 1)
+        MeterAcuenta(True, nroOrden)
+        ImprimiendoComandas.printComandas(dgvPedido.DataSource, False, nroOrden, cboCliente.Text, False, txtMesero.Text, lblMesa.Text, ctlMes.getCodigo, chbImprimir.Checked, ctlVis.GetID, "", "")
+        reiniciarCuenta()
+    End Sub
 End Class
