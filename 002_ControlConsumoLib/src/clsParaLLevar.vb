@@ -9,8 +9,8 @@ Public Class clsParaLLevar
     Public _Direccion As String = ""
     Public _Motociclista As Integer
     Public _notas As String = ""
-    Public _laty_num As String = ""
-    Public _lonx_num As String = ""
+    Public _laty_num As Double = 0
+    Public _lonx_num As Double = 0
     Public _MetodoPago As String = ""
     Public _email As String = ""
     Public MontoDelivery As Double
@@ -31,8 +31,8 @@ Public Class clsParaLLevar
         _Direccion = VariableGeneral.NZ(r("Direccion"), "")
         _Motociclista = VariableGeneral.NZ(r("Motociclista"), 0)
         _notas = VariableGeneral.NZ(r("Notas"), "")
-        _laty_num = VariableGeneral.NZ(r("Laty_num"), "").ToString
-        _lonx_num = VariableGeneral.NZ(r("Lonx_num"), "").ToString
+        _laty_num = VariableGeneral.NZ(r("Laty_num"), 0)
+        _lonx_num = VariableGeneral.NZ(r("Lonx_num"), 0)
         _MetodoPago = VariableGeneral.NZ(r("MetodoPago"), "")
         _email = VariableGeneral.NZ(r("Email"), "")
         MontoDelivery = VariableGeneral.NZ(r("MontoDelivery"), 0)

@@ -28,8 +28,8 @@ Public Class ctlParaLLevar
         clsPara._Direccion = direccion
         clsPara._Motociclista = VariableGeneral.NZ(motociclista, 0)
         clsPara._notas = notas
-        clsPara._laty_num = VariableGeneral.NZ(laty, "").ToString
-        clsPara._lonx_num = VariableGeneral.NZ(lonx, "").ToString
+        clsPara._laty_num = Val(VariableGeneral.NZ(laty, 0))
+        clsPara._lonx_num = Val(VariableGeneral.NZ(lonx, 0))
         clsPara._MetodoPago = metodoPago
         clsPara._email = email
         clsPara.Insertar()
