@@ -53,9 +53,9 @@ Partial Public Module ImprimiendoComandas
             NombreImprForComanda = cImpresora.DevolverImprimirCierreRalsaro
         End If
 
-        ' pr is Object so that either printer class can be handed to fillDataCierre.
+        ' pr is Object so that either printer class can be handed to SoloEfectivoCierre.
         If varGeneral.gStyleBoliches1 = 483 Then
-            pr = New PrinterClassOLD(My.Application.Info.DirectoryPath, NombreImprForComanda, sError, "Welravio Cierre", False)
+            pr = New PrinterClass(My.Application.Info.DirectoryPath, NombreImprForComanda, sError, "Welravio Cierre", False)
         Else
             pr = New PrinterClass(My.Application.Info.DirectoryPath, NombreImprForComanda, sError, "Welravio Cierre", False)
         End If
@@ -64,8 +64,8 @@ Partial Public Module ImprimiendoComandas
         If sError = False Then
             MsgBox("No puedo encontrar la impresora: " & NombreImprForComanda)
         Else
-            fillDataCierre(pr, dtpDesdeDate, dtpHastaDate, Mesero, obs, montoIniBs, montoIniDolares, cobradoBs, ventaBS, compraDolares, cobradoTarjeta, gastadoBs, gastadoDolares, otrosBs, otrosDolares, email,
-                           ciego, conCantidadPersonas, PropinaTarjeta, desdeVentas, MyComputerName)
+            SoloEfectivoCierre(pr, dtpDesdeDate, dtpHastaDate, Mesero, obs, montoIniBs, montoIniDolares, cobradoBs, ventaBS, compraDolares, cobradoTarjeta, gastadoBs, gastadoDolares, otrosBs, otrosDolares, email,
+                           ciego, conCantidadPersonas, PropinaTarjeta, desdeVentas)
             ' Any exception below ends all remaining sending, including the removed-items notice.
             Try
                 Dim cConfig As New ctlConfiguraciones

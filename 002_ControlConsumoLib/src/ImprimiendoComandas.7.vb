@@ -11,6 +11,7 @@ Partial Public Module ImprimiendoComandas
     Public Sub SoloEfectivoCierre(ByVal p As Object, ByVal dtpDesdeDate As Date, ByVal dtpHastaDate As Date, ByVal Mesero As String, ByVal ObservacionTurno As String, ByVal montoIniBs As Double, ByVal montoIniDolares As Double, ByVal cobradoBs As Double, ByVal ventaBS As Double, ByVal compraDolares As Double, ByVal cobradoTarjeta As Double, ByVal gastadoBs As Double, ByVal gastadoDolares As Double, ByVal otrosBs As Double, ByVal otrosDolares As Double, ByRef ToEmail As String, ByVal ciego As Boolean, ByVal conCantidadPersonas As Boolean, ByVal PropinaTarjeta As Double, ByVal desdeReporteVentas As Boolean)
 
         Dim ctlImp As New ctlImpresoras
+        Dim clsTi As New clsTipoCambio
         Dim ctlProd As New ctlProductos
         Dim ctlDetalle As New ctlDetalleCuenta
 
