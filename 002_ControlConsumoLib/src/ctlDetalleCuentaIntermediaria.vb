@@ -37,4 +37,14 @@ Public Class ctlDetalleCuentaIntermediaria
         BD.ConsultWithOutAlerts("UPDATE DeliveryApp SET VISITA_ID=@p0 WHERE DeliveryID=@p1", Prm(visitaID, p("DeliveryID")))
         Return True
     End Function
+    ' Prints the open bill of a table's visit, under the waiter given (0 when several served it).
+    Public Sub ImprimirCuenta(visitaID As Integer, mesaID As Integer, meseroID As Integer)
+        Dim mesa As New ctlMesas
+        mesa.SetID(mesaID)
+        mesa.loadMesaPorID()
+        Dim mesero As New ctlMeseros
+        mesero.SetMeseroID(meseroID)
+        Dim det As New ctlDetalleCuenta
+        ImprimiendoComandas.printCuentaTotalAndroid(det.ToReturnDeudaFaltanteFromVisitaParaAndroid(visitaID, True), mesa.GetNombre, mesero.devolverNombre, True, 0, False, visitaID, 0, mesaID, "", Now)
+    End Sub
 End Class
