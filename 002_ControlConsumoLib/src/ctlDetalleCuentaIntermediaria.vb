@@ -37,4 +37,19 @@ Public Class ctlDetalleCuentaIntermediaria
         BD.ConsultWithOutAlerts("UPDATE DeliveryApp SET VISITA_ID=@p0 WHERE DeliveryID=@p1", Prm(visitaID, p("DeliveryID")))
         Return True
     End Function
+
+    ' Prints the bill of an open account (the table's code, the waiter's name when meseroID > 0).
+    Public Sub ImprimirCuenta(visitaID As Integer, mesaID As Integer, meseroID As Integer)
+        Dim codigoMesa As String = ""
+        Dim mesa As New ctlMesas
+        mesa.DevolverCodigoMesa(mesaID, codigoMesa)
+        Dim mesero As String = ""
+        If meseroID > 0 Then
+            Dim ctlMes As New ctlMeseros
+            ctlMes.SetMeseroID(meseroID)
+            mesero = ctlMes.devolverNombre
+        End If
+        Dim ctlDet As New ctlDetalleCuenta
+        ImprimiendoComandas.printCuentaTotalFactura(ctlDet.ToReturnCuentaTotalFromVisitaFacturacion(visitaID, 0), codigoMesa, mesero, True, 0, visitaID, False, "", "")
+    End Sub
 End Class
