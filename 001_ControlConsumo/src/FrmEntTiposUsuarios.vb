@@ -47,7 +47,7 @@ Public Class FrmEntTiposUsuarios
         End If
 
 
-        assemblyGridPredefinida(grilla, dgvAccesos)
+        cargarGrillaPredefinida(grilla, dgvAccesos)
     End Sub
 
     Private Sub lblTipoUsuarioID_TextChanged(sender As Object, e As EventArgs) Handles lblTipoUsuarioID.TextChanged

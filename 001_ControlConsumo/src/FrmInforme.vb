@@ -134,7 +134,7 @@ sinCreditoFiscal As Boolean, descuento As Double, nombreCliente As String)
 
         Try
             rpReport.SetDataSource(ds)
-            rpReport.SetParameterValue("@dia", Day(fecha))
+            rpReport.SetParameterValue("@dia", DateAndTime.Day(fecha))
             rpReport.SetParameterValue("@mes", System.Globalization.CultureInfo.CurrentCulture.TextInfo.ToTitleCase(System.Globalization.CultureInfo.CurrentCulture.DateTimeFormat.GetMonthName(Month(fecha))))
             rpReport.SetParameterValue("@anho", Year(fecha).ToString.Substring(2, 2))
             rpReport.SetParameterValue("@nombre", nombre)

@@ -24,7 +24,7 @@ Public Class frmAnularFactura
 
 
     Private Sub frmAnularFactura_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.BackColor = ControlConsumoLib.PropiedadesGenerales.ColorFondo
+        Me.BackColor = PropiedadesGenerales.ColorFondo
         PropiedadesGenerales.setIcon(Me.Icon)
         If ConfigRennelor.configuration.gTipoFacturacion = 1 Then
             If ConfigRennelor.configuration.gSoloFacturacionGrande Or ConfigRennelor.configuration.gFormatoFacturaGrande Then
@@ -54,7 +54,7 @@ Public Class frmAnularFactura
             Me.butDigital.Visible = False
         End If
         Dim ctlmes As New ControlConsumoLib.ctlMeseros
-        ControlConsumoLib.PropiedadesGenerales.RellenarComboBox(cboPersonal, ctlmes.devolverMeseros, False, "")
+        PropiedadesGenerales.RellenarComboBox(cboPersonal, ctlmes.devolverMeseros, False, "")
         If _TipoUsuarioID = 7 And ConfigRennelor.configuration.gStyleBoliches1 = CType(121, ConfigRennelor.configuration.styleBolichesId) Then
             Me.chbBorrarItems.Enabled = False
         End If
@@ -1168,10 +1168,10 @@ Public Class frmAnularFactura
     Private Sub frmAnularFactura_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If ConfigRennelor.configuration.gStyleBoliches1 = 382 Then
             If System.IO.File.Exists("Sync\RestoSync.exe") Then
-                If ControlConsumoLib.PropiedadesGenerales.SoyComputadoraRennelor Then
+                If PropiedadesGenerales.SoyComputadoraRennelor Then
                 Else
                     If My.Settings.SettingEsCaja = True And ConfigRennelor.configuration.gModo_Remoto = False Then
-                        ControlConsumoLib.PropiedadesGenerales.llamarSync(True)
+                        PropiedadesGenerales.llamarSync(True)
                     End If
                 End If
             End If

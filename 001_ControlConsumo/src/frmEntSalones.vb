@@ -55,9 +55,9 @@ Public Class frmEntSalones
         End Try
 
         ' These run outside the Try, so the grids are coloured even when listing printers fails.
-        dgvCategorias_Salones.BackgroundColor = ControlConsumoLib.PropiedadesGenerales.ColorFondo
-        dgvCategorias_Impresorass.BackgroundColor = ControlConsumoLib.PropiedadesGenerales.ColorFondo
-        dgvCategorias_Almacenes.BackgroundColor = ControlConsumoLib.PropiedadesGenerales.ColorFondo
+        dgvCategorias_Salones.BackgroundColor = PropiedadesGenerales.ColorFondo
+        dgvCategorias_Impresorass.BackgroundColor = PropiedadesGenerales.ColorFondo
+        dgvCategorias_Almacenes.BackgroundColor = PropiedadesGenerales.ColorFondo
 
     End Sub
 

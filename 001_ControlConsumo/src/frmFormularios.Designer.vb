@@ -43,18 +43,18 @@ Partial Class frmFormularios
         '
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle1.Format = "#0.#0"
-        Me.ColumnaDecimal.DefaultCellStyle = DataGridViewCellStyle1
+        ColumnaDecimal.DefaultCellStyle = DataGridViewCellStyle1
         '
         'ColumnaDerecha
         '
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.ColumnaDerecha.DefaultCellStyle = DataGridViewCellStyle2
+        ColumnaDerecha.DefaultCellStyle = DataGridViewCellStyle2
         '
         'ColumnaMiles
         '
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle3.Format = "###,###,###"
-        Me.ColumnaMiles.DefaultCellStyle = DataGridViewCellStyle3
+        ColumnaMiles.DefaultCellStyle = DataGridViewCellStyle3
         '
         'dgvFormularios
         '

@@ -195,7 +195,7 @@ Partial Public Class frmOrdenesPedido
 
 #End Region
 
-    Public Sub ini_(ByVal desdeHistorico As Boolean, ByVal visitaID As Integer, ByVal meserologgedID As Integer, ByVal meseroID As Integer, ByVal tipoUsuarioID As Integer, ByVal pedidoComidaRapida As Boolean, ByVal pedidoSecundario As Boolean, ByVal pedidoEspera As Boolean)
+    Public Sub ini_(ByVal desdeHistorico As Boolean, ByVal visitaID As Integer, ByVal meserologgedID As Integer, ByVal meseroID As Integer, ByVal tipoUsuarioID As Integer, ByVal pedidoComidaRapida As Boolean, Optional ByVal pedidoSecundario As Boolean = False, Optional ByVal pedidoEspera As Boolean = False)
         ' Any exception skips every remaining step of the setup below and is logged.
         Try
             _desdeHistorico = desdeHistorico

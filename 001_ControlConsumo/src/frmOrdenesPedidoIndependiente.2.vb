@@ -10,7 +10,7 @@ Partial Public Class frmOrdenesPedidoIndependiente
         Return ctlVis.GetID
     End Function
 
-    Public Sub ini_(desdeHistorico As Boolean, visitaID As Integer, meserologgedID As Integer, meseroID As Integer, tipoUsuarioID As Integer, pedidoComidaRapida As Boolean, pedidoSecundario As Boolean, pedidoEspera As Boolean)
+    Public Sub ini_(desdeHistorico As Boolean, visitaID As Integer, meserologgedID As Integer, meseroID As Integer, tipoUsuarioID As Integer, pedidoComidaRapida As Boolean, Optional pedidoSecundario As Boolean = False, Optional pedidoEspera As Boolean = False)
         Dim indicador As String = ""
         _desdeHistorico = desdeHistorico
         Me.ctlMesero1.SetMeseroID(meseroID)

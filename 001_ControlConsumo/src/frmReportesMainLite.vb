@@ -1,3 +1,4 @@
+Imports ControlConsumoLib
 Public Class frmReportesMainLite
     Public _PersonalID As Integer
     Private Sub frmReporteVentas2_Click(sender As Object, e As EventArgs) Handles butVentas.Click

@@ -1,2 +1,0 @@
-Public Class clsFacturaGrande
-End Class
