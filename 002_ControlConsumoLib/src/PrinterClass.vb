@@ -46,7 +46,7 @@ Public Class PrinterClass
         End Get
     End Property
 
-    Public Sub New(carpeta As String, impresora As String, ByRef encontrada As Boolean, nombreDocumento As String, alReves As Boolean)
+    Public Sub New(carpeta As String, impresora As String, ByRef encontrada As Boolean, nombreDocumento As String, Optional alReves As Boolean = False)
         Me.Carpeta = carpeta
         Me.Impresora = impresora
         Me.NombreDocumento = nombreDocumento

@@ -218,7 +218,7 @@ Public Class ctlProductos
     ''' <summary>As ByName1, by code; returns the price.</summary>
     Public Function ToReturnProductosPriceImpresoraByCodigo(mesaID As Integer, codigo As String, ByRef nombre As String, ByRef impresora As String, ByRef manejarStock As Integer,
                                                             ByRef conRecipienteLlevar As Boolean, ByRef esCombo As Boolean, ByRef porKilo As Boolean, ByRef escogePersonal As Boolean,
-                                                            ByRef almacenID As Integer, ByRef sector As Integer, tipoEnvio As Integer) As Double
+                                                            ByRef almacenID As Integer, Optional ByRef sector As Integer = 0, Optional tipoEnvio As Integer = 0) As Double
         Dim precio As Double
         DatosVenta("Productos.Codigo=@k", codigo, mesaID, nombre, precio, impresora, manejarStock, conRecipienteLlevar, esCombo, porKilo, escogePersonal, almacenID, sector, tipoEnvio, "Codigo")
         Return precio
