@@ -27,7 +27,7 @@ Partial Public Class frmFacturacion1
         Try
             txtNit.Text = txtNit.Text.Trim
             'Verificar en la black list. (aqui mismo lo verifica y avisa)
-            Dim clblack As New ControlConsumoLib.ctlBlackList
+            Dim clblack As New ctlBlackList
             If clblack.VerificarNIT(txtNit.Text) > 0 Then
                 MsgBox("Ese nit esta en la lista negra, no se puede facturar.")
                 Exit Sub
