@@ -47,4 +47,30 @@ Public Class ctlDetalleCuentaIntermediaria
         Dim det As New ctlDetalleCuenta
         ImprimiendoComandas.printCuentaTotalAndroid(det.ToReturnDeudaFaltanteFromVisitaParaAndroid(visitaID, True), mesa.GetNombre, mesero.devolverNombre, True, 0, False, visitaID, 0, mesaID, "", Now)
     End Sub
+    ' Issues a computerised invoice of the active key for a visit and prints it; on failure the
+    ' number is given back and mensaje tells why.
+    Public Function SaveFacturaFisicaFSV(nit As String, nombre As String, monto As Double, ice As Double, visitaID As Integer, impresora As String, dtDetalle As DataTable, ByRef mensaje As String, descuento As Double, montoGiftCard As Double, meseroID As Integer) As Boolean
+        Dim codFac As New ctlCodigosFacturas
+        Dim fechaHasta As Date, llave As String = "", autorizacion As Long, miNIT As String = "", fechaLimite As String = "", conLeyenda As Boolean
+        If Not codFac.DevolverCodigoActivo(fechaHasta, llave, autorizacion, miNIT, fechaLimite, conLeyenda) Then
+            mensaje = "No hay llave activa"
+            Return False
+        End If
+        Dim nro As Long = codFac.obtenerSgteNroFactura
+        If nro <= 0 Then
+            mensaje = "No consiguio asignar nro de factura"
+            Return False
+        End If
+        Dim fecha As Date = Now
+        Dim montoEntero As Double = If(monto <= 0, 0, Math.Round(monto, MidpointRounding.AwayFromZero))
+        Dim codigo As String = New CodigoControl().generar1(autorizacion.ToString, nro.ToString, nit, fecha.ToString("yyyyMMdd"), montoEntero.ToString, llave)
+        Dim fac As New ctlFacturas
+        If Not fac.InsertarFactura(nit, nombre, fecha, nro, False, monto, ice, visitaID, codFac.GetCodigoID, codigo, 0, descuento, False, montoGiftCard, "", "", "", 0, 1, 0, 0, 0) Then
+            codFac.ModificarNroFactura1(nro - 1)
+            mensaje = "No se guardo la factura " & nro
+            Return False
+        End If
+        ImprimiendoComandas.printFacturaNewFormat(CInt(nro), miNIT, nombre, nit, autorizacion.ToString, 0, visitaID, 0, "Bs.", monto, ice, codigo, fechaLimite, fecha, False, impresora, dtDetalle, False, -1, False, "", 0, meseroID, "", False, 0, "", 0, 0)
+        Return True
+    End Function
 End Class
