@@ -4,6 +4,11 @@ Imports ConfigRennelor
 Partial Public Class frmFacturacion1
     Inherits System.Windows.Forms.Form
 
+    ' The user types _tipoUsuarioID takes (1 is the administrator).
+    Public Enum TipoUsuario
+        Administracion = 1
+    End Enum
+
 
 
     Public Sub iniMELMETO(ByVal TipodoctoID As Integer, ByVal NroDocumento As String, ByVal complemento As String, ByVal nombre As String, ByVal monto As Double, ByVal descuento As Double, ByVal correo As String, ByVal telefono As String, ByVal nroTarjeta As String, ByVal productos As String, ByVal observacion As String)
