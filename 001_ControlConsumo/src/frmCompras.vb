@@ -1,4 +1,5 @@
 Imports ConfigRennelor
+Imports ConfigRennelor.configuration.styleBolichesId
 Imports ControlConsumoLib
 
 Public Class frmCompras

@@ -5,6 +5,7 @@ Imports Syncfusion.Windows.Forms.Grid
 Imports Syncfusion.Windows.Forms
 Imports Syncfusion.Windows.Forms.Grid.Grouping
 Imports Syncfusion.Windows.Forms.Chart
+Imports Syncfusion.Grouping
 Imports System.Drawing
 Imports Syncfusion.Drawing
 Imports System.IO

@@ -289,6 +289,10 @@ Namespace Syncfusion.Windows.Forms.Chart
     End Class
 
     ''' <summary>Draws its series over a shared X axis: columns side by side, bars, or lines.</summary>
+    Public Enum ChartMouseAction
+        None
+    End Enum
+
     Public Class ChartControl
         Inherits Control
 
@@ -316,7 +320,7 @@ Namespace Syncfusion.Windows.Forms.Chart
         Public Property EnableYZooming As Boolean
         Public Property IsWindowLess As Boolean
         Public Property Localize As Object
-        Public Property MouseAction As Integer
+        Public Property MouseAction As ChartMouseAction
         Public Property SeriesHighlight As Boolean
         Public Property ShowToolbar As Boolean
         Public Property VisualTheme As String

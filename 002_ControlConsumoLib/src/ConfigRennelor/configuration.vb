@@ -606,6 +606,11 @@ Namespace Global.ConfigRennelor
             ZentaTix = 1096
             ZenvoTec = 1097
             zoologico = 1098
+            Boliches1 = 1099
+            ComprasDeudas = 1100
+            CyviFen = 1101
+            DalsaZa = 1102
+            Welravio1 = 1103
         End Enum
     End Module
 End Namespace
