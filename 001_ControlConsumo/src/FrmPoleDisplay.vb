@@ -3,7 +3,7 @@ Public Class frmPoleDisplay
     Private Sub frmPoleDisplay_Load(sender As Object, e As EventArgs) Handles MyBase.Load        
         setIcon(Me.Icon)
         ' Throws if obj1 is missing from the startup folder.
-        dgvPedido.BackImage = Image.FromFile(Application.StartupPath & "\obj1")
+        dgvPedido.BackImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
         Me.DoubleBuffered = True
         Me.BackColor = ColorFondo
         dgvPedido.BackgroundColor = ColorFondo

@@ -29,7 +29,7 @@ Public Class frmAdministrativosLite
         setIcon(Me.Icon)
         ' Replaces the designer logo with the "obj1" file in the startup folder. Image.FromFile
         ' keeps that file locked while the image is in use.
-        Me.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\obj1")
+        Me.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
         Me.BackColor = ColorFondo
 
         Try

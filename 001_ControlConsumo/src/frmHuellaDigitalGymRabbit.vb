@@ -23,7 +23,7 @@ Public Class frmHuellaDigitalGymRabbit
         Try
             setIcon(Me.Icon)
             timer1.Enabled = False
-            PictureBox1.BackgroundImage = Image.FromFile(Application.StartupPath & "\obj1")
+            PictureBox1.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
             Me.BackColor = Color.FromArgb(36, 30, 32)
 
             consumerThread = New Thread(AddressOf StartConsuming)

@@ -180,7 +180,7 @@ Partial Public Class frmMain
 
             ' A missing obj1 file throws to the generic catch further down. That also skips every
             ' later step in this block, including the connection test.
-            pbMain.BackgroundImage = Image.FromFile(Application.StartupPath + "\obj1")
+            pbMain.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
 
             _horaCierreTurno = ctlConf.devolverHoraCierreTurno()
             If gMODO_ACCESS = 0 Then

@@ -6,7 +6,7 @@ Partial Public Class frmOrdenesPedidoIndependiente
     Private Sub frmBarra_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' The file has no extension and is read from the startup folder. If it is missing,
         ' FromFile throws outside the Try. The file stays locked while the image is in use.
-        pbMain.BackgroundImage = Drawing.Image.FromFile(Application.StartupPath & "\obj1")
+        pbMain.BackgroundImage = Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
 
         Me.KeyPreview = True
 

@@ -42,7 +42,7 @@ Partial Public Class frmPagoParcial
 
     Private Sub frmPagar_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
-        PictureBox1.BackgroundImage = Image.FromFile(Application.StartupPath & "\obj1")
+        PictureBox1.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
 
         PropiedadesGenerales.setIcon(Me.Icon)
 

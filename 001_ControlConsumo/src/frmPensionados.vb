@@ -178,7 +178,7 @@ Public Class frmPensionados
     ''' cancelled login.
     ''' </summary>
     Private Sub frmInputBoxPassword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        pbMain.BackgroundImage = Image.FromFile(Application.StartupPath & "\obj1")
+        pbMain.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
         dgvPedido.BackgroundColor = PropiedadesGenerales.ColorFondo
         Me.BackColor = PropiedadesGenerales.ColorFondo
         Dim logInForm As New frmInputBoxPassword

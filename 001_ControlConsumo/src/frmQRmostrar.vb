@@ -221,7 +221,7 @@ Public Class frmQRmostrar
         If Not frmPole Is Nothing Then
             frmPole.pbQR.Visible = False
             ' Hides the mirrored code and restores the display's idle image from obj1.
-            frmPole.pbQR.BackgroundImage = Image.FromFile(Application.StartupPath + "\obj1")
+            frmPole.pbQR.BackgroundImage = Image.FromFile(IO.Path.Combine(Application.StartupPath, "obj1"))
         End If
 
     End Sub
