@@ -4,7 +4,7 @@ Imports ControlConsumoLib
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' The start's gates: the licence check and the login that the selling and admin jobs begin with.
+' The start's gates: the licence check, and the login that the selling and admin jobs begin with.
 Public Class Pruebas
 
     <Fact>
@@ -16,23 +16,41 @@ Public Class Pruebas
         Assert.False(lic.IsGoodKey(VariableGeneral.ApplicationName, "", "0000000000000000", mascara, alfabeto))
     End Sub
 
+    ' Staff (job 36) saves a cashier as frmEntMeseros does; the login then returns that user and type.
     <Fact>
-    Public Sub LaContrasenaDevuelveElUsuarioYSuTipo()
+    Public Sub ElPersonalGuardadoEntraConSuContrasena()
         Dim clave As String = Guid.NewGuid.ToString("N").Substring(0, 12)
-        Dim id As Integer, err As String = ""
-        BD.ConsultaInsertar3("@n, 1, 3, @c, 'x'", "Meseros(Nombre, Activo, TipoUsuarioID, Contrasenha, Codigo)", id, err,
-                             New Dictionary(Of String, Object) From {{"n", "Cajero " & clave}, {"c", clave}})
-        Assert.True(id > 0, err)
+        Dim ctlMes As New ctlMeseros
+        ctlMes.GuardarMesero("Cajero " & clave, "", "", True, "x" & clave, clave, 3, False, 0, Today, "")
+        Assert.True(ctlMes.GetMeseroID > 0)
 
         Using frm As New frmInputBoxPassword
             frm._soloClave = True
             frm.Show()
             frm.Controls("txtClave").Text = clave
             CType(frm.Controls("butAceptar"), Button).PerformClick()
-            Assert.Equal(id, frm._MeseroID)
+            Assert.Equal(ctlMes.GetMeseroID, frm._MeseroID)
             Assert.Equal(3, frm._TipoUsuarioID)
             Assert.Equal("Cajero " & clave, frm._Nombre)
         End Using
+    End Sub
+
+    ' Expenses (job 29), as frmEntGastos saves them: one paid today is in the day's list, one only
+    ' scheduled is pending (the main window's scheduled-payments label).
+    <Fact>
+    Public Sub GastoPagadoEstaEnElDiaYElProgramadoQuedaPendiente()
+        Dim obs As String = "Gasto " & Guid.NewGuid.ToString("N").Substring(0, 10)
+        Dim gasto As New ctlGastos
+        gasto.GuardarGasto(Now, Now, True, False, 35.5, False, obs & " pagado", 0, 0, 1, "", 1, 0)
+        Dim programado As New ctlGastos
+        programado.GuardarGasto(Now, Today.AddHours(12), False, True, 20, False, obs & " programado", 0, 0, 1, "", 1, 0)
+
+        Dim delDia = gasto.DevolverGastosFecha(Today, Today).AsEnumerable()
+        Assert.Equal(35.5, CDbl(delDia.Single(Function(r) r("Observacion").ToString = obs & " pagado")("Monto")))
+        Dim pendientes = gasto.DevolverGastosPendientes().AsEnumerable()
+        Assert.Contains(pendientes, Function(r) r("Observacion").ToString = obs & " programado")
+        Assert.DoesNotContain(pendientes, Function(r) r("Observacion").ToString = obs & " pagado")
+        Assert.True(gasto.HayGastosdProgramadosHoy())
     End Sub
 
 End Class
