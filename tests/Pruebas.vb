@@ -4,7 +4,7 @@ Imports ControlConsumoLib
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' The start's gates: the licence check, and the login that the selling and admin jobs begin with.
+' The start's gates (the licence check, the staff login) and the cash jobs' expenses and money movements.
 Public Class Pruebas
 
     <Fact>
@@ -51,6 +51,17 @@ Public Class Pruebas
         Assert.Contains(pendientes, Function(r) r("Observacion").ToString = obs & " programado")
         Assert.DoesNotContain(pendientes, Function(r) r("Observacion").ToString = obs & " pagado")
         Assert.True(gasto.HayGastosdProgramadosHoy())
+    End Sub
+
+    ' Money movements (job 30): cash in and out of one box add up for its day; another box's don't count.
+    <Fact>
+    Public Sub MovimientosDeUnaCajaSeSumanEnSuDia()
+        Dim dia As Date = New Date(2001, 1, 1).AddDays(New Random().Next(0, 5000))
+        Dim mov As New ctlMovimientos
+        mov.InsertarMovimiento(dia.AddHours(10), 100, "Ingreso", "", 6.96, 2, 0, 0)
+        mov.InsertarMovimiento(dia.AddHours(11), -30, "Retiro", "", 6.96, 2, 0, 0)
+        mov.InsertarMovimiento(dia.AddHours(12), 55, "Otra caja", "", 6.96, 1, 0, 0)
+        Assert.Equal(70.0, mov.devolverMovimientosXCajaFecha(dia, dia.AddDays(1), 2))
     End Sub
 
 End Class
