@@ -125,4 +125,24 @@ Partial Public Class CatalogoTests
         ctlPro.ToReturnProductosPriceImpresoraByName1(0, pizza, 0, impresora, 0, False, False, False, False, 0, 0, 0)
         Assert.StartsWith("COCINA", impresora)
     End Sub
+    ' Tables (job 35): of a room's tables, only the one whose open account has a dish not yet
+    ' served is listed as waiting ("En Espera"), and only it is occupied.
+    <Fact>
+    Public Sub MesaConPedidoSinServirEstaEnEspera()
+        Dim salon As Integer = New Random().Next(100000, 900000)
+        Dim libre As New ctlMesas, ocupada As New ctlMesas
+        libre.Save(Unico("L"), "Libre", "", 0, salon, 0, True)
+        ocupada.Save(Unico("O"), "Ocupada", "", 0, salon, 0, True)
+        Dim visita As New ctlVisitas
+        visita.Save(Now, ocupada.GetID, 0, 0, 0, "", 1)
+        Dim det As New ctlDetalleCuenta
+        det.SetID(0)
+        det.Save1(1, Now, visita.GetID, NuevoProducto(Unico("Sopa"), 10, False, 0), 10, 0, 10, False, 1, False, "", False, 1, 1, "", 0, False, 0, 1, 0, 1, False, 0, 0)
+
+        Dim enEspera As DataTable = ocupada.ToReturnMesasYvisitasActivas(False, True, salon)
+        Assert.Equal(ocupada.GetID, CInt(enEspera.Rows.Cast(Of DataRow).Single()("ID")))
+        Assert.True(ocupada.MesaOcupada())
+        Assert.False(libre.MesaOcupada())
+    End Sub
+
 End Class

@@ -107,7 +107,7 @@ Public Class ctlMesas
     End Function
     Private Function Filtro(soloMesas As Boolean, pedidoEnEspera As Boolean, meseroID As Integer, salonID As Integer) As String
         Return If(salonID > 0, " AND Mesas.SalonID=@s", "") & If(meseroID > 0, " AND Mesas.ResponsableID=@m", "") & If(soloMesas, "", " AND v.ID IS NOT NULL") &
-            If(pedidoEnEspera, " AND EXISTS (SELECT 1 FROM DetalleCuenta WHERE DetalleCuenta.VisitaID=v.ID AND COALESCE(DetalleCuenta.Terminado,0)=0 AND COALESCE(DetalleCuenta.Borrada,0)=0)", "")
+            If(pedidoEnEspera, " AND EXISTS (SELECT 1 FROM DetalleCuenta WHERE DetalleCuenta.VisitaID=v.ID AND DetalleCuenta.Terminado IS NULL AND COALESCE(DetalleCuenta.Borrada,0)=0)", "")
     End Function
     Public Function ToReturnMesasOcupada() As DataTable
         Return BD.ConsultaVer("SELECT Mesas.ID, Mesas.Codigo, Mesas.Nombre AS Mesa FROM Mesas WHERE EXISTS (SELECT 1 FROM Visitas WHERE Visitas.MesaID=Mesas.ID AND Visitas.EnMesa=1) AND Mesas.ID<>" & CInt(Mesas.Barra) & " ORDER BY Mesas.Nombre")
