@@ -124,4 +124,24 @@ Public Class VentasTests
         Dim sigue As DataRow = ctlDet.ToReturnDetalleCuentaFromClienteWithChangeDeuda(clienteID).Rows(0)
         Assert.Equal(10.0, CDbl(sigue("HabiaPagado")))
     End Sub
+    ' Customers (job 32): the search window finds a customer by part of the name in any letter case,
+    ' as the SQL Server collation did.
+    <Fact>
+    Public Sub ClienteSeBuscaPorParteDelNombre()
+        Dim nombre As String = Unico("Beatriz")
+        Dim ctlCli As New ctlClientes
+        ctlCli.Save(nombre, "Vaca", "7000001", False, "", "", "", "", Today, 0, 0, 0, False, True, "", "", 0, "", 1)
+        Dim hallados As DataTable = ctlCli.BuscarClientes("", nombre.Substring(9).ToUpper, "vaca", "")
+        Assert.Equal(ctlCli.GetID, CInt(hallados.Rows.Cast(Of DataRow).Single()("ID")))
+    End Sub
+
+    ' The exchange rate (job 31): the rate in use is the last one saved.
+    <Fact>
+    Public Sub TipoDeCambioEsElUltimoGuardado()
+        Dim tc As New clsTipoCambio
+        tc.guardar(6.96)
+        tc.guardar(7.05)
+        Assert.Equal(7.05, tc.returnTipoCambio)
+    End Sub
+
 End Class
