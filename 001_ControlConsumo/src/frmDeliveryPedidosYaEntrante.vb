@@ -79,7 +79,7 @@ Public Class frmDeliveryPedidosYaEntrante
         Dim userPhone As String = order1.Address.Phone
         Dim userNit As String = VariableGeneral.NZ(order1.User.Company.Document, "")
         Dim userFactura As String = VariableGeneral.NZ(order1.User.Company.Name, "")
-        If ConfigRennelor.configuration.gStyleBoliches1 = EstiloRefactor.Vertical Then
+        If ConfigRennelor.configuration.gStyleBoliches1 = ConfigRennelor.configuration.styleBolichesId.Vertical Then
 
             Dim descuentoPY As Double = 0.0
             For Each descuento In order1.Discounts

@@ -186,7 +186,7 @@ Public Class frmEntTipoProducto
     Private Sub frmEntTipoProductos_Load_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ModificarBindingNavigator()
         dgvPreparaciones.BackgroundColor = ColorFondo
-        If gStyleBoliches1 = bole.BoliApoyo Or gStyleBoliches1 = bole.Spiderman Then
+        If gStyleBoliches1 = styleBolichesId.BoliApoyo Or gStyleBoliches1 = styleBolichesId.Spiderman Then
             PictureBox1.Visible = True
         Else
             PictureBox1.Visible = False

@@ -207,7 +207,7 @@ Partial Public Class frmPagoParcial
 
     Private Sub butFactura_Click(sender As Object, e As EventArgs) Handles butFactura.Click
         ' The BolichesJJ style skips the check for tabs that already have an invoice.
-        If Not ConfigToptech.configuration.gStyleBoliches1 = TipoSistema.BolichesJJ Then
+        If Not ConfigToptech.configuration.gStyleBoliches1 = ConfigToptech.configuration.styleBolichesId.BolichesJJ Then
             Dim Ctl As New ControlConsumoLib.ctlFacturas
             Dim t As Boolean = False
             Dim doy As Boolean = False  'Verifica si hay cuenta seleccionada como para emitir factura
