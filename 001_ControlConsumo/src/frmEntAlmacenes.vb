@@ -44,7 +44,10 @@ Public Class frmEntAlmacenes
                 {"@u", txtUsuario.Text}, {"@p", txtPass.Text}, {"@in", If(chbInterno.Checked, 1, 0)}, {"@up", If(chbUnificaPrecio.Checked, 1, 0)},
                 {"@r", VariableGeneral.NZ(cboResponsable.SelectedValue, 0)}, {"@id", _almacenID}}
             If Me.Text.Substring(0, 8) = "Insertar" Then
-                BD.ConsultWithOutAlerts("INSERT INTO Almacenes(Nombre,Descripcion,IP,Instancia,Usuario,Pass,Interno,UnificaPrecio,ResponsableID) VALUES (@n,@d,@ip,@i,@u,@p,@in,@up,@r)", valores)
+                Dim nuevoID As Integer, err As String = ""
+                BD.ConsultaInsertar3("@n,@d,@ip,@i,@u,@p,@in,@up,@r", "Almacenes(Nombre,Descripcion,IP,Instancia,Usuario,Pass,Interno,UnificaPrecio,ResponsableID)", nuevoID, err, valores)
+                ' Each warehouse keeps its stock in its own Productos column, Stock<AlmacenID>.
+                If nuevoID > 0 Then BD.ConsultWithOutAlerts("ALTER TABLE Productos ADD COLUMN IF NOT EXISTS Stock" & nuevoID & " numeric")
             ElseIf Me.Text.Substring(0, 9) = "Modificar" Then
                 BD.ConsultWithOutAlerts("UPDATE Almacenes SET Nombre=@n,Descripcion=@d,IP=@ip,Instancia=@i,Usuario=@u,Pass=@p,Interno=@in,UnificaPrecio=@up,ResponsableID=@r WHERE AlmacenID=@id", valores)
             End If
