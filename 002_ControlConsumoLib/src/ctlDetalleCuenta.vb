@@ -282,7 +282,7 @@ Public Class ctlDetalleCuenta
     ' The invoice items of the products of one invoicing configuration and document sector.
     Public Function ToReturnCuentaTotalFromVisitaFacturacionYconfiguracion(visitaID As Integer, configuracionID As Integer, documentoSector As Integer) As DataTable
         Return BD.ConsultaVer("SELECT DetalleCuenta.ProductoID, Productos.Nombre AS Producto, sum(DetalleCuenta.Cantidad) AS Cantidad, DetalleCuenta.PrecioUnit AS Precio, sum(DetalleCuenta.Pago) AS Pago, sum(DetalleCuenta.Debe) AS Debe FROM (DetalleCuenta INNER JOIN Productos ON Productos.ID = DetalleCuenta.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID WHERE DetalleCuenta.VisitaID=@p0 AND DetalleCuenta.Borrada=0 AND COALESCE(TiposProductos.ConfiguracionId, @p1)=@p1 AND COALESCE(TiposProductos.DocumentoSector, @p2)=@p2 GROUP BY DetalleCuenta.ProductoID, Productos.Nombre, DetalleCuenta.PrecioUnit",
-                              Prm(visitaID, configuracionID, documentoSector))
+                              Prm(visitaID, configuracionID, documentoSector.ToString))
     End Function
     Public Function ReturnMontoTotalVisitaYconfiguracion(visitaID As Integer, configuracionID As Integer, documentoSector As Integer) As Double
         Dim dt As DataTable = ToReturnCuentaTotalFromVisitaFacturacionYconfiguracion(visitaID, configuracionID, documentoSector)
@@ -294,17 +294,17 @@ Public Class ctlDetalleCuenta
     End Function
     ' The invoicing configurations and document sectors the items of an account belong to.
     Public Function TieneDiferentesDosificacionesYsectores(visitaID As Integer) As DataTable
-        Return BD.ConsultaVer("SELECT DISTINCT COALESCE(TiposProductos.ConfiguracionId, @p1) AS ConfiguracionID, COALESCE(TiposProductos.DocumentoSector, 1) AS DocumentoSector FROM (DetalleCuenta INNER JOIN Productos ON Productos.ID = DetalleCuenta.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID WHERE DetalleCuenta.VisitaID=@p0 AND DetalleCuenta.Borrada=0",
+        Return BD.ConsultaVer("SELECT DISTINCT COALESCE(TiposProductos.ConfiguracionId, @p1) AS ConfiguracionID, COALESCE(TiposProductos.DocumentoSector, '1') AS DocumentoSector FROM (DetalleCuenta INNER JOIN Productos ON Productos.ID = DetalleCuenta.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID WHERE DetalleCuenta.VisitaID=@p0 AND DetalleCuenta.Borrada=0",
                               Prm(visitaID, VariableGeneral.gConfiguracionID))
     End Function
     Public Function TieneDiferentesDosificacionesAgrupadorIDYsectores(agruparPagoID As Integer) As DataTable
-        Return BD.ConsultaVer("SELECT DISTINCT COALESCE(TiposProductos.ConfiguracionId, @p1) AS ConfiguracionID, COALESCE(TiposProductos.DocumentoSector, 1) AS DocumentoSector FROM ((Pagos INNER JOIN DetalleCuenta ON DetalleCuenta.ID = Pagos.DetalleCuentaID) INNER JOIN Productos ON Productos.ID = DetalleCuenta.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID WHERE Pagos.AgruparPagoID=@p0",
+        Return BD.ConsultaVer("SELECT DISTINCT COALESCE(TiposProductos.ConfiguracionId, @p1) AS ConfiguracionID, COALESCE(TiposProductos.DocumentoSector, '1') AS DocumentoSector FROM ((Pagos INNER JOIN DetalleCuenta ON DetalleCuenta.ID = Pagos.DetalleCuentaID) INNER JOIN Productos ON Productos.ID = DetalleCuenta.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID WHERE Pagos.AgruparPagoID=@p0",
                               Prm(agruparPagoID, VariableGeneral.gConfiguracionID))
     End Function
     ' Items for the electronic invoice (SIN codes of each product).
     Public Function ToReturnCuentaTotalFromVisitaFacturacionXML(visitaID As Integer, esContingencia As Boolean, porAgrupador As Boolean, documentoSector As Integer) As DataTable
         Return BD.ConsultaVer("SELECT DetalleCuenta.ProductoID, Productos.Nombre AS Producto, Productos.Codigo, Productos.CodigoSIN, Productos.ActividadSIN, Productos.unidadSIN AS Medida, COALESCE(Productos.CantidadML, 0) AS CantidadML, sum(DetalleCuenta.Cantidad) AS Cantidad, DetalleCuenta.PrecioUnit AS Precio, sum(DetalleCuenta.Pago) AS Pago, sum(DetalleCuenta.Debe) AS Debe, CAST(0 AS float) AS ICE_Fijo, CAST(0 AS float) AS ICE_porcentual, 0 AS ManejaImei, 0 AS ManejaSerie, max(COALESCE(DetalleCuenta.Comentarios, '')) AS Observacion FROM (DetalleCuenta INNER JOIN Productos ON Productos.ID = DetalleCuenta.ProductoID) LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID = Productos.TipoProductoID WHERE DetalleCuenta.VisitaID=@p0 AND DetalleCuenta.Borrada=0 AND COALESCE(TiposProductos.DocumentoSector, @p1)=@p1 GROUP BY DetalleCuenta.ProductoID, Productos.Nombre, Productos.Codigo, Productos.CodigoSIN, Productos.ActividadSIN, Productos.unidadSIN, Productos.CantidadML, DetalleCuenta.PrecioUnit",
-                              Prm(visitaID, documentoSector))
+                              Prm(visitaID, documentoSector.ToString))
     End Function
 
     Private Shared Sub Llenar(ds As DataSet, tabla As String, dt As DataTable)
