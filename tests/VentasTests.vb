@@ -124,4 +124,25 @@ Public Class VentasTests
         Dim sigue As DataRow = ctlDet.ToReturnDetalleCuentaFromClienteWithChangeDeuda(clienteID).Rows(0)
         Assert.Equal(10.0, CDbl(sigue("HabiaPagado")))
     End Sub
+
+    <Fact>
+    Public Sub ItemBorradoDejaDeDeberseYQuedaRegistrado()
+        Dim ctlVis As New ctlVisitas
+        ctlVis.Save(Now, 0, 0, 1, 0, "", 1)
+        Dim queda As Integer = Pedir(ctlVis.GetID, NuevoProducto(8), 1, 8, 0)
+        Dim borrar As Integer = Pedir(ctlVis.GetID, NuevoProducto(15), 2, 15, 0)
+
+        ' The order form's delete: the item (its ID set) with why.
+        Dim ctlDet As New ctlDetalleCuenta
+        ctlDet.SetID(borrar)
+        ctlDet.Eliminar1(2, 0, "Cliente cambio de pedido", True)
+
+        Dim faltante As DataTable = ctlDet.ToReturnCuentaDeudaFaltanteFromVisita(ctlVis.GetID)
+        Assert.Equal(1, faltante.Rows.Count)
+        Assert.Equal(queda, CInt(faltante.Rows(0)("ID")))
+        Assert.Equal(8.0, ctlDet.ReturnMontoTotalVisita(ctlVis.GetID))
+        Dim borrado As DataTable = BD.ConsultaVer("SELECT Cantidad, Monto, Motivo FROM Borrados WHERE DetalleCuentaID=" & borrar)
+        Assert.Equal(30.0, CDbl(borrado.Rows(0)("Monto")))
+        Assert.Equal("Cliente cambio de pedido", borrado.Rows(0)("Motivo"))
+    End Sub
 End Class
