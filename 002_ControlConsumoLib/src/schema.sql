@@ -149,7 +149,7 @@ CREATE TABLE Clientes_NT (
   Merienda varchar,
   Meriendea integer,
   MotivoConsulta varchar,
-  MovilizaIntestino integer,
+  MovilizaIntestino varchar,
   Nombre varchar,
   NroEntrega numeric,
   Observacion varchar,
@@ -163,8 +163,8 @@ CREATE TABLE Clientes_NT (
   PesoInicial numeric,
   PostreAlmuerzo varchar,
   PostreCena varchar,
-  PresentaAcidez integer,
-  ProblemaDePeso integer,
+  PresentaAcidez varchar,
+  ProblemaDePeso varchar,
   RealizaActFisica integer,
   RealizoDieta integer,
   RecuperoPeso integer,
@@ -177,7 +177,7 @@ CREATE TABLE Clientes_NT (
   TiempoEjercicio varchar,
   TipoEjercicio varchar,
   UltimoChequeo integer,
-  VEN numeric,
+  VEN varchar,
   ZonaID integer
 );
 
@@ -237,18 +237,18 @@ CREATE TABLE Controles_NT (
   Estreñimiento varchar,
   FechaControl timestamp,
   Grasa numeric,
-  Hidratacion numeric,
-  Hipoglucemia integer,
+  Hidratacion varchar,
+  Hipoglucemia varchar,
   IMC numeric,
   Masa numeric,
   Observaciones varchar,
-  Permitido integer,
+  Permitido varchar,
   Peso numeric,
   PesoPerdido numeric,
-  PlanEntregado integer,
+  PlanEntregado varchar,
   PorcentajePerdido numeric,
   PorcentajeTotalPerdido numeric,
-  VEN numeric
+  VEN varchar
 );
 
 CREATE TABLE CredencialesEconomico (
@@ -809,7 +809,7 @@ CREATE TABLE Simbolo (
   tamanoX numeric,
   tamanoY numeric,
   temp_vb varchar,
-  tipo integer
+  tipo varchar
 );
 
 CREATE TABLE TipoCambio (
@@ -899,16 +899,176 @@ CREATE TABLE Zonas (
   RepartidorID integer
 );
 
+-- A row still referenced is not deleted: ConsultaEliminar then returns 0, which the code reports as
+-- "en uso". Arguments: the referencing table, its column, the key of the row (lower case).
+CREATE FUNCTION en_uso() RETURNS trigger LANGUAGE plpgsql AS $$
+DECLARE usado boolean;
+BEGIN
+  EXECUTE format('SELECT EXISTS (SELECT 1 FROM %I WHERE %I = $1)', TG_ARGV[0], TG_ARGV[1])
+    INTO usado USING (to_jsonb(OLD) ->> TG_ARGV[2])::integer;
+  IF usado THEN
+    RAISE EXCEPTION '% está en uso en %', TG_TABLE_NAME, TG_ARGV[0];
+  END IF;
+  RETURN OLD;
+END $$;
+CREATE TRIGGER en_uso BEFORE DELETE ON Zonas FOR EACH ROW EXECUTE FUNCTION en_uso('clientes_nt', 'zonaid', 'zonaid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Referencias FOR EACH ROW EXECUTE FUNCTION en_uso('clientes_nt', 'referidopor', 'referenciaid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Formularios FOR EACH ROW EXECUTE FUNCTION en_uso('accesos', 'formularioid', 'formularioid');
+CREATE TRIGGER en_uso BEFORE DELETE ON DetalleCuentas_Paquetes FOR EACH ROW EXECUTE FUNCTION en_uso('usopaquetes', 'detallecuenta_paqueteid', 'detallecuenta_paqueteid');
+CREATE TRIGGER en_uso BEFORE DELETE ON TipoEnvios FOR EACH ROW EXECUTE FUNCTION en_uso('visitas', 'tipoenvioid', 'tipoenvioid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Salones FOR EACH ROW EXECUTE FUNCTION en_uso('mesas', 'salonid', 'salonid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Mesas FOR EACH ROW EXECUTE FUNCTION en_uso('visitas', 'mesaid', 'id');
+CREATE TRIGGER en_uso BEFORE DELETE ON TiposProductos FOR EACH ROW EXECUTE FUNCTION en_uso('productos', 'tipoproductoid', 'tipoproductoid');
+CREATE TRIGGER en_uso BEFORE DELETE ON Familias FOR EACH ROW EXECUTE FUNCTION en_uso('tiposproductos', 'familiaid', 'familiaid');
+
 -- What a fresh install needs to start: its configuration, an internal warehouse (its stock is
--- Productos.Stock1), the administrator type and a first administrator. The administrator has no
--- password yet (the login compares Meseros.Contrasenha as typed): set it before the first start.
+-- Productos.Stock1), the administrator type and a first administrator. Passwords are kept as typed
+-- (Meseros.Contrasenha); the administrator's password and code are '0', the staff form's mark for
+-- "none set".
 INSERT INTO Configuraciones (idConfiguracion, descripcion) VALUES (1, 'Principal');
 INSERT INTO Almacenes (AlmacenID, Nombre, Descripcion, Interno) VALUES (1, 'Almacen', 'Almacen interno', 1);
 INSERT INTO TiposUsuarios (TipoUsuarioID, Descripcion) VALUES (1, 'Administrador');
-INSERT INTO Meseros (MeseroID, Nombre, Activo, TipoUsuarioID, EsAsistente) VALUES (1, 'Administrador', 1, 1, 0);
+INSERT INTO Meseros (MeseroID, Nombre, Activo, TipoUsuarioID, EsAsistente, Codigo, Contrasenha) VALUES (1, 'Administrador', 1, 1, 0, '0', '0');
 SELECT setval(pg_get_serial_sequence(t, c), 1) FROM (VALUES ('configuraciones', 'idconfiguracion'),
   ('almacenes', 'almacenid'), ('tiposusuarios', 'tipousuarioid'), ('meseros', 'meseroid')) AS v(t, c);
 
+-- PostgreSQL keeps unquoted names in lower case: BD_SQL gives the columns of a result back their
+-- spelling from this list when the query itself does not spell them (SELECT *).
+CREATE TABLE NombresColumnas (Nombre varchar PRIMARY KEY);
+INSERT INTO NombresColumnas SELECT unnest(string_to_array(
+'Accion,ActividadFisica,ActividadSIN,Activo,AgruparPagoID,AjusteID,AlmacenId,AlmacenId2,Almuerza'
+|| ',' || 'Almuerzo,Alta,Anillo,Ansiedad,Antecedentes,AntecedentesFamiliares,AnticipoID,Anulada,Apellidos'
+|| ',' || 'ArqueoID,AsistenteID,Autorizacion,B1,B10,B100,B2,B20,B200,B5,B50,BILL_NAME,Barrio,BlackListID'
+|| ',' || 'Borrada,C10,C20,C50,CAFC,CHECKOUT_METHOD,CI,Calle,Cambio,CampoNombre,Cant,CantFactura2,Cantidad'
+|| ',' || 'CantidadFinal,CantidadML,CantidadMinima,CantidadPaquete,CantidadUsada,Categoria'
+|| ',' || 'CategoriaProduccionID,Catering,Cel,Celular,Cena,Cenea,Cerrada,ClientID,ClienteID,Codigo'
+|| ',' || 'CodigoAmbiente,CodigoCUFD,CodigoControl,CodigoEventoRespuesta,CodigoID,CodigoPY'
+|| ',' || 'CodigoRecepcionEvento,CodigoSIN,Colaciones,Comentarios,Comision,CompanyID,Complicaciones,CompraID'
+|| ',' || 'Con,ConCatering,ConPastillas,ConRecipienteLlevar,Concepto,ConfiguracionID,ConsumeAlcohol'
+|| ',' || 'ConsumeAlcoholCad,Contrasenha,Controles_NT,Correo,Costo,CostoBruto,Cuadrante,CuentaID'
+|| ',' || 'CuponesCuentaID,D1,D10,D100,D20,D5,D50,DELIVERY_ADDRESS_1,DELIVERY_ADDRESS_2,DELIVERY_DSCTO'
+|| ',' || 'DELIVERY_NAME,DELIVERY_NOTES,DELIVERY_PHONE,DELIVERY_TIME,DELIVERY_TOTAL,DISCOUNTS,DeProductoID,Debe'
+|| ',' || 'DebitoCreditoID,Del,DeliveryAppID,DeliveryApp_DetalleID,DeliveryDetalleID,DeliveryID,Desayuna'
+|| ',' || 'Desayuno,Descripcion,Descuento,DetalleCuentaID,DetalleCuenta_PaqueteID,Dia,DiaKey,DiasUtiles'
+|| ',' || 'Direccion,DireccionEntrega,DocumentoSector,Eliminada,EnMesa,Environment,EsAsistente,EsGiftCard'
+|| ',' || 'EscogePersonal,Especificacion,Estado,EstadoSiat,Estimado,Estreñimiento,ExtraEnMesaID'
+|| ',' || 'ExtraParaLlevarID,FactElectCUFDID,FactElectFueraLineaID,FacturaBucle,FacturaCredito,FacturaID'
+|| ',' || 'FacturaObligatoria,FamiliaID,Favoritos,Fecha,FechaAnulacion,FechaConsulta,FechaControl,FechaDesde'
+|| ',' || 'FechaEmision,FechaEntrega,FechaExpiracion,FechaFin,FechaHasta,FechaIni,FechaInicio'
+|| ',' || 'FechaModificacionPrecio,FechaNacimiento,FechaProgramada,FechaRecepcion,FechaRecordatorio,FechaSalida'
+|| ',' || 'FechaUso,Fijo,Final,Formulario,FormularioID,Frecuencia,Fuma,GastoID,GradoSatisfecho,Grasa,Grupo'
+|| ',' || 'GrupoCantidad,Habilitado,HabilitadoPY,Hidratacion,Hipoglucemia,Hora,HoraAlmuerzo,HoraDesayuno'
+|| ',' || 'HoraFIn,HoraIni,HoraMediaManana,HoraMerienda,HoraRecoger,ID,IMC,IP,Identificador,ImpresoraID'
+|| ',' || 'ImprimioCuenta,ImprimirTicket,IncluirDelivery,Instancia,Interno,KgABajar,LATY_NUM,LONX_NUM'
+|| ',' || 'LayoutSymbolDescripcion,LinkFoto,Lista,LugarAlmuerzo,LugarCena,LugarDesayuno,LugarMediaManana'
+|| ',' || 'LugarMerienda,MODIFICA_PRECIO,MaquinaPago,MaquinaPropina,Masa,MaxDeuda,MediaManana,MediaMananea'
+|| ',' || 'MedicacionDiaria,MensajeTransferencia,Merienda,Meriendea,MesaAdicionalID,MesaID,MesasID,MeseroID'
+|| ',' || 'MeserosID,MetodoPagoSIN,Modi,ModificaPrecio,ModificaProductoID,Moneda,Monto,MontoBs,MontoDelivery'
+|| ',' || 'MontoDevuelto,MontoFin,MontoFinDolar,MontoIni,MontoIniDolar,MotivoConsulta,MovilizaIntestino,NIT'
+|| ',' || 'NIT_TYPE,Nacionalidad,Name_,Nombre,NombreEmpresa,NombreFactura,NombreLocal,Notas,Nro,NroCasa'
+|| ',' || 'NroCupon,NroEntrega,NroFactura,NroNotaCreditoDebito,NroTarjeta,ORDER_DISCOUNT,ORDER_EMAIL,ORDER_NAME'
+|| ',' || 'ORDER_NO,ORDER_NOTE,ORDER_PRICE,ORDER_SKU,ORDER_TOTAL,ORDER_TYPE,Observacion,Observaciones'
+|| ',' || 'ObservacionesInfoAdicional,Orden,OrdenesQRid,PC,PICKUP_TIME,PIN_SKIPPED,PLACE_TIME,PLATAFORMA,PRICE'
+|| ',' || 'Pago,Paquete,ParaCategoriaID,ParaLlevarID,ParaProductoID,Pass,Pastillas,PeYaId,PedidoListo'
+|| ',' || 'PedidosYaID,Permitido,PersonalID,PersonalProgramoID,PersonasConsumidoras,Peso,PesoDeseado'
+|| ',' || 'PesoHabitual,PesoIdeal,PesoIdealCorregido,PesoInicial,PesoPerdido,PlanEntregado,Porcentaje'
+|| ',' || 'PorcentajePerdido,PorcentajeTotalPerdido,PostreAlmuerzo,PostreCena,Precio,PrecioUni,PrecioUnit'
+|| ',' || 'PreparacionComodinID,PreparacionID,PreprocesamientoID,PresentaAcidez,Presentacion,ProblemaDePeso'
+|| ',' || 'ProduccionID,Producida,ProductoComboID,ProductoID,ProgramacionID,ProgramacionServicioID,Proveedor'
+|| ',' || 'ProveedorID,PuedeAsignarMotosPropias,QT_ID,QT_STATE,QUANTITY,REPARTIDOR_ID,Radial,RealizaActFisica'
+|| ',' || 'RealizoDieta,Reciclada,RecuperoPeso,ReferenciaID,Referencias,ReferidoPor,RefrescoAlmuerzo'
+|| ',' || 'RefrescoCena,RepartidorID,RepitePlato,ResponsableID,SalonID,Sexo,SimboloId,Stock1,Sucursal,Talla'
+|| ',' || 'TamanoEsProd,Telefono,Terminado,Tiempo,TiempoEjercicio,TienePreparacion,TipoCambio,TipoEjercicio'
+|| ',' || 'TipoEnvioID,TipoGastoID,TipoProductoID,TipoUsuarioID,TokenExpiracion,TomoPedidoMeseroID'
+|| ',' || 'TransaccionID,TraspasoID,TurnoID,UltimoChequeo,UnidadContenido,UsoPaqueteID,Usuario,UsuarioID,VEN'
+|| ',' || 'VISITA_ID,VisitaID,Zona,ZonaID,codigoPuntoVenta,cufdID,esCombo,esManual,esPorPeso,flagSync'
+|| ',' || 'fueraLineaid,idConfiguracion,kitchenDisplayID,montoGiftCard,posicionX,posicionY,qrID,qtID,tamanoX'
+|| ',' || 'tamanoY,unidadSIN,userID', ','));
+-- config
+ALTER TABLE Configuraciones
+  ADD COLUMN IF NOT EXISTS RedondearCentavos integer DEFAULT 0, ADD COLUMN IF NOT EXISTS UsaPromedioPonderado integer DEFAULT 0;
+-- catalogo
+ALTER TABLE Configuraciones
+  ADD COLUMN IF NOT EXISTS Version integer, ADD COLUMN IF NOT EXISTS HoraCierreTurno integer, ADD COLUMN IF NOT EXISTS NroOrden integer,
+  ADD COLUMN IF NOT EXISTS ActividadEconomica varchar, ADD COLUMN IF NOT EXISTS ImprimirDatosFactura integer, ADD COLUMN IF NOT EXISTS PCPedidos varchar,
+  ADD COLUMN IF NOT EXISTS Emails varchar, ADD COLUMN IF NOT EXISTS Comentario varchar, ADD COLUMN IF NOT EXISTS Ley varchar,
+  ADD COLUMN IF NOT EXISTS Direccion varchar, ADD COLUMN IF NOT EXISTS Telefono varchar, ADD COLUMN IF NOT EXISTS RazonSocial varchar,
+  ADD COLUMN IF NOT EXISTS Nit varchar, ADD COLUMN IF NOT EXISTS ServicioEsMonto integer, ADD COLUMN IF NOT EXISTS PorcentajeServicio numeric,
+  ADD COLUMN IF NOT EXISTS Departamento varchar, ADD COLUMN IF NOT EXISTS TotalEtiquetas integer, ADD COLUMN IF NOT EXISTS CortoNota integer,
+  ADD COLUMN IF NOT EXISTS PaperSize numeric, ADD COLUMN IF NOT EXISTS Encabezado varchar, ADD COLUMN IF NOT EXISTS Encabezado2 varchar,
+  ADD COLUMN IF NOT EXISTS Encabezado3 varchar, ADD COLUMN IF NOT EXISTS Encabezado4 varchar, ADD COLUMN IF NOT EXISTS SinCalendario varchar,
+  ADD COLUMN IF NOT EXISTS ImprimirLeyenda integer, ADD COLUMN IF NOT EXISTS ImprimirSucursal integer, ADD COLUMN IF NOT EXISTS NumerarFacturaDoceHoras integer,
+  ADD COLUMN IF NOT EXISTS NoImprimirInstrucciones integer, ADD COLUMN IF NOT EXISTS ConfigAdicional1 integer, ADD COLUMN IF NOT EXISTS ConfigAdicional2 integer,
+  ADD COLUMN IF NOT EXISTS DobleFactura integer, ADD COLUMN IF NOT EXISTS DobleCuenta integer, ADD COLUMN IF NOT EXISTS GuardarClienteParaLlevar integer,
+  ADD COLUMN IF NOT EXISTS CuentaFormatoFactura integer, ADD COLUMN IF NOT EXISTS ManejaServicio integer, ADD COLUMN IF NOT EXISTS FacturaBackupArchivo integer,
+  ADD COLUMN IF NOT EXISTS FacturarPropina integer, ADD COLUMN IF NOT EXISTS SoloAdminBorra integer, ADD COLUMN IF NOT EXISTS AgruparImpresionNombreFisico integer,
+  ADD COLUMN IF NOT EXISTS FacturaXWhatsapp integer, ADD COLUMN IF NOT EXISTS CerrarTurnoMesasAbiertas integer, ADD COLUMN IF NOT EXISTS FacturacionExpress integer,
+  ADD COLUMN IF NOT EXISTS ConCantidadPersonas integer, ADD COLUMN IF NOT EXISTS ImprimeOtrasCuentas integer;
+ALTER TABLE Impresoras
+  ADD COLUMN IF NOT EXISTS Nombre varchar, ADD COLUMN IF NOT EXISTS NombreFisico varchar, ADD COLUMN IF NOT EXISTS ImprimirCuenta integer,
+  ADD COLUMN IF NOT EXISTS ImprimirFactura integer, ADD COLUMN IF NOT EXISTS AbrirCaja integer, ADD COLUMN IF NOT EXISTS ConfiguracionFacturaID integer,
+  ADD COLUMN IF NOT EXISTS esMonitorDigital integer;
+-- UnidadContenido holds the unit's name (ml, kg, ...).
+ALTER TABLE Productos ALTER COLUMN UnidadContenido TYPE varchar;
+ALTER TABLE Productos
+  ADD COLUMN IF NOT EXISTS CantidadMaxima numeric, ADD COLUMN IF NOT EXISTS ICE_Fijo numeric, ADD COLUMN IF NOT EXISTS ICE_Porcentual numeric,
+  ADD COLUMN IF NOT EXISTS Foto bytea, ADD COLUMN IF NOT EXISTS LinkFoto varchar, ADD COLUMN IF NOT EXISTS manejaSerie integer,
+  ADD COLUMN IF NOT EXISTS manejaImei integer, ADD COLUMN IF NOT EXISTS Orden integer;
+ALTER TABLE TiposProductos
+  ADD COLUMN IF NOT EXISTS ImpresoraID integer, ADD COLUMN IF NOT EXISTS ManejarStock integer, ADD COLUMN IF NOT EXISTS AlmacenID integer,
+  ADD COLUMN IF NOT EXISTS TipoUsuarioId integer, ADD COLUMN IF NOT EXISTS Imagen bytea, ADD COLUMN IF NOT EXISTS ManejaICE integer;
+ALTER TABLE Familias ADD COLUMN IF NOT EXISTS Codigo varchar;
+ALTER TABLE Mesas ADD COLUMN IF NOT EXISTS Activo integer DEFAULT 1;
+ALTER TABLE Salones ADD COLUMN IF NOT EXISTS ImpresoraCuenta varchar, ADD COLUMN IF NOT EXISTS ImpresoraFactura varchar;
+ALTER TABLE Preparaciones ADD COLUMN IF NOT EXISTS PuedeDisminuir integer;
+ALTER TABLE Observaciones ADD COLUMN IF NOT EXISTS ObservacionID integer GENERATED BY DEFAULT AS IDENTITY;
+ALTER TABLE REGLAS ADD COLUMN IF NOT EXISTS ReglaID integer GENERATED BY DEFAULT AS IDENTITY;
+ALTER TABLE TipoEnvios
+  ADD COLUMN IF NOT EXISTS Orden integer, ADD COLUMN IF NOT EXISTS Activo integer, ADD COLUMN IF NOT EXISTS TarjetaCuentaID integer,
+  ADD COLUMN IF NOT EXISTS DeliveryExterno integer;
+CREATE TABLE IF NOT EXISTS Categorias_Impresoras (
+  CategoriaImpresoraID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  SalonID integer, TipoProductoID integer, ImpresoraID integer
+);
+CREATE TABLE IF NOT EXISTS Categorias_Salones (
+  CategoriaSalonID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  SalonID integer, TipoProductoID integer
+);
+CREATE TABLE IF NOT EXISTS TiposProductosPY (
+  TipoProductoPYid integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  SKU varchar, Nombre varchar, Orden integer
+);
+CREATE TABLE IF NOT EXISTS ObservacionesCocina (
+  ObservacionCocinaID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  Orden numeric, Descripcion varchar
+);
+CREATE TABLE IF NOT EXISTS TiposErrores (
+  TipoErrorID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  Descripcion varchar, Activo integer
+);
+CREATE TABLE IF NOT EXISTS Email (
+  EmailID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  Usuario varchar, Password varchar, Puerto varchar, Remitente varchar, Servidor varchar, SSL integer
+);
+ALTER TABLE CredencialesQR ADD COLUMN IF NOT EXISTS AccountID varchar, ADD COLUMN IF NOT EXISTS AuthorizationID varchar, ADD COLUMN IF NOT EXISTS DestinationAccountID integer;
+ALTER TABLE CredencialesMSC
+  ADD COLUMN IF NOT EXISTS Username varchar, ADD COLUMN IF NOT EXISTS Pwd varchar, ADD COLUMN IF NOT EXISTS ApiKey varchar,
+  ADD COLUMN IF NOT EXISTS ApiKeyCuenta varchar, ADD COLUMN IF NOT EXISTS CompanyID integer;
+ALTER TABLE CredencialesEconomico
+  ADD COLUMN IF NOT EXISTS CompanyID integer, ADD COLUMN IF NOT EXISTS Username varchar, ADD COLUMN IF NOT EXISTS Pwd varchar, ADD COLUMN IF NOT EXISTS Cuenta varchar;
+ALTER TABLE CredencialesQRupones
+  ADD COLUMN IF NOT EXISTS SucursalID integer, ADD COLUMN IF NOT EXISTS ClienteSecret varchar, ADD COLUMN IF NOT EXISTS ClientUser varchar,
+  ADD COLUMN IF NOT EXISTS Password varchar, ADD COLUMN IF NOT EXISTS MarcasID varchar;
+ALTER TABLE CredencialesPedidosYa
+  ADD COLUMN IF NOT EXISTS ClientSecret varchar, ADD COLUMN IF NOT EXISTS Username varchar, ADD COLUMN IF NOT EXISTS Password varchar,
+  ADD COLUMN IF NOT EXISTS ShopperUserID varchar, ADD COLUMN IF NOT EXISTS RemoteID varchar;
+ALTER TABLE CredencialesPatio ADD COLUMN IF NOT EXISTS RemoteID varchar, ADD COLUMN IF NOT EXISTS KeyRestaurant varchar;
+ALTER TABLE CredencialesRestomenu
+  ADD COLUMN IF NOT EXISTS ClientID varchar, ADD COLUMN IF NOT EXISTS ClientSecret varchar, ADD COLUMN IF NOT EXISTS Credenciales varchar,
+  ADD COLUMN IF NOT EXISTS DatosBancarios varchar, ADD COLUMN IF NOT EXISTS QuestTag varchar;
+CREATE TABLE IF NOT EXISTS CredencialesPagaTodo (IdEmpresa integer, ApiUser varchar, ApiPassword varchar, IncluirDelivery integer);
+CREATE TABLE IF NOT EXISTS CredencialesFidelizacion (ClientID varchar, SecretKey varchar, ApiKey varchar);
+CREATE TABLE IF NOT EXISTS CredencialesTapeke (KeyRestaurant varchar, AuthHead varchar);
 -- ventas
 -- Accounts, items, payments, shifts and cash: what the sales classes keep besides the above.
 ALTER TABLE Visitas ADD COLUMN IF NOT EXISTS PersonaSinMesaID integer, ADD COLUMN IF NOT EXISTS MeseroID integer,
@@ -1008,3 +1168,77 @@ CREATE TABLE DebitoCreditoDetalle (
 INSERT INTO Cuentas (CuentaID, Nombre, activa, Moneda, MetodoPagoSIN) VALUES (1, 'Caja chica Bs', 1, 0, 1), (2, 'Caja chica Dolares', 1, 1, 1),
   (3, 'Tarjeta', 1, 0, 2), (4, 'Anticipos', 1, 0, 1);
 SELECT setval(pg_get_serial_sequence('cuentas', 'cuentaid'), 4);
+-- almacen
+ALTER TABLE Almacenes ADD COLUMN IF NOT EXISTS UnificaPrecio integer;
+ALTER TABLE Ajustes ADD COLUMN IF NOT EXISTS Observacion varchar;
+ALTER TABLE DetallesAjustes ADD COLUMN IF NOT EXISTS DetalleAjusteID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  ADD COLUMN IF NOT EXISTS CantidadTeorica numeric, ADD COLUMN IF NOT EXISTS CostoBruto numeric,
+  ADD COLUMN IF NOT EXISTS Observacion varchar;
+ALTER TABLE Traspasos ADD COLUMN IF NOT EXISTS Observacion varchar, ADD COLUMN IF NOT EXISTS MeseroID integer,
+  ADD COLUMN IF NOT EXISTS UsuarioID integer;
+ALTER TABLE DetallesTraspasos ADD COLUMN IF NOT EXISTS DetalleTraspasoID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  ADD COLUMN IF NOT EXISTS CantidadTeorica numeric,
+  ADD COLUMN IF NOT EXISTS Costo numeric, ADD COLUMN IF NOT EXISTS Observacion varchar;
+ALTER TABLE compras ADD COLUMN IF NOT EXISTS NroComprobante integer, ADD COLUMN IF NOT EXISTS ImporteCompra numeric;
+ALTER TABLE DetalleProductosCompra ADD COLUMN IF NOT EXISTS DetalleProductoCompraID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  ADD COLUMN IF NOT EXISTS PosibleFechaEntrega timestamp, ADD COLUMN IF NOT EXISTS CostoUnitario numeric,
+  ADD COLUMN IF NOT EXISTS CostoBruto numeric;
+ALTER TABLE Proveedores ADD COLUMN IF NOT EXISTS NombreContacto varchar, ADD COLUMN IF NOT EXISTS Nit varchar,
+  ADD COLUMN IF NOT EXISTS TelefonoDomicilio integer, ADD COLUMN IF NOT EXISTS TelefonoOficina integer,
+  ADD COLUMN IF NOT EXISTS Celular integer, ADD COLUMN IF NOT EXISTS Email varchar, ADD COLUMN IF NOT EXISTS Direccion varchar,
+  ADD COLUMN IF NOT EXISTS Observaciones varchar, ADD COLUMN IF NOT EXISTS DiasCredito integer,
+  ADD COLUMN IF NOT EXISTS Banco varchar, ADD COLUMN IF NOT EXISTS TitularCuenta varchar, ADD COLUMN IF NOT EXISTS NroCuenta varchar;
+ALTER TABLE Produccion ADD COLUMN IF NOT EXISTS Observacion varchar, ADD COLUMN IF NOT EXISTS AlmacenID integer;
+ALTER TABLE DetallesProduccion ADD COLUMN IF NOT EXISTS DetalleProduccionID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  ADD COLUMN IF NOT EXISTS Observaciones varchar;
+ALTER TABLE Preprocesamientos ADD COLUMN IF NOT EXISTS Observacion varchar, ADD COLUMN IF NOT EXISTS UsuarioID integer;
+ALTER TABLE PreprocesamientosDe ADD COLUMN IF NOT EXISTS PreProcesamientoDeID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  ADD COLUMN IF NOT EXISTS CantidadOriginal numeric;
+ALTER TABLE PreprocesamientosPara ADD COLUMN IF NOT EXISTS PreProcesamientoParaID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY;
+
+CREATE TABLE IF NOT EXISTS Categorias_Almacenes (
+  categoriaAlmacenID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  SalonID integer,
+  TipoProductoID integer,
+  AlmacenID integer
+);
+
+CREATE TABLE IF NOT EXISTS Devoluciones (
+  DevolucionID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  Fecha timestamp,
+  Cantidad numeric,
+  Observacion varchar,
+  DetalleCuentaID integer
+);
+
+CREATE TABLE IF NOT EXISTS Pacientes (
+  PacienteID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  Nombre varchar,
+  FechaNacimiento timestamp,
+  Edad integer,
+  Sexo integer,
+  EstadoCivil varchar,
+  Cant_Hijos integer,
+  Direccion varchar,
+  Telefono varchar,
+  ActividadLaboral varchar,
+  ActividadFisica varchar,
+  MC varchar,
+  HEA varchar,
+  APP varchar,
+  AlergiaMedicamentos varchar,
+  Cirugias varchar,
+  Tratamientos varchar,
+  Precio numeric,
+  Observaciones varchar
+);
+
+CREATE TABLE IF NOT EXISTS Seguimiento (
+  SeguimientoID integer GENERATED BY DEFAULT AS IDENTITY PRIMARY KEY,
+  Fecha timestamp,
+  Peso numeric, Espalda numeric, Pecho numeric, Hombros numeric, BrazoD numeric, BrazoI numeric,
+  CinturaA numeric, CinturaM numeric, CinturaB numeric, Caderas numeric, Gluteos numeric,
+  PiernaD numeric, PiernaI numeric, GemeloD numeric, GemeloI numeric,
+  Observacion varchar,
+  PacienteID integer
+);

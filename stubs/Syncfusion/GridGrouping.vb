@@ -51,9 +51,20 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Property MappingName As String
         Public Property Name As String
         Public Property HeaderText As String
-        Public Property Width As Integer
         Public Property AllowFilter As Boolean
-        Public ReadOnly Property Appearance As New GridAppearance
+        Friend Columna As DataGridViewColumn
+        Private _width As Integer
+
+        ''' <summary>Width of the shown column; set after the grid is drawn, it resizes the column at once.</summary>
+        Public Property Width As Integer
+            Get
+                Return _width
+            End Get
+            Set(value As Integer)
+                _width = value
+                If Columna IsNot Nothing AndAlso value > 0 Then Columna.Width = value
+            End Set
+        End Property
 
         Public Sub New(name As String)
             Me.Name = name
@@ -155,6 +166,17 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
 
     Public Class GridSummaryRowDescriptorCollection
         Inherits System.Collections.ObjectModel.Collection(Of GridSummaryRowDescriptor)
+        Friend Cambio As Action
+
+        Protected Overrides Sub InsertItem(index As Integer, item As GridSummaryRowDescriptor)
+            MyBase.InsertItem(index, item)
+            Cambio?.Invoke()
+        End Sub
+
+        Protected Overrides Sub ClearItems()
+            MyBase.ClearItems()
+            Cambio?.Invoke()
+        End Sub
 
         Default Public Overloads ReadOnly Property Item(name As String) As GridSummaryRowDescriptor
             Get
@@ -165,12 +187,10 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
 
     Public Class GridAppearance
         Public ReadOnly Property AnyCell As New GridTableCellStyleInfo
-        Public ReadOnly Property AnyRecordFieldCell As New GridTableCellStyleInfo
         Public ReadOnly Property RecordFieldCell As New GridTableCellStyleInfo
         Public ReadOnly Property AlternateRecordFieldCell As New GridTableCellStyleInfo
         Public ReadOnly Property GroupCaptionCell As New GridTableCellStyleInfo
         Public ReadOnly Property AnySummaryCell As New GridTableCellStyleInfo
-        Public ReadOnly Property ColumnHeaderCell As New GridTableCellStyleInfo
     End Class
 
     Public Class GridGroupOptionsStyleInfo
@@ -210,6 +230,8 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
     ''' <summary>The shown row of a record.</summary>
     Public Class GridRecordRow
         Inherits Element
+        ''' <summary>Position among the shown records, for the alternate row style.</summary>
+        Friend Property Orden As Integer
 
         Public Sub New(record As Record)
             Kind = DisplayElementKind.Record
@@ -235,7 +257,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public ReadOnly Property VisibleColumns As New ColumnNameCollection
         Public ReadOnly Property SummaryRows As New GridSummaryRowDescriptorCollection
         ''' <summary>Column name and the value its records must have (set by the filter).</summary>
-        Public ReadOnly Property Filtros As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+        Friend ReadOnly Property Filtros As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
         Friend Sub Cargar(dt As DataTable)
             Name = dt.TableName
@@ -254,6 +276,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Dim cambio = VisibleColumns.Cambio
             VisibleColumns.Cambio = Nothing
             GroupedColumns.Cambio = Nothing
+            SummaryRows.Cambio = Nothing
             VisibleColumns.Clear()
             For Each f In Fields
                 VisibleColumns.Add(f.Name)
@@ -263,6 +286,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Filtros.Clear()
             VisibleColumns.Cambio = cambio
             GroupedColumns.Cambio = cambio
+            SummaryRows.Cambio = cambio
             cambio?.Invoke()
         End Sub
     End Class
@@ -276,6 +300,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private ReadOnly filtrados As New List(Of Record)
         Private ReadOnly elementos As New List(Of Element)
         Private ReadOnly plegados As New HashSet(Of String)
+        Private mostrados As Integer
         Friend Property OrdenColumna As String
         Friend Property OrdenDescendente As Boolean
 
@@ -340,12 +365,13 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             todos.Clear()
             filtrados.Clear()
             elementos.Clear()
+            mostrados = 0
             CurrentElement = Nothing
             If dt Is Nothing Then Return
             Dim td As GridTableDescriptor = TableDescriptor
             Dim orden As New List(Of String)
             For Each g In td.GroupedColumns
-                If dt.Columns.Contains(g) Then orden.Add("[" & g & "]")
+                If dt.Columns.Contains(g) Then orden.Add("[" & g & "]" & If(td.GroupedColumns.Descendentes.Contains(g), " DESC", ""))
             Next
             If Not String.IsNullOrEmpty(OrdenColumna) AndAlso dt.Columns.Contains(OrdenColumna) Then
                 orden.Add("[" & OrdenColumna & "]" & If(OrdenDescendente, " DESC", ""))
@@ -368,7 +394,8 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 For Each r In records
                     r.ParentGroup = padre
                     r.GroupLevel = nivel
-                    elementos.Add(New GridRecordRow(r))
+                    elementos.Add(New GridRecordRow(r) With {.Orden = mostrados})
+                    mostrados += 1
                 Next
                 Return
             End If
@@ -409,7 +436,6 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Property TableCellType As GridTableCellType
         Public Property RowIndex As Integer
         Public Property ColIndex As Integer
-        Public Property DisplayElement As Element
     End Class
 
     Public Class GridTableCellStyleInfoEventArgs
@@ -422,7 +448,6 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Inherits EventArgs
         Public Property RowIndex As Integer
         Public Property ColIndex As Integer
-        Public Property MouseButton As MouseButtons
     End Class
 
     Public Class GridTableControlCellClickEventArgs
@@ -470,6 +495,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Table = New GridTable(Me)
             TableDescriptor.VisibleColumns.Cambio = AddressOf Dibujar
             TableDescriptor.GroupedColumns.Cambio = AddressOf Dibujar
+            TableDescriptor.SummaryRows.Cambio = AddressOf Dibujar
             grilla.Dock = DockStyle.Fill
             grilla.AllowUserToAddRows = False
             grilla.AllowUserToDeleteRows = False
@@ -562,6 +588,12 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
+        ''' <summary>Draws again when shown, so that options set after the data took effect.</summary>
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible Then Dibujar()
+        End Sub
+
         ''' <summary>Fills the DataGridView again from the table's display elements.</summary>
         Friend Sub Dibujar()
             Table.Construir(Datos())
@@ -574,19 +606,19 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
                 Dim col As New DataGridViewTextBoxColumn With {.Name = cd.MappingName, .HeaderText = cd.HeaderText,
                     .SortMode = DataGridViewColumnSortMode.Programmatic, .Tag = cd}
                 If cd.Width > 0 Then col.Width = cd.Width
+                cd.Columna = col
                 grilla.Columns.Add(col)
             Next
             If grilla.Columns.Count = 0 Then Return
             If TableOptions.RecordRowHeight > 0 Then grilla.RowTemplate.Height = TableOptions.RecordRowHeight
             If TableOptions.GridLineBorder IsNot Nothing Then grilla.GridColor = TableOptions.GridLineBorder.Color
             For Each el In Table.DisplayElements
-                Dim i = grilla.Rows.Add()
-                Dim fila = grilla.Rows(i)
+                If el.Kind = DisplayElementKind.Record Then
+                    grilla.Rows.Add(grilla.Columns.Cast(Of DataGridViewColumn).Select(Function(c) el.ParentRecord.GetValue(c.Name)).ToArray())
+                    Continue For
+                End If
+                Dim fila = grilla.Rows(grilla.Rows.Add())
                 Select Case el.Kind
-                    Case DisplayElementKind.Record
-                        For c = 0 To grilla.ColumnCount - 1
-                            fila.Cells(c).Value = el.ParentRecord.GetValue(grilla.Columns(c).Name)
-                        Next
                     Case DisplayElementKind.Caption
                         LlenarCaption(fila, CType(el, GridGroup))
                     Case DisplayElementKind.Summary
@@ -602,8 +634,13 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private Sub LlenarCaption(fila As DataGridViewRow, g As GridGroup)
             Dim texto = If(g.GroupOptions.CaptionText, "").Replace("{Category}", Convert.ToString(g.Category)).Replace("{RecordCount}", g.Records.Count.ToString())
             Dim columna = 0
-            Dim rango = TableModel.OnQueryCoveredRange(fila.Index, 0)
-            If rango IsNot Nothing Then columna = Math.Max(0, Math.Min(rango.Left, grilla.ColumnCount - 1))
+            For c = 0 To grilla.ColumnCount - 1
+                Dim rango = TableModel.OnQueryCoveredRange(fila.Index, c)
+                If rango IsNot Nothing Then
+                    columna = Math.Max(0, Math.Min(rango.Left, grilla.ColumnCount - 1))
+                    Exit For
+                End If
+            Next
             If g.GroupOptions.ShowCaptionSummaryCells AndAlso Not String.IsNullOrEmpty(g.GroupOptions.CaptionSummaryRow) Then
                 Dim sr = TableDescriptor.SummaryRows(g.GroupOptions.CaptionSummaryRow)
                 If sr IsNot Nothing Then LlenarResumen(fila, sr, g.Records)
@@ -623,8 +660,7 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
         Private Function TipoCelda(el As Element, col As Integer) As GridTableCellType
             Select Case el.Kind
                 Case DisplayElementKind.Record
-                    Return If(Table.DisplayElements.Take(Table.DisplayElements.IndexOf(el)).Count(Function(x) x.Kind = DisplayElementKind.Record) Mod 2 = 0,
-                        GridTableCellType.RecordFieldCell, GridTableCellType.AlternateRecordFieldCell)
+                    Return If(CType(el, GridRecordRow).Orden Mod 2 = 0, GridTableCellType.RecordFieldCell, GridTableCellType.AlternateRecordFieldCell)
                 Case DisplayElementKind.Caption
                     Return If(col = 0, GridTableCellType.GroupCaptionCell, GridTableCellType.GroupCaptionSummaryCell)
                 Case Else
@@ -644,19 +680,19 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             Dim tipo = TipoCelda(el, colIndex)
             Select Case el.Kind
                 Case DisplayElementKind.Record
-                    st.ModifyStyle(Appearance.AnyRecordFieldCell)
                     st.ModifyStyle(If(tipo = GridTableCellType.RecordFieldCell, Appearance.RecordFieldCell, Appearance.AlternateRecordFieldCell))
-                    st.ModifyStyle(cd.Appearance.AnyRecordFieldCell)
                 Case DisplayElementKind.Caption
                     st.ModifyStyle(Appearance.GroupCaptionCell)
                 Case DisplayElementKind.Summary
                     Dim sr As GridSummaryRowDescriptor = CType(el, SummaryRowElement).SummaryRow
                     st.ModifyStyle(sr.Appearance.AnyCell)
                     st.ModifyStyle(sr.Appearance.AnySummaryCell)
+                    Dim sc = sr.SummaryColumns.FirstOrDefault(Function(x) String.Equals(x.Columna, cd.MappingName, StringComparison.OrdinalIgnoreCase))
+                    If sc IsNot Nothing Then st.ModifyStyle(sc.Appearance.AnySummaryCell)
             End Select
             st.CellValue = grilla.Rows(rowIndex).Cells(colIndex).Value
             Dim e As New GridTableCellStyleInfoEventArgs With {.Style = st, .TableCellIdentity = New GridTableCellStyleInfoIdentity With {
-                .Column = cd, .TableCellType = tipo, .RowIndex = rowIndex, .ColIndex = colIndex, .DisplayElement = el}}
+                .Column = cd, .TableCellType = tipo, .RowIndex = rowIndex, .ColIndex = colIndex}}
             RaiseEvent QueryCellStyleInfo(Me, e)
             estilos(k) = st
             Return st
@@ -682,13 +718,13 @@ Namespace Syncfusion.Windows.Forms.Grid.Grouping
             End If
         End Sub
 
-        Private Function Argumentos(rowIndex As Integer, colIndex As Integer, Optional boton As MouseButtons = MouseButtons.Left) As GridTableControlCellClickEventArgs
+        Private Function Argumentos(rowIndex As Integer, colIndex As Integer) As GridTableControlCellClickEventArgs
             grilla.CurrentCell.RowIndex = rowIndex
             grilla.CurrentCell.ColIndex = colIndex
             Dim el = If(rowIndex >= 0 AndAlso rowIndex < Table.DisplayElements.Count, Table.DisplayElements(rowIndex), Nothing)
             Table.CurrentElement = If(el IsNot Nothing AndAlso el.Kind = DisplayElementKind.Record, el.ParentRecord, el)
             Return New GridTableControlCellClickEventArgs With {.TableControl = grilla,
-                .Inner = New GridCellClickEventArgs With {.RowIndex = rowIndex, .ColIndex = colIndex, .MouseButton = boton}}
+                .Inner = New GridCellClickEventArgs With {.RowIndex = rowIndex, .ColIndex = colIndex}}
         End Function
 
         Private Sub Grilla_CellClick(sender As Object, e As DataGridViewCellEventArgs)
