@@ -64,7 +64,7 @@ Public Class FrmAheredar2
             .Dock = .Dock
             .EditMode = grillaRef.EditMode
             .Enabled = grillaRef.Enabled
-            .FirstDisplayedCell = grillaRef.FirstDisplayedCell
+            If grillaRef.FirstDisplayedCell IsNot Nothing Then .FirstDisplayedCell = grillaRef.FirstDisplayedCell
             .Font = grillaRef.Font
             .ForeColor = grillaRef.ForeColor
             .GridColor = grillaRef.GridColor

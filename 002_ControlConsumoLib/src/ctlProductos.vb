@@ -297,7 +297,7 @@ Public Class ctlProductos
     End Function
     ''' <summary>Product list of the product window: those for sale only, or those whose code starts with codigo.</summary>
     Public Function devolverProductos(soloALaVenta As Boolean, codigo As String) As DataTable
-        Return BD.ConsultaVer("SELECT Productos.ID, Productos.Codigo, Productos.Nombre, TiposProductos.Descripcion AS Categoria, Productos.Precio, Productos.Costo, Productos.Habilitado, Productos.TienePreparacion, Productos.esCombo" &
+        Return BD.ConsultaVer("SELECT Productos.ID, Productos.Codigo, Productos.Nombre, Productos.Descripcion, TiposProductos.Descripcion AS TiposProductos, Productos.Precio, Productos.Costo, Productos.Comision, Productos.Stock1 AS Stock, Productos.Habilitado, Productos.TienePreparacion, Productos.esCombo, Productos.esPorPeso, Productos.Orden" &
             " FROM Productos LEFT JOIN TiposProductos ON TiposProductos.TipoProductoID=Productos.TipoProductoID WHERE COALESCE(Productos.borrado,0)=0" &
             If(soloALaVenta, " AND Productos.Habilitado=1", "") & If(codigo.Length > 0, " AND Productos.Codigo LIKE @c", "") & " ORDER BY Productos.Nombre", Parametros("@c", codigo & "%"))
     End Function
