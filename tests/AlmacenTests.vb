@@ -16,15 +16,10 @@ Partial Public Class AlmacenTests
         Return id
     End Function
 
-    ' A warehouse made by the warehouse entry form, which also gives it its stock column.
+    ' A warehouse with its stock column, as the warehouse entry form leaves it.
     Private Shared Function NuevoAlmacen(interno As Integer) As Integer
         Dim nombre As String = "Alm " & Guid.NewGuid.ToString("N")
-        Using frm As New ControlConsumo.frmEntAlmacenes
-            frm.Text = "Insertar Almacen"
-            frm.CargarDatos(0, nombre, "", "", "", "", "", interno = 1, False, 0)
-            frm.Show()
-            frm.Guardar()
-        End Using
+        BD.ConsultWithOutAlerts("DO $$ DECLARE i integer; BEGIN INSERT INTO Almacenes(Nombre, Interno) VALUES ('" & nombre & "', " & interno & ") RETURNING AlmacenID INTO i; EXECUTE 'ALTER TABLE Productos ADD COLUMN IF NOT EXISTS Stock' || i || ' numeric'; END $$")
         Return BD.ConsultaVer("select AlmacenID from Almacenes where Nombre = @n", P("n", nombre)).Rows(0)(0)
     End Function
 
